@@ -1,0 +1,66 @@
+Partial Class MSE103
+    Inherits CommonForm.InputForm
+
+    Friend WithEvents ExLabel1 As CommonControl.ExLabel
+    Friend WithEvents ExLabel18 As CommonControl.ExLabel
+    Friend WithEvents GcShortcut1 As GrapeCity.Win.Editors.GcShortcut
+    Friend WithEvents txt_KanriNo As CommonControl.ExText
+    Friend WithEvents ImageList As System.Windows.Forms.ImageList
+    Friend WithEvents btnSearch_KanriNo As CommonControl.ExSearchButton
+    Friend WithEvents ImageList48 As System.Windows.Forms.ImageList
+    Friend WithEvents dsp_Total As CommonControl.ExLabel
+    Friend WithEvents ImageList2 As System.Windows.Forms.ImageList
+    Friend WithEvents txt_Biko6 As CommonControl.ExText
+    Friend WithEvents txt_Biko5 As CommonControl.ExText
+    Friend WithEvents txt_Biko4 As CommonControl.ExText
+    Friend WithEvents txt_Biko3 As CommonControl.ExText
+    Friend WithEvents txt_Biko2 As CommonControl.ExText
+    Friend WithEvents txt_Biko1 As CommonControl.ExText
+    Friend WithEvents ExLabel2 As CommonControl.ExLabel
+    Friend WithEvents dte_HacchuYmd As CommonControl.ExDate
+    Friend WithEvents ExLabel21 As CommonControl.ExLabel
+    Friend WithEvents dsp_TantoName As CommonControl.ExLabel
+    Friend WithEvents txt_TantoCode As CommonControl.ExText
+    Friend WithEvents ExLabel3 As CommonControl.ExLabel
+    Friend WithEvents txt_AiteTanto As CommonControl.ExText
+    Friend WithEvents ExLabel4 As CommonControl.ExLabel
+    Friend WithEvents txt_AiteKaisya As CommonControl.ExText
+    Friend WithEvents ExLabel17 As CommonControl.ExLabel
+    Friend WithEvents btnSearch_AiteKaisya As CommonControl.ExSearchButton
+    Friend WithEvents btnSearch_AiteTanto As CommonControl.ExSearchButton
+    Friend WithEvents btnSearch_Tanto As CommonControl.ExSearchButton
+    Friend WithEvents dsp_AiteKaisya As CommonControl.ExLabel
+    Friend WithEvents dsp_AiteTanto As CommonControl.ExLabel
+    Friend WithEvents txt_Comment As CommonControl.ExText
+    Friend WithEvents ExLabel5 As CommonControl.ExLabel
+    Friend WithEvents ExLabel7 As CommonControl.ExLabel
+    Friend WithEvents ExLabel6 As CommonControl.ExLabel
+    Friend WithEvents ExLabel8 As CommonControl.ExLabel
+    Friend WithEvents dsp_AsotoSize12FileInfo As CommonControl.ExLabel
+    Friend WithEvents dsp_NefudaFileInfo As CommonControl.ExLabel
+    Friend WithEvents dsp_AsotoFileInfo As CommonControl.ExLabel
+    Friend WithEvents txt_CsvDir As CommonControl.ExText
+    Friend WithEvents ExLabel16 As CommonControl.ExLabel
+    Friend WithEvents btnSearch_Folder As CommonControl.ExSearchButton
+    Friend WithEvents spdList As CommonControl.ExSpread
+    Friend WithEvents spdSheet As FarPoint.Win.Spread.SheetView
+    Friend WithEvents ExLabel9 As CommonControl.ExLabel
+    Friend WithEvents ExLabel10 As CommonControl.ExLabel
+    Friend WithEvents ExLabel11 As CommonControl.ExLabel
+    Friend WithEvents repCtrl As AdvanceSoftware.VBReport7.Xlsx.XlsxReport
+    Friend WithEvents cbx_HachusyoList As CommonControl.ExCheckBox
+    Friend WithEvents cbx_PackingList As CommonControl.ExCheckBox
+    Friend WithEvents cbx_CsvFile As CommonControl.ExCheckBox
+    Friend WithEvents ExGroupBox1 As CommonControl.ExGroupBox
+    Friend WithEvents cbx_HonsyaUriYmd As CommonControl.ExCheckBox
+    Friend WithEvents ExLabel12 As CommonControl.ExLabel
+    Friend WithEvents txt_IndexNo As CommonControl.ExText
+    Friend WithEvents txt_RefNo As CommonControl.ExText
+    Friend WithEvents ExLabel13 As CommonControl.ExLabel
+    Friend WithEvents ExLabel14 As CommonControl.ExLabel
+    Friend WithEvents txt_Invoice As CommonControl.ExText
+    Friend WithEvents btnSearch_Index As CommonControl.ExSearchButton
+    Friend WithEvents ExLabel15 As CommonControl.ExLabel
+    Friend WithEvents dsp_CsvKigo As CommonControl.ExLabel
+
+End Class
