@@ -354,6 +354,27 @@ namespace CommonForm
                 control.BackColor = System.Drawing.Color.Pink;
             }
         }
+
+        /// <summary>
+        /// SetFocus で記録したコントロールへフォーカスを移動します。
+        /// </summary>
+        protected void ExcuteFocus()
+        {
+            if (_focusControl is null || _focusControl.IsDisposed || IsDisposed)
+            {
+                return;
+            }
+
+            // 表示前のフォームでは Focus が効かないため、ActiveControl で初期フォーカスにする
+            if (_focusControl.CanFocus)
+            {
+                _ = _focusControl.Focus();
+            }
+            else if (Contains(_focusControl))
+            {
+                ActiveControl = _focusControl;
+            }
+        }
         //=========================================================
         #endregion
 
@@ -361,6 +382,38 @@ namespace CommonForm
         //********************************************************
         // 画面制御メソッドの定義
         //********************************************************
+
+        /// <summary>
+        /// 色情報の色を IExColor のコントロールに設定します。
+        /// </summary>
+        /// <param name="controls">コントロールコレクション</param>
+        private void SetControlColor(Control.ControlCollection controls)
+        {
+            if (_colorInfo is null)
+            {
+                return;
+            }
+
+            foreach (Control control in controls)
+            {
+                // ボタンは色を変えない。ラベルはラベル色、入力欄は入力欄の色
+                if (control is IExColor exColor && exColor.AutoColor && !(control is ButtonBase))
+                {
+                    var defaultColor = control is Label ? _colorInfo.LabelDefaultColor : _colorInfo.InputDefaultColor;
+                    if (!defaultColor.IsEmpty)
+                    {
+                        exColor.DefaultColor = defaultColor;
+                    }
+                    if (!(control is Label) && !_colorInfo.InputFocusColor.IsEmpty)
+                    {
+                        exColor.FocusColor = _colorInfo.InputFocusColor;
+                    }
+                }
+
+                // 子コントロールにも適用する
+                SetControlColor(control.Controls);
+            }
+        }
 
         /// <summary>
         /// すべてのコントロールを判断して表示状態を設定します。

@@ -9,7 +9,7 @@ using Microsoft.VisualBasic.CompilerServices;
 namespace CommonForm
 {
     [global::Microsoft.VisualBasic.CompilerServices.DesignerGenerated()]
-    public class CopyForm : BaseForm
+    public partial class CopyForm : BaseForm
     {
 
         private System.Collections.Hashtable _param;

@@ -95,6 +95,46 @@ Public Class Launcher
 
     End Sub
 
+    ''' <summary>
+    ''' 検索画面をダイアログで表示します。閉じた後、呼び出し元は選択結果（IsSelect 等）を読みます。
+    ''' </summary>
+    Public Shared Function ShowSearchForm(ByVal form As SearchForm) As Boolean
+
+        SetFormInfo(form)
+
+        form.Icon = New Icon(Application.StartupPath & "\icon\apl_icon.ico")
+        form.ColorInfo = _colorInfo
+        form.MySystem = _mySystem
+        form.UserInfo = _userInfo
+
+        form.ShowDialog()
+
+        Return True
+
+    End Function
+
+    ''' <summary>
+    ''' 印刷条件画面を表示します。isDialog が True ならダイアログで、withOwner が True なら owner を親にします。
+    ''' </summary>
+    Public Shared Sub ShowPrintForm(Of Td As BaseForm, tn As Form)(ByVal form As Td, ByVal owner As tn, ByVal isDialog As Boolean, ByVal withOwner As Boolean)
+
+        SetFormInfo(form)
+
+        form.Icon = New Icon(Application.StartupPath & "\icon\apl_icon.ico")
+        form.ColorInfo = _colorInfo
+        form.MySystem = _mySystem
+        form.UserInfo = _userInfo
+
+        If isDialog Then
+            form.ShowDialog(If(withOwner, owner, Nothing))
+        ElseIf withOwner Then
+            form.Show(owner)
+        Else
+            form.Show()
+        End If
+
+    End Sub
+
     Private Shared Sub SetFormInfo(ByVal f As BaseForm)
         f.MySystem = _mySystem
         f.ColorInfo = _colorInfo

@@ -1,0 +1,3 @@
+Public Class frmActivation
+
+End Class

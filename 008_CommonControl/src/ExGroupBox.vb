@@ -1,0 +1,4 @@
+''' <summary>グループ枠</summary>
+Public Class ExGroupBox
+    Inherits GroupBox
+End Class
