@@ -44,6 +44,9 @@ namespace CommonForm
         /// <summary>中止ボタンが押されたか</summary>
         public bool IsCansel { get; set; }
 
+        /// <summary>取引のデータ区分（0:アソート 1:下げ値札 2:シール値札）</summary>
+        public enum DataKbn { Asort = 0, Nesage = 1, SealNesage = 2 }
+
         public bool FuncFindVisible { get => _funcVisible[0]; set => FuncFind.Visible = _funcVisible[0] = value; }
         public bool FuncCloseVisible { get => _funcVisible[2]; set => FuncClose.Visible = _funcVisible[2] = value; }
         public bool FuncFindEnabled { get => FuncFind.Enabled; set => FuncFind.Enabled = value; }

@@ -141,7 +141,7 @@ Public Class frmPrint_901
 
         ' All four keys are enabled in both branches, so the display state does not change
         ' anything here.
-        If Me.FormDisplayStatus = CommonForm.BaseForm.DisplayStatus.Formstate_Edit Then
+        If Me.FormDisplayStatus = CommonForm.BaseForm.DisplayStatus.Display Then
             FuncPrviewEnabled = True            'プレビュー
             FuncPrintEnabled = True             '印刷
             FuncCancelEnabled = True            'キャンセル
@@ -199,7 +199,7 @@ Public Class frmPrint_901
         tmplblTKNAME.Focus()
 
         '検索画面起動
-        Dim searchMgr As New SearchManager(SearchManager.eSearchType.DIF_TOKUI)
+        Dim searchMgr As New SearchManager(SearchManager.eSearchType.SearchTokui)
 
         searchMgr.ParamCategory = ""                'CSV抽出区分
         searchMgr.ParamIsMultiple = False           '複数チェック(True:可　False:不可)

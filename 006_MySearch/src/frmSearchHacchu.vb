@@ -148,7 +148,7 @@ Partial Public Class frmSearchHacchu
     Protected Overrides Sub ChangeFuncKeyEnabled()
 
         ' Select is enabled only in Inquiry mode. Find and Close are always enabled.
-        If Me.FormDisplayStatus = CommonForm.BaseForm.DisplayStatus.Inquiry Then
+        If Me.FormDisplayStatus = CommonForm.BaseForm.DisplayStatus.Display Then
             Me.FuncSelectEnabled = True
             Me.FuncFindEnabled = True
             Me.FuncCloseEnabled = True
@@ -291,7 +291,7 @@ Partial Public Class frmSearchHacchu
         Me.SearchName = name
 
         ' The caller treats the dialog as confirmed only once this status is set.
-        Me.FixedStatus = CommonForm.BaseForm.FixedType.OK
+        Me.FixedStatus = CommonForm.BaseForm.FixedType.Fixed
         Return True
     End Function
 #End Region

@@ -232,7 +232,7 @@ Public Class frmSearchSize
         ' The count comes from Values, one per size, not from Names.
         Me.SelectCount = Values.Count
 
-        Me.FixedStatus = FixedType.None
+        Me.FixedStatus = FixedType.Fixed
 
         Return True
 

@@ -248,7 +248,7 @@ Public Class frmSearchSyain
             SelectCount = datavalue.Count
 
             '後処理
-            FixedStatus = FixedType.SELECT
+            FixedStatus = FixedType.Fixed
         End With
         Return True
     End Function

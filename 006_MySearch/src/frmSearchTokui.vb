@@ -122,7 +122,7 @@ Partial Public Class frmSearchTokui
         ' Select stays available only in DISP_VIEW, and any other status disables it and the
         ' detail button.
         Select Case FormDisplayStatus
-            Case DisplayStatus.DISP_VIEW
+            Case DisplayStatus.Display
                 '------------------------
                 '明細表示時
                 '------------------------
@@ -188,7 +188,7 @@ Partial Public Class frmSearchTokui
                     Exit Sub
                 Else
                     For index As Integer = 0 To ranges.Count - 1
-                        strResult = .Cells(index, SpdCol.CODE).Tag.ToString
+                        strResult = .Cells(ranges(index).Row, SpdCol.CODE).Tag.ToString
                     Next
                 End If
             End If
@@ -297,6 +297,8 @@ Partial Public Class frmSearchTokui
                 Else
                     ' In single mode only the active row is returned, not the selected ranges.
                     SearchValues.Add(.Cells(.ActiveRowIndex, SpdCol.CODE).Tag)
+                    SearchValues.Add(CInt(.Cells(.ActiveRowIndex, SpdCol.CODE).Tag) \ 100)
+                    SearchValues.Add(CInt(.Cells(.ActiveRowIndex, SpdCol.CODE).Tag) Mod 100)
                     SearchNames.Add(.Cells(.ActiveRowIndex, SpdCol.NAME).Text)
                 End If
             Else
@@ -309,8 +311,8 @@ Partial Public Class frmSearchTokui
                     Return False
                 Else
                     For index As Integer = 0 To ranges.Count - 1
-                        SearchValues.Add(.Cells(index, SpdCol.CODE).Tag)
-                        SearchNames.Add(.Cells(index, SpdCol.NAME).Text)
+                        SearchValues.Add(.Cells(ranges(index).Row, SpdCol.CODE).Tag)
+                        SearchNames.Add(.Cells(ranges(index).Row, SpdCol.NAME).Text)
                     Next
                 End If
             End If
@@ -321,7 +323,7 @@ Partial Public Class frmSearchTokui
         Me.IsSelect = True
         Me.SearchValue = SearchValues
         Me.SearchName = SearchNames
-        Me.FixedStatus = FixedType.FIXED_END
+        Me.FixedStatus = FixedType.Fixed
 
         Return True
     End Function

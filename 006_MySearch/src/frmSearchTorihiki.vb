@@ -173,7 +173,7 @@ Public Class frmSearchTorihiki
     Protected Overrides Sub ChangeFuncKeyEnabled()
 
         'フォーム表示ステータス
-        If Me.FormDisplayStatus = BaseForm.DisplayStatus.Empty Then
+        If Me.FormDisplayStatus = BaseForm.DisplayStatus.Display Then
             ' Select stays enabled only while the form status is Empty.
             Me.FuncSelectEnabled = True
             Me.FuncFindEnabled = True
@@ -307,7 +307,7 @@ Public Class frmSearchTorihiki
         Me.SearchValue = strKanriNo
         Me.SearchValue2 = strRefNo
         Me.SearchName = strIndexNo
-        Me.FixedStatus = BaseForm.FixedType.Selected
+        Me.FixedStatus = BaseForm.FixedType.Fixed
 
         Return True
     End Function

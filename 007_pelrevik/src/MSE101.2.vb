@@ -1,7 +1,7 @@
 Imports CommonForm
 Imports CommonForm.BaseForm
 Imports CommonControl
-Imports CommonControl.IExKeyEvent
+'Imports CommonControl.IExKeyEvent
 Imports FarPoint.Win.Spread
 Imports System.IO
 Imports MyMessage
@@ -97,11 +97,11 @@ Partial Public Class MSE101
 
     '変更可能なファンクションキーを設定する処理
     Protected Overrides Sub ChangeFuncKeyEnabled()
-        If FormDisplayStatus = DisplayStatus.EditMode Then
+        If FormDisplayStatus = DisplayStatus.Display Then
             FuncBackEnabled = False
             FuncNextEnabled = False
             FuncSaveEnabled = True
-            If EditMode = EditModeType.New Then
+            If EditMode = EditModeType.NewDataAppend Then
                 FuncDeleteEnabled = False
             Else
                 FuncDeleteEnabled = False
@@ -208,7 +208,7 @@ Partial Public Class MSE101
 
     Protected Overrides Function BackPageClick() As Boolean
         Try
-            Return ProcessMovePage(PageMoveType.Back)
+            Return ProcessMovePage(PageMoveType.BackPage)
         Catch ex As Exception
             MessageManager.ExceptionMsg(ex)
         Finally
@@ -218,7 +218,7 @@ Partial Public Class MSE101
 
     Protected Overrides Function NextPageClick() As Boolean
         Try
-            Return ProcessMovePage(PageMoveType.Forword)
+            Return ProcessMovePage(PageMoveType.NextPage)
         Catch ex As Exception
             MessageManager.ExceptionMsg(ex)
         Finally

@@ -171,11 +171,11 @@ Partial Public Class MSE101
                 sb.Append("     ) VALUES ( ")
                 sb.Append("     " & 0.ToString())                                                         '削除区分(0:有効,2:削除)
                 sb.Append("    , '" & UserInfo.SvMyName & "'")                                            '更新端末
-                sb.Append("    , '" & Now.ToString("yyyyMMddhhmmss") & "'")                               '更新日時
+                sb.Append("    , '" & Now.ToString("yyyyMMddHHmmss") & "'")                               '更新日時
                 ' The import date and time go in unquoted, as plain digit runs, e.g. yyyyMMdd
                 ' gives an 8-digit number. The update timestamp above goes in quoted.
                 sb.Append("    , " & Now.ToString("yyyyMMdd").ToString())                                 '取込日
-                sb.Append("    , " & Now.ToString("hhmmss").ToString())                                   '取込時間
+                sb.Append("    , " & Now.ToString("HHmmss").ToString())                                   '取込時間
                 sb.Append("    , " & Torihiki.ToString().ToString())                                      '取引区分
                 ' The database works out the record number when the statement runs, not this code.
                 ' It takes the highest number among live rows (削除区分 0, with NULL counted as 0) of
@@ -328,7 +328,7 @@ Partial Public Class MSE101
 
             ' Only the LOCKED status produces a message and a False result. Any other status falls
             ' through to True.
-            If cmd.Execute() = MySqlDB.SqlDB.SqlStatus.LOCKED Then
+            If cmd.Execute() = MySqlDB.SqlDB.SqlStatus.SqlLock Then
                 MyMessage.MessageManager.LockMsg()
                 Return False
             End If
@@ -386,7 +386,7 @@ Partial Public Class MSE101
     End Function
 
     Private Sub SetControlValue(ByVal data As DataTable)
-        EditMode = CommonForm.BaseForm.EditModeType.UPDATE_DATA_MODE
+        EditMode = CommonForm.BaseForm.EditModeType.DataEdit
     End Sub
 
 End Class

@@ -150,12 +150,12 @@ Partial Public Class MSE102
 
         ' Edit mode offers Save, Cancel and Close and disables View. Otherwise only View and Close
         ' are available.
-        If MyBase.FormDisplayStatus = DisplayStatus.DispEditMode Then
+        If MyBase.FormDisplayStatus = DisplayStatus.Display Then
 
             FuncBackEnabled = False
             FuncNextEnabled = False
             FuncSaveEnabled = True
-            If MyBase.EditMode = EditModeType.Add Then
+            If MyBase.EditMode = EditModeType.NewDataAppend Then
                 FuncDeleteEnabled = False
             Else
                 FuncDeleteEnabled = False

@@ -93,7 +93,7 @@ Partial Public Class MSE102
 
                         strSql.Append("     削除区分 = " + CInt(0).ToString)
                         strSql.Append("    ,更新端末 = '" + UserInfo.SvMyName + "'")
-                        strSql.Append("    ,更新日時 = '" + Now.ToString("yyyyMMddhhmmss") + "'")
+                        strSql.Append("    ,更新日時 = '" + Now.ToString("yyyyMMddHHmmss") + "'")
 
                         strSql.Append("    ,ＩＮＤＥＸＮｏ = '" + index_no.ToString.Replace("'", "''") + "'")
                         strSql.Append("    ,ＲｅｆＮｏ = '" + ref_no.ToString.Replace("'", "''") + "'")
@@ -135,7 +135,7 @@ Partial Public Class MSE102
 
                     ' On an exclusive-lock error a message is shown and the grid is not
                     ' redisplayed.
-                    If cmdExe.Execute = SqlDB.SqlStatus.ExclusiveError Then
+                    If cmdExe.Execute = SqlDB.SqlStatus.SqlLock Then
                         LockMsg()
                         Exit Sub
                     End If
@@ -263,7 +263,7 @@ Partial Public Class MSE102
 
                 strSql.Append("     削除区分 = " + CInt(0).ToString)
                 strSql.Append("    ,更新端末 = '" + UserInfo.SvMyName + "'")
-                strSql.Append("    ,更新日時 = '" + Now.ToString("yyyyMMddhhmmss") + "'")
+                strSql.Append("    ,更新日時 = '" + Now.ToString("yyyyMMddHHmmss") + "'")
 
                 strSql.Append("    ,計算数量 = " + kisuryoDec.ToString)
 
@@ -281,7 +281,7 @@ Partial Public Class MSE102
         ' Execute runs only when at least one row was queued.
         If intCount > 0 Then
 
-            If cmdExe.Execute = SqlDB.SqlStatus.ExclusiveError Then
+            If cmdExe.Execute = SqlDB.SqlStatus.SqlLock Then
                 LockMsg()
                 Exit Sub
             End If
@@ -472,7 +472,7 @@ Partial Public Class MSE102
         Try
 
             ' Any exception is shown as a message and the method then returns True.
-            Return ProcessMovePage(PageMoveType.Previuos)
+            Return ProcessMovePage(PageMoveType.BackPage)
 
         Catch ex As Exception
             ExceptionMsg(ex)
@@ -491,7 +491,7 @@ Partial Public Class MSE102
 
         Try
 
-            Return ProcessMovePage(PageMoveType.Nextuous)
+            Return ProcessMovePage(PageMoveType.NextPage)
 
         Catch ex As Exception
             ExceptionMsg(ex)

@@ -113,7 +113,7 @@ Partial Public Class MSE102
             Return False
         End If
         ' The form switches to update mode only after matching rows have been loaded.
-        EditMode = EditModeType.UpdateMode
+        EditMode = EditModeType.DataEdit
 
         Return True
     End Function
@@ -231,7 +231,7 @@ Partial Public Class MSE102
 
             Next w_i
 
-            If sqlcommand.Execute = SqlDB.SqlStatus.ER_LOCK Then
+            If sqlcommand.Execute = SqlDB.SqlStatus.SqlLock Then
                 Call MyMessage.MessageManager.LockMsg()
                 Return False
             End If
@@ -269,7 +269,7 @@ Partial Public Class MSE102
         sqlcommand.AddQuery(w_Sql.ToString)
         ' The delete runs on its own before the SELECT. That way the day's totals are summed only
         ' over the rows that remain.
-        If sqlcommand.Execute = SqlDB.SqlStatus.ER_LOCK Then
+        If sqlcommand.Execute = SqlDB.SqlStatus.SqlLock Then
             Call MyMessage.MessageManager.LockMsg()
             Return False
         End If
@@ -300,7 +300,7 @@ Partial Public Class MSE102
         End If
 
         w_db.Clear()
-        If sqlcommand.Execute = SqlDB.SqlStatus.ER_LOCK Then
+        If sqlcommand.Execute = SqlDB.SqlStatus.SqlLock Then
             Call MyMessage.MessageManager.LockMsg()
             Return False
         End If

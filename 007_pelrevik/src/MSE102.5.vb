@@ -335,7 +335,7 @@ Partial Public Class MSE102
         End With
 
         ' The switch to browse mode comes after the grid is filled and its types are applied.
-        Me.EditMode = CommonForm.BaseForm.EditModeType.Browse 'ラジオボタンのロック
+        Me.EditMode = CommonForm.BaseForm.EditModeType.DataEdit 'ラジオボタンのロック
     End Sub
 
 #End Region

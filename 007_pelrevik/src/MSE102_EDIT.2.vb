@@ -368,7 +368,7 @@ Partial Public Class MSE102_EDIT
             sql.Append("     削除区分 = " & 0.ToString)
             ' Single quotes are doubled so the value stays inside its SQL string literal.
             sql.Append("    ,更新端末 = '" & Replace(Me.UserInfo.SvMyName, "'", "''") & "'")
-            sql.Append("    ,更新日時 = '" & Now.ToString("yyyyMMddhhmmss") & "'")
+            sql.Append("    ,更新日時 = '" & Now.ToString("yyyyMMddHHmmss") & "'")
             sql.Append("    ,ＲｅｆＮｏ = '" & clsUtil.nz(txt_RefNo.OutValue, "").ToString.Replace("'", "''") & "'")
             sql.Append("    ,ＩＮＤＥＸＮｏ = '" & clsUtil.nz(txt_IndexNo.OutValue, "").ToString.Replace("'", "''") & "'")
             sql.Append("    ,自社ベンダーコード = " & vendorcd.ToString)
@@ -455,9 +455,9 @@ Partial Public Class MSE102_EDIT
 
             ' SQL発行
             cnDB.AddQuery(sql.ToString)
-            ' When Execute reports SqlStatus.Update, LockMsg is shown and the dialog stays open,
+            ' When Execute reports SqlStatus.SqlLock, LockMsg is shown and the dialog stays open,
             ' with CloseValue and DialogResult left unchanged, so the caller sees no save.
-            If cnDB.Execute = MySqlDB.SqlDB.SqlStatus.Update Then
+            If cnDB.Execute = MySqlDB.SqlDB.SqlStatus.SqlLock Then
                 MessageManager.LockMsg()
                 Exit Sub
             End If

@@ -74,7 +74,7 @@ Partial Class MSE102_EDIT
         Me.spdSheet.RowHeader.Cells.Get(49, 0).VisualStyles = FarPoint.Win.VisualStyles.Off
         Me.spdSheet.RowHeader.Cells.Get(50, 0).BackColor = System.Drawing.Color.LightSteelBlue
         Me.spdSheet.RowHeader.Cells.Get(50, 0).Font = New System.Drawing.Font("ＭＳ ゴシック", 11.25!, System.Drawing.FontStyle.Bold)
-        Me.spdSheet.RowHeader.Cells.Get(50, 0).Value = "値３３"
+        Me.spdSheet.RowHeader.Cells.Get(50, 0).Value = "値６２"
         Me.spdSheet.RowHeader.Cells.Get(50, 0).VisualStyles = FarPoint.Win.VisualStyles.Off
         Me.spdSheet.RowHeader.Cells.Get(51, 0).BackColor = System.Drawing.Color.LightSteelBlue
         Me.spdSheet.RowHeader.Cells.Get(51, 0).Font = New System.Drawing.Font("ＭＳ ゴシック", 11.25!, System.Drawing.FontStyle.Bold)
@@ -230,7 +230,7 @@ Partial Class MSE102_EDIT
         Me.spdSheet.Rows.Get(49).Height = 25.0!
         Me.spdSheet.Rows.Get(49).Label = "値６１"
         Me.spdSheet.Rows.Get(50).Height = 25.0!
-        Me.spdSheet.Rows.Get(50).Label = "値３３"
+        Me.spdSheet.Rows.Get(50).Label = "値６２"
         Me.spdSheet.Rows.Get(51).Height = 25.0!
         Me.spdSheet.Rows.Get(51).Label = "値６３"
         Me.spdSheet.Rows.Get(51).Locked = False

@@ -182,6 +182,7 @@ Partial Public Class MSE102_EDIT : Inherits CommonForm.CustomForm
             sb.Append("   , 計算数量 ")
             sb.Append("   , 複写区分 ")
             sb.Append("   , 発注管理番号 ")
+            sb.Append("   , アソートサイズ１２区分 ")
             sb.Append(" FROM ")
             sb.Append("     T_TORIHIKI ")
             sb.Append(" WHERE 1 = 1 ")
@@ -226,7 +227,7 @@ Partial Public Class MSE102_EDIT : Inherits CommonForm.CustomForm
 
             ' Both queued queries run here, INSERT first, so the UPDATE finds the new row. On a
             ' lock error the dialog stays open.
-            If cmd.Execute = MySqlDB.SqlDB.SqlStatus.LOCK_ERR Then
+            If cmd.Execute = MySqlDB.SqlDB.SqlStatus.SqlLock Then
                 MyMessage.MessageManager.LockMsg()
                 Exit Sub
             End If

@@ -399,7 +399,7 @@ Partial Public Class MSE102_EDIT
         End Select
 
         'サーチマネージャークラス
-        Dim SearchManager As SearchManager = New SearchManager(SearchManager.eSearchType.Collection)
+        Dim SearchManager As SearchManager = New SearchManager(SearchManager.eSearchType.SearchMeisyo)
 
         SearchManager.ParamCategory = tmp_category          'サーチカテゴリー指定
         SearchManager.ParamIsMultiple = False               '単一選択
@@ -421,7 +421,7 @@ Partial Public Class MSE102_EDIT
 
     Private Sub btnSearch_Tokuisaki_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSearch_Tokuisaki.Click
         'サーチマネージャークラス
-        Dim SearchManager As SearchManager = New SearchManager(SearchManager.eSearchType.Tokuisaki)
+        Dim SearchManager As SearchManager = New SearchManager(SearchManager.eSearchType.SearchTokui)
 
         SearchManager.ParamCategory = String.Empty   'サーチカテゴリー指定
         SearchManager.ParamIsMultiple = False   '単一選択

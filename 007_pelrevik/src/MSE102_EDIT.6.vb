@@ -245,7 +245,7 @@ Partial Public Class MSE102_EDIT
 
         Dim search As MySearch.SearchManager
 
-        search = New MySearch.SearchManager(MySearch.SearchManager.eSearchType.Size)
+        search = New MySearch.SearchManager(MySearch.SearchManager.eSearchType.SearchSize)
         search.ParamCategory = String.Empty
         ' Single selection, so only element 0 of the returned values is read below.
         search.ParamIsMultiple = False

@@ -496,7 +496,7 @@ Public Class MSE102_SELEDIT
                 ExContdsp = dsp_NohinsakiName
 
         End Select
-        Dim search As New MySearch.SearchManager(MySearch.SearchManager.eSearchType.BasicType)
+        Dim search As New MySearch.SearchManager(MySearch.SearchManager.eSearchType.SearchMeisyo)
         search.ParamCategory = sCategory                  ' カテゴリー名称コード
         search.ParamIsMultiple = False                 ' 複数選択可否
         search.ParamCondition = String.Empty                    ' 検索条件
@@ -524,7 +524,7 @@ Public Class MSE102_SELEDIT
     ''' <remarks></remarks>
     Private Sub btnSearch_Tokuisaki_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSearch_Tokuisaki.Click
 
-        Dim search As MySearch.SearchManager = New MySearch.SearchManager(MySearch.SearchManager.eSearchType.TokuisakiType)
+        Dim search As MySearch.SearchManager = New MySearch.SearchManager(MySearch.SearchManager.eSearchType.SearchTokui)
         search.ParamCategory = String.Empty               ' カテゴリー名称
         search.ParamIsMultiple = False                       ' 複数選択可否
         search.ParamCondition = String.Empty                ' 検索条件

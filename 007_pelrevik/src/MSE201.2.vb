@@ -87,11 +87,11 @@ Partial Public Class MSE201
 
         ' Once data is shown, Save and Print are on and View is off. Otherwise only View and Close
         ' are on.
-        If FormDisplayStatus = DisplayStatus.DisplayMode Then
+        If FormDisplayStatus = DisplayStatus.Display Then
             FuncBackEnabled = False
             FuncNextEnabled = False
             FuncSaveEnabled = True
-            If EditMode = EditModeType.Add Then
+            If EditMode = EditModeType.NewDataAppend Then
                 FuncDeleteEnabled = False
             Else
                 FuncDeleteEnabled = False
@@ -359,7 +359,7 @@ Partial Public Class MSE201
             MessageManager.ErrorMsg("該当データは存在しません。")
             Return False
         End If
-        EditMode = EditModeType.Edit
+        EditMode = EditModeType.DataEdit
         Return True
     End Function
 #End Region '初期化
@@ -406,7 +406,7 @@ Partial Public Class MSE201
         Next
         ' All queued updates run in one Execute call. On LOCK this returns False before the
         ' preview, but SaveClick calls ProcessCancel either way, so the screen is cleared.
-        If sp.Execute = SqlStatus.LOCK Then
+        If sp.Execute = SqlStatus.SqlLock Then
             MessageManager.LockMsg()
             Return False
         End If

@@ -225,7 +225,7 @@ Partial Public Class MSE201
         Next i
 
         ' After a load, the form is in insert mode.
-        EditMode = BaseForm.EditModeType.Insert
+        EditMode = BaseForm.EditModeType.NewDataAppend
 
     End Sub
 

@@ -94,7 +94,7 @@ Public Class MSE900
             Me.FuncBackEnabled = False
             Me.FuncNextEnabled = False
             Me.FuncSaveEnabled = True
-            If (Me.EditMode = EditModeType.Update) Then
+            If (Me.EditMode = EditModeType.DataEdit) Then
                 Me.FuncDeleteEnabled = False
             Else
                 Me.FuncDeleteEnabled = False
@@ -119,7 +119,7 @@ Public Class MSE900
 
     Protected Overrides Function BackPageClick() As Boolean
         Try
-            Return ProcessMovePage(PageMoveType.Back)
+            Return ProcessMovePage(PageMoveType.BackPage)
         Catch ex As Exception
             MyMessage.MessageManager.ExceptionMsg(ex)
         End Try
@@ -129,7 +129,7 @@ Public Class MSE900
 
     Protected Overrides Function NextPageClick() As Boolean
         Try
-            Return ProcessMovePage(PageMoveType.Next)
+            Return ProcessMovePage(PageMoveType.NextPage)
         Catch ex As Exception
             MyMessage.MessageManager.ExceptionMsg(ex)
         End Try
@@ -414,7 +414,7 @@ Public Class MSE900
 
         ' All queued statements run together here. When the status is Bit0, the lock message is
         ' shown and the master is not reloaded.
-        If sqlCommand.Execute = MySqlDB.SqlDB.SqlStatus.Bit0 Then
+        If sqlCommand.Execute = MySqlDB.SqlDB.SqlStatus.SqlLock Then
             MyMessage.MessageManager.LockMsg()
             Return False
         End If

@@ -106,7 +106,7 @@ Public Class MSE901
     ''' </summary>
     Protected Overrides Sub ChangeFuncKeyEnabled()
         '-- ファンクション制御
-        If Me.FormDisplayStatus = CommonForm.BaseForm.DisplayStatus.NoDataDisplay Then
+        If Me.FormDisplayStatus = CommonForm.BaseForm.DisplayStatus.Display Then
             '○ 登録制御
             Me.FuncBackEnabled = False
             ' Both display states enable the same keys: only Save, Cancel and Close. Back, Next,
@@ -137,7 +137,7 @@ Public Class MSE901
     ''' The new row is inserted directly below the active row, and the focus line below targets that
     ''' inserted row.
     ''' </summary>
-    Private Sub btnAddRow_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btn_AddRow.Click
+    Private Sub btnAddRow_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btn_AddRow.Click, ExCustomButton1.Click
         '行追加を行う
         Me.spdSheet.AddRows(Me.spdSheet.ActiveRowIndex + 1, 1)
 
@@ -173,7 +173,7 @@ Public Class MSE901
 
         Try
             '前ページ処理
-            If Not Me.ProcessMovePage(BaseForm.PageMoveType.Back) Then
+            If Not Me.ProcessMovePage(BaseForm.PageMoveType.BackPage) Then
                 Return False
             End If
 
@@ -196,7 +196,7 @@ Public Class MSE901
 
         Try
             '次ページ処理
-            If Not Me.ProcessMovePage(BaseForm.PageMoveType.Next) Then
+            If Not Me.ProcessMovePage(BaseForm.PageMoveType.NextPage) Then
                 Return False
             End If
 
@@ -685,7 +685,7 @@ Public Class MSE901
 
         ' Only the LOCKED status returns False with the lock message. SaveClick reloads the grid
         ' in either case.
-        If MainSql.Execute = MySqlDB.SqlDB.SqlStatus.LOCKED Then
+        If MainSql.Execute = MySqlDB.SqlDB.SqlStatus.SqlLock Then
             MessageManager.LockMsg()
             Return False
         End If

@@ -161,13 +161,13 @@ Public Class MSE902
     ''' ファンクションキー利用・不可の表示処理
     ''' </summary>
     Protected Overrides Sub ChangeFuncKeyEnabled()
-        If Me.FormDisplayStatus = DisplayStatus.検索モード Then
+        If Me.FormDisplayStatus = DisplayStatus.Display Then
 
             '-- 検索モード
             Me.FuncBackEnabled = True
             Me.FuncNextEnabled = True
             Me.FuncSaveEnabled = True
-            If Me.EditMode = BaseForm.EditModeType.新規モード Then
+            If Me.EditMode = BaseForm.EditModeType.NewDataAppend Then
                 Me.FuncDeleteEnabled = False
             Else
                 Me.FuncDeleteEnabled = True
@@ -215,7 +215,7 @@ Public Class MSE902
 
     Private Sub btnSearch_Tokui_Click(sender As Object, e As System.EventArgs) Handles btnSearch_Tokui.Click
 
-        Dim SM As New MySearch.SearchManager(MySearch.SearchManager.eSearchType.得意先名)
+        Dim SM As New MySearch.SearchManager(MySearch.SearchManager.eSearchType.SearchTokui)
         SM.ParamCategory = String.Empty
         SM.ParamIsMultiple = False
         SM.ParamCondition = String.Empty
@@ -249,7 +249,7 @@ Public Class MSE902
 
     Protected Overrides Function BackPageClick() As Boolean
         Try
-            Return ProcessMovePage(PageMoveType.Back)
+            Return ProcessMovePage(PageMoveType.BackPage)
         Catch ex As Exception
             ExceptionMsg(ex)
         Finally
@@ -259,7 +259,7 @@ Public Class MSE902
 
     Protected Overrides Function NextPageClick() As Boolean
         Try
-            Return ProcessMovePage(PageMoveType.Next)
+            Return ProcessMovePage(PageMoveType.NextPage)
         Catch ex As Exception
             ExceptionMsg(ex)
         Finally
@@ -575,17 +575,17 @@ Public Class MSE902
         If _targetData.Rows.Count = 0 Then
 
             lbl_EditMsg.Text = "新しい情報を登録します．．．"
-            Me.EditMode = BaseForm.EditModeType.新規モード
+            Me.EditMode = BaseForm.EditModeType.NewDataAppend
 
         Else
-            If _targetData.Rows(0).Item("削除区分").ToString = "1" Then
+            If _targetData.Rows(0).Item("削除区分").ToString = "9" Then
                 ErrorMsg("すでに削除されているデータです。" & vbCrLf & "このコードを選択することはできません。")
                 Return False
             End If
 
             SetControlValue(_targetData)
             lbl_EditMsg.Text = "データを編集します．．．"
-            Me.EditMode = BaseForm.EditModeType.更新モード
+            Me.EditMode = BaseForm.EditModeType.DataEdit
         End If
 
         Return True
@@ -600,12 +600,12 @@ Public Class MSE902
 
 
         If dtData.Rows.Count = 0 Then
-            If move = PageMoveType.Back Then
+            If move = PageMoveType.BackPage Then
                 NoBackData()
             Else
                 NoNextData()
             End If
-            If Me.FormDisplayStatus = DisplayStatus.検索モード Then
+            If Me.FormDisplayStatus = DisplayStatus.Display Then
                 Me.SetFocus(txt_NAME)
             Else
                 Me.SetFocus(txt_CODE)
@@ -617,7 +617,7 @@ Public Class MSE902
         _targetData = dtData
         SetControlValue(_targetData)
         lbl_EditMsg.Text = "データを編集します．．．"
-        Me.EditMode = BaseForm.EditModeType.更新モード
+        Me.EditMode = BaseForm.EditModeType.DataEdit
         Me.SetFocus(txt_NAME)
 
         Return True
@@ -632,7 +632,7 @@ Public Class MSE902
         Dim Parameter As New System.Text.StringBuilder
 
 
-        If Me.EditMode = BaseForm.EditModeType.新規モード Then
+        If Me.EditMode = BaseForm.EditModeType.NewDataAppend Then
             Parameter.Length = 0
             Parameter.Append(" INSERT INTO M_TOKUI (得意先コード)")
             Parameter.Append(" VALUES ('" & Replace(txt_CODE.OutValue, "'", "''") & "')")
@@ -669,7 +669,7 @@ Public Class MSE902
         Parameter.Append("     得意先コード = " & txt_CODE.OutValue)
         cmd.AddQuery(Parameter.ToString)
 
-        If cmd.Execute = SqlDB.SqlStatus.Lock Then
+        If cmd.Execute = SqlDB.SqlStatus.SqlLock Then
             LockMsg()
             Return False
         End If
@@ -704,7 +704,7 @@ Public Class MSE902
 
         End If
 
-        If cmd.Execute = SqlDB.SqlStatus.Lock Then
+        If cmd.Execute = SqlDB.SqlStatus.SqlLock Then
             LockMsg()
             Return False
         End If
@@ -829,18 +829,18 @@ Public Class MSE902
             Parameter.Append("   削除区分 = " & CType(ConstSakujo.アクティブ, Integer))
         Else
             Parameter.Append(" SELECT")
-            If move = PageMoveType.Back Then
+            If move = PageMoveType.BackPage Then
                 Parameter.Append("  MAX(得意先コード) As コード")
-            ElseIf move = PageMoveType.Next Then
+            ElseIf move = PageMoveType.NextPage Then
                 Parameter.Append("  MIN(得意先コード) As コード")
             End If
             Parameter.Append(" FROM")
             Parameter.Append("   M_TOKUI")
             Parameter.Append(" WHERE")
             Parameter.Append("   削除区分 = " & CType(ConstSakujo.アクティブ, Integer))
-            If move = PageMoveType.Back Then
+            If move = PageMoveType.BackPage Then
                 Parameter.Append(" AND 得意先コード < " & 現在コード.ToString)
-            ElseIf move = PageMoveType.Next Then
+            ElseIf move = PageMoveType.NextPage Then
                 Parameter.Append(" AND 得意先コード > " & 現在コード.ToString)
             End If
         End If

@@ -81,7 +81,7 @@ Public Class MSE990
     Protected Overrides Sub ChangeFuncKeyEnabled()
 
         ' Both branches give the same result: only Close is enabled in every display state.
-        If FormDisplayStatus = DisplayStatus.INITIALIZE Then
+        If FormDisplayStatus = DisplayStatus.NotDisplay Then
             FuncBackEnabled = False
             FuncNextEnabled = False
             FuncSaveEnabled = False

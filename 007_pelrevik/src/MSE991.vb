@@ -147,7 +147,7 @@ Public Class MSE991
     Protected Overrides Sub ChangeFuncKeyEnabled()
         'ステータスに応じてファンクションキー制御を行うことが可能
         '使用可能
-        If FormDisplayStatus = DisplayStatus.Input Then
+        If FormDisplayStatus = DisplayStatus.Display Then
 
             'バックキー非活性
             FuncBackEnabled = False
@@ -198,7 +198,7 @@ Public Class MSE991
     ''' <param name="sender"></param>
     ''' <param name="e"></param>
     ''' <remarks></remarks>
-    Private Sub btnAddRow_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_AddRow.Click
+    Private Sub btnAddRow_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_AddRow.Click, ExCustomButton1.Click
         ' The new blank line goes directly below the active line and becomes the active line.
         spdSheet.AddRows(spdSheet.ActiveRowIndex + 1, 1)
         '1列1番目をセルにする
@@ -262,7 +262,7 @@ Public Class MSE991
     ''' <remarks></remarks>
     Protected Overrides Function BackPageClick() As Boolean
         Try
-            Return ProcessMovePage(PageMoveType.Back)
+            Return ProcessMovePage(PageMoveType.BackPage)
         Catch ex As Exception
             MyMessage.MessageManager.ExceptionMsg(ex)
             Exit Function
@@ -276,7 +276,7 @@ Public Class MSE991
     ''' <remarks></remarks>
     Protected Overrides Function NextPageClick() As Boolean
         Try
-            Return ProcessMovePage(PageMoveType.Next)
+            Return ProcessMovePage(PageMoveType.NextPage)
         Catch ex As Exception
             MyMessage.MessageManager.ExceptionMsg(ex)
             Exit Function
@@ -644,7 +644,7 @@ Public Class MSE991
         Next
 
         ' Only a lock error stops the flow here; any other status goes on to the success message.
-        If cmd.Execute() = MySqlDB.SqlDB.SqlStatus.LockError Then
+        If cmd.Execute() = MySqlDB.SqlDB.SqlStatus.SqlLock Then
             MyMessage.MessageManager.LockMsg()
             Return False
         End If

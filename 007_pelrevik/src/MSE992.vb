@@ -133,6 +133,12 @@ Partial Public Class MSE992
         End Select
 
     End Sub
+    ''' <summary>
+    ''' 編集中の入力変更時（入力中も列に合わせた IME の状態を保つ）
+    ''' </summary>
+    Private Sub spdList_EditChange(ByVal sender As Object, ByVal e As FarPoint.Win.Spread.EditorNotifyEventArgs)
+        FpSpread1_EditModeOn(sender, e)
+    End Sub
 #End Region
 
 #Region "初期処理"
@@ -154,11 +160,11 @@ Partial Public Class MSE992
     ''' <remarks></remarks>
     Protected Overrides Sub ChangeFuncKeyEnabled()
 
-        If Me.FormDisplayStatus = DisplayStatus.EditMode Then
+        If Me.FormDisplayStatus = DisplayStatus.Display Then
             Me.FuncBackEnabled = False
             Me.FuncNextEnabled = False
             Me.FuncSaveEnabled = True
-            If Me.EditMode = EditModeType.NewEditMode Then
+            If Me.EditMode = EditModeType.NewDataAppend Then
                 Me.FuncDeleteEnabled = False
             Else
                 Me.FuncDeleteEnabled = True
@@ -298,7 +304,7 @@ Partial Public Class MSE992
                         .ActiveRowIndex = 0
                         '行削除
                         .Rows.Remove(ActiveRow, 1)
-                        If ActiveRow <= .RowCount Then
+                        If ActiveRow < .RowCount Then
                             'アクティブセルを元に戻す
                             .ActiveRowIndex = ActiveRow
                         End If
@@ -322,7 +328,7 @@ Partial Public Class MSE992
 
     Protected Overrides Function BackPageClick() As Boolean
         Try
-            Return ProcessMovePage(PageMoveType.Back)
+            Return ProcessMovePage(PageMoveType.BackPage)
 
 
         Catch ex As Exception
@@ -338,7 +344,7 @@ Partial Public Class MSE992
     Protected Overrides Function NextPageClick() As Boolean
 
         Try
-            Return ProcessMovePage(PageMoveType.Next)
+            Return ProcessMovePage(PageMoveType.NextPage)
 
         Catch ex As Exception
             MessageManager.ExceptionMsg(ex)
@@ -582,7 +588,7 @@ Partial Public Class MSE992
 
     Protected Overrides Function ProcessDisplay() As Boolean
 
-        Me.EditMode = EditModeType.EditMode
+        Me.EditMode = EditModeType.DataEdit
 
         '検索条件の作成
         Dim eqList As New List(Of String)
@@ -668,7 +674,7 @@ Partial Public Class MSE992
         End With
 
 
-        If sqcomSave.Execute = MySqlDB.SqlDB.SqlStatus.SQL_LOCK Then
+        If sqcomSave.Execute = MySqlDB.SqlDB.SqlStatus.SqlLock Then
             MessageManager.LockMsg()
         End If
 

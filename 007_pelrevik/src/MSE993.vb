@@ -94,7 +94,7 @@ Public Class MSE993
     End Sub
 
     Protected Overrides Sub ChangeFuncKeyEnabled()
-        If Me.FormDisplayStatus = BaseForm.DisplayStatus.EDIT_ADD_MODE Then
+        If Me.FormDisplayStatus = BaseForm.DisplayStatus.Display Then
             Me.FuncBackEnabled = False
             Me.FuncNextEnabled = False
             Me.FuncSaveEnabled = True
@@ -154,7 +154,7 @@ Public Class MSE993
     End Sub
     Protected Overrides Function BackPageClick() As Boolean
         Try
-            Call ProcessMovePage(BaseForm.PageMoveType.PREV_PAGE)
+            Call ProcessMovePage(BaseForm.PageMoveType.BackPage)
         Catch ex As Exception
             ExceptionMsg(ex)
         Finally
@@ -164,7 +164,7 @@ Public Class MSE993
 
     Protected Overrides Function NextPageClick() As Boolean
         Try
-            Call ProcessMovePage(BaseForm.PageMoveType.NEXT_PAGE)
+            Call ProcessMovePage(BaseForm.PageMoveType.NextPage)
         Catch ex As Exception
             ExceptionMsg(ex)
         Finally
@@ -456,7 +456,7 @@ Public Class MSE993
         Next
         sheet = Nothing
 
-        If sql.Execute() = SqlStatus.LOCKED Then
+        If sql.Execute() = SqlStatus.SqlLock Then
             MessageManager.LockMsg()
             Return False
         End If

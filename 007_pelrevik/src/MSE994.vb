@@ -164,7 +164,7 @@ Public Class MSE994
 
     Protected Overrides Sub ChangeFuncKeyEnabled()
         ' 新規登録モード
-        If Me.FormDisplayStatus = DisplayStatus.Insert Then
+        If Me.FormDisplayStatus = DisplayStatus.Display Then
             ' 前ページは無効
             FuncBackEnabled = False
             ' 次ページは無効
@@ -287,7 +287,7 @@ Public Class MSE994
     Private Sub spdList_ButtonClicked(sender As Object, e As FarPoint.Win.Spread.EditorNotifyEventArgs) Handles spdList.ButtonClicked
         Select Case e.Column
             Case SpdCol.MENU_BTN
-                Dim search As New MySearch.SearchManager(MySearch.SearchManager.eSearchType.MasterInfo)
+                Dim search As New MySearch.SearchManager(MySearch.SearchManager.eSearchType.SearchMeisyo)
                 search.ParamCategory = 404L.ToString
                 search.ParamIsMultiple = False
                 search.ParamCondition = String.Empty
@@ -514,7 +514,7 @@ Public Class MSE994
     Protected Overrides Function BackPageClick() As Boolean
         Try
 
-            Return ProcessMovePage(PageMoveType.Back)
+            Return ProcessMovePage(PageMoveType.BackPage)
 
         Catch ex As Exception
             MyMessage.MessageManager.ExceptionMsg(ex)
@@ -531,7 +531,7 @@ Public Class MSE994
     Protected Overrides Function NextPageClick() As Boolean
         Try
 
-            Return ProcessMovePage(PageMoveType.[Next])
+            Return ProcessMovePage(PageMoveType.NextPage)
 
         Catch ex As Exception
             MyMessage.MessageManager.ExceptionMsg(ex)
@@ -894,7 +894,7 @@ Public Class MSE994
             cmd.AddQuery(Sqlj.ToString)
         Next
 
-        If cmd.Execute = MySqlDB.SqlDB.SqlStatus.Lock Then
+        If cmd.Execute = MySqlDB.SqlDB.SqlStatus.SqlLock Then
             MyMessage.MessageManager.LockMsg()
             Return False
         End If

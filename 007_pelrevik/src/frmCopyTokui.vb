@@ -144,7 +144,7 @@ Public Class frmCopyTokui
     ''' 得意先検索ボタン押下処理
     ''' </summary>
     Private Sub btnSearch_Tokui_Click(sender As Object, e As EventArgs) Handles btnSearch_Tokui.Click
-        Dim sForm As New MySearch.SearchManager(MySearch.SearchManager.eSearchType.Tokui)
+        Dim sForm As New MySearch.SearchManager(MySearch.SearchManager.eSearchType.SearchTokui)
 
         sForm.ParamCategory = String.Empty
         sForm.ParamIsMultiple = False

@@ -5,6 +5,7 @@ Public Class ExText
 
     Private _defaultColor As Color = Color.Empty
     Private _savedColor As Color = Color.Empty
+    Private _lostFocus As Integer
 
     Public Event EnterKeyDown(ByVal e As CustomKeyEventArgs) Implements IExKeyEvent.EnterKeyDown
 
@@ -81,9 +82,16 @@ Public Class ExText
         Return keyData = Keys.Enter OrElse MyBase.IsInputKey(keyData)
     End Function
 
+    Protected Overrides Sub OnLostFocus(ByVal e As EventArgs)
+        _lostFocus += 1
+        MyBase.OnLostFocus(e)
+    End Sub
+
+    ''' <summary>Enter：KeyDown の処理でフォーカスが動いた（メッセージ表示を含む）ときは移動しない</summary>
     Protected Overrides Sub OnKeyDown(ByVal e As KeyEventArgs)
+        Dim lost As Integer = _lostFocus
         MyBase.OnKeyDown(e)
-        If Not Multiline AndAlso IsEnter(Me, e) Then
+        If Not Multiline AndAlso lost = _lostFocus AndAlso IsEnter(Me, e) Then
             Dim ce As New CustomKeyEventArgs()
             RaiseEvent EnterKeyDown(ce)
             AfterEnter(Me, ce, e)

@@ -1,0 +1,34 @@
+Imports pelrevik
+
+''' <summary>Logs in through frmLogin's own controls and finds controls by name, as a user would reach them.</summary>
+Public Module Session
+
+    Public Function Find(Of T As Control)(f As Control, name As String) As T
+        Return CType(f.Controls.Find(name, True).Single(), T)
+    End Function
+
+    ' Logs in through frmLogin's own controls; the main menu that opens is read and closed by read.
+    Public Function Login(id As String, password As String, read As Action(Of frmMainMenu)) As List(Of String)
+        Dim menuSeen As Boolean = False
+        Using answered As New Dialogs()
+            answered.OnForm(Of frmMainMenu)(Sub(m)
+                                                menuSeen = True
+                                                Try
+                                                    read(m)
+                                                Finally
+                                                    m.Close()
+                                                End Try
+                                            End Sub)
+            Dim form As New frmLogin
+            form.Show()
+            Find(Of Control)(form, "txtLoginCode").Text = id
+            Find(Of Control)(form, "txtPassWord").Text = password
+            Find(Of Button)(form, "btnLogin").PerformClick()
+            Application.DoEvents()
+            Assert.Equal(menuSeen, form.IsDisposed)
+            If Not form.IsDisposed Then form.Close()
+            Return answered.Texts
+        End Using
+    End Function
+
+End Module
