@@ -1,6 +1,7 @@
 using System;
 using System.Data;
 using System.Windows.Forms;
+using CommonControl;
 
 namespace CommonForm
 {
@@ -87,11 +88,25 @@ namespace CommonForm
         protected bool CallDisplay()
         {
             bool result = Display();
-            FormDisplayStatus = result ? DisplayStatus.Display : DisplayStatus.NotDisplay;
+            ChangeDisplayStatus(result ? DisplayStatus.Display : DisplayStatus.NotDisplay);
+            return result;
+        }
+
+        private void ChangeDisplayStatus(DisplayStatus status)
+        {
+            FormDisplayStatus = status;
             ChangeKeyControl();
             ChangeFuncKeyEnabled();
             ExcuteFocus();
-            return result;
+        }
+
+        private static bool HasKeyControl(Control.ControlCollection controls)
+        {
+            foreach (Control control in controls)
+            {
+                if ((control is IExControl ex && ex.IsKey) || HasKeyControl(control.Controls)) return true;
+            }
+            return false;
         }
 
         /// <summary>
@@ -151,13 +166,15 @@ namespace CommonForm
         /// </summary>
         private void Func_Click(object sender, EventArgs e)
         {
-            if (sender == FuncBack) BackPageClick();
-            else if (sender == FuncNext) NextPageClick();
+            // A page move shows the record it reached; a cancel or delete of a keyed record goes
+            // back to key entry (screens without key fields redisplay themselves).
+            if (sender == FuncBack) { if (BackPageClick()) ChangeDisplayStatus(DisplayStatus.Display); }
+            else if (sender == FuncNext) { if (NextPageClick()) ChangeDisplayStatus(DisplayStatus.Display); }
             else if (sender == FuncSave) SaveClick();
-            else if (sender == FuncDelete) DeleteClick();
+            else if (sender == FuncDelete) { if (DeleteClick() && HasKeyControl(Controls)) ChangeDisplayStatus(DisplayStatus.NotDisplay); }
             else if (sender == FuncView) ViewClick();
             else if (sender == FuncPrint) PrintClick();
-            else if (sender == FuncCancel) CancelClick();
+            else if (sender == FuncCancel) { if (CancelClick() && HasKeyControl(Controls)) ChangeDisplayStatus(DisplayStatus.NotDisplay); }
             else if (sender == FuncClose && CloseClick()) Close();
         }
 

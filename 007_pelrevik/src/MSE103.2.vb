@@ -216,8 +216,8 @@ Partial Public Class MSE103
     ''' </summary>
     Protected Overrides Sub ChangeFuncKeyEnabled()
         '新規モード=================================================================
-        If Me.EditMode = EditModeType.NewMode Then
-            If Me.FormDisplayStatus = DisplayStatus.EditMode Then
+        If Me.EditMode = EditModeType.NewDataAppend Then
+            If Me.FormDisplayStatus = DisplayStatus.Display Then
                 FuncBackEnabled = False
                 FuncNextEnabled = False
                 FuncSaveEnabled = True
@@ -239,7 +239,7 @@ Partial Public Class MSE103
             End If
             '更新モード=================================================================
         Else
-            If Me.FormDisplayStatus = DisplayStatus.EditMode Then
+            If Me.FormDisplayStatus = DisplayStatus.Display Then
                 FuncBackEnabled = True
                 FuncNextEnabled = True
                 FuncSaveEnabled = True
@@ -325,7 +325,7 @@ Partial Public Class MSE103
         End Select
 
 
-        Dim Search As New SearchManager(SearchManager.eSearchType.Meisyo)
+        Dim Search As New SearchManager(SearchManager.eSearchType.SearchMeisyo)
         'パラメーターセット
         Search.ParamCategory = sCategory
         Search.ParamIsMultiple = False '単一選択
@@ -352,7 +352,7 @@ Partial Public Class MSE103
     '=================================================================
     Private Sub btnSearch_Index_Click(sender As System.Object, e As System.EventArgs) Handles btnSearch_Index.Click
 
-        Dim Search As New SearchManager(SearchManager.eSearchType.PurchaseOrderIndex)
+        Dim Search As New SearchManager(SearchManager.eSearchType.SearchTorihiki)
         'パラメーターセット
         Search.ParamCategory = String.Empty
         Search.ParamIsMultiple = False '単一選択
@@ -379,7 +379,7 @@ Partial Public Class MSE103
     '=================================================================
     Private Sub btnSearch_KanriNo_Click(sender As System.Object, e As System.EventArgs) Handles btnSearch_KanriNo.Click
 
-        Dim Search As New SearchManager(SearchManager.eSearchType.PurchaseOrderKanriNo)
+        Dim Search As New SearchManager(SearchManager.eSearchType.SearchHacchu)
         'パラメーターセット
         Search.ParamCategory = String.Empty
         Search.ParamIsMultiple = False
@@ -402,7 +402,7 @@ Partial Public Class MSE103
     '=================================================================
     Private Sub btnSearch_Tanto_Click(sender As System.Object, e As System.EventArgs) Handles btnSearch_Tanto.Click
 
-        Dim Search As New SearchManager(SearchManager.eSearchType.Staff)
+        Dim Search As New SearchManager(SearchManager.eSearchType.SearchSyain)
         'パラメーターセット
         Search.ParamCategory = String.Empty
         Search.ParamIsMultiple = False
@@ -595,7 +595,7 @@ Partial Public Class MSE103
         Try
             ' Paging and its errors are handled inside ProcessMovePage. Any exception is shown and
             ' then True is returned.
-            Return ProcessMovePage(PageMoveType.PreviousPage)
+            Return ProcessMovePage(PageMoveType.BackPage)
         Catch ex As Exception
             MessageManager.ExceptionMsg(ex)
         Finally
@@ -633,7 +633,7 @@ Partial Public Class MSE103
 
                 ' After saving a new order the form is cleared for the next entry and stays in new
                 ' mode. After saving an edit it cancels back to the management number.
-                If Me.EditMode = EditModeType.NewMode Then
+                If Me.EditMode = EditModeType.NewDataAppend Then
                     ' The flag is raised around the clear, the same way as during load.
                     _Initializing = True
                     ' クリア処理をいれる
@@ -730,7 +730,7 @@ Partial Public Class MSE103
             ' The default button is No, so pressing Enter on the prompt does not discard input.
             If MessageManager.ComfirmeMsg(MessageManager.MsgType.Cancel, MessageBoxDefaultButton.Button2) = Windows.Forms.DialogResult.Yes Then
                 ProcessCancel()
-                If Me.EditMode = EditModeType.NewMode Then
+                If Me.EditMode = EditModeType.NewDataAppend Then
                     SetFocus(txt_AiteKaisya)
                     Return False
                 Else
@@ -778,22 +778,22 @@ Partial Public Class MSE103
     '=========================================
     Protected Overrides Function NewClick() As Boolean
         '新規モード以外から切り替える場合
-        If Me.EditMode <> EditModeType.NewMode Then
+        If Me.EditMode <> EditModeType.NewDataAppend Then
             '検索モード以外では取消確認を行い、「いいえ」なら抜ける
-            If Me.EditMode <> EditModeType.SearchMode AndAlso _
+            If Me.EditMode <> EditModeType.Unselected AndAlso _
             MessageManager.ComfirmeMsg(MessageManager.MsgType.Cancel, MessageBoxDefaultButton.Button2) = Windows.Forms.DialogResult.No Then
                 SetFocus(txt_KanriNo)
                 Return False
             End If
             '============================================================'
             '新規モードへ
-            Me.EditMode = EditModeType.NewMode
+            Me.EditMode = EditModeType.NewDataAppend
             ' Key enabling follows the new mode before the clear runs.
             ChangeIsKeyEnabled(Me.EditMode)
             ' クリア処理をいれる
             ProcessCancel()
             '表示モード（RADIO)初期化
-            Me.FormDisplayStatus = DisplayStatus.EditMode
+            Me.FormDisplayStatus = DisplayStatus.Display
             '============================================================'
         End If
         SetFocus(txt_AiteKaisya)
@@ -804,9 +804,9 @@ Partial Public Class MSE103
     ' 修正ボタンクリックイベント
     '=========================================
     Protected Overrides Function EditClick() As Boolean
-        If Me.EditMode <> EditModeType.EditMode Then
+        If Me.EditMode <> EditModeType.DataEdit Then
             '検索モード以外では取消確認を行い、「いいえ」なら抜ける
-            If Not Me.EditMode = EditModeType.SearchMode AndAlso _
+            If Not Me.EditMode = EditModeType.Unselected AndAlso _
                MessageManager.ComfirmeMsg(MessageManager.MsgType.Cancel, MessageBoxDefaultButton.Button2) = Windows.Forms.DialogResult.No Then
                 SetFocus(txt_AiteKaisya)
                 Return False
@@ -814,19 +814,19 @@ Partial Public Class MSE103
             End If
             '============================================================'
             '更新モードの場合
-            Me.EditMode = EditModeType.EditMode
+            Me.EditMode = EditModeType.DataEdit
             ChangeIsKeyEnabled(Me.EditMode)
             ' クリア処理をいれる
             ProcessCancel()
             '表示モード（RADIO)初期化
-            Me.FormDisplayStatus = DisplayStatus.ShowMode
+            Me.FormDisplayStatus = DisplayStatus.NotDisplay
             '============================================================'
         Else
 
         End If
         ' In show status a record must be chosen by management number first. Otherwise entry
         ' starts at the company box.
-        If Me.FormDisplayStatus = DisplayStatus.ShowMode Then
+        If Me.FormDisplayStatus = DisplayStatus.NotDisplay Then
             SetFocus(txt_KanriNo)
         Else
             SetFocus(txt_AiteKaisya)

@@ -47,7 +47,7 @@ Partial Public Class MSE103
     Protected Overrides Function IsDisplay() As Boolean
 
         ''データの存在チェックを行う
-        If MyBase.EditMode <> BaseForm.EditModeType.INSERT Then
+        If MyBase.EditMode <> BaseForm.EditModeType.NewDataAppend Then
             If txt_KanriNo.IsZeroEmpty = True Then
                 Call MessageManager.ErrorMsg("伝票No.を入力してください。")
                 Call SetErrorFocus(txt_KanriNo)
@@ -118,7 +118,7 @@ Partial Public Class MSE103
                 Else
                     Row_Data = False
                     intCnt = intCnt + 1
-                    If (MyBase.EditMode = BaseForm.EditModeType.INSERT) Then
+                    If (MyBase.EditMode = BaseForm.EditModeType.NewDataAppend) Then
                         ' A nonzero column 11 means the row is already tied to an order, so a new
                         ' order may take only untied rows.
                         If (CLng(MyUtility.clsUtil.nz(spdSheet.Cells(i, 11).Value, 0)) <> 0) Then
@@ -226,7 +226,7 @@ Partial Public Class MSE103
 
         ' Insert mode loads nothing. The label only previews the number 発注書管理番号取得 returns now, and
         ' ProcessSave asks for it again at save time.
-        If MyBase.EditMode = BaseForm.EditModeType.INSERT Then
+        If MyBase.EditMode = BaseForm.EditModeType.NewDataAppend Then
 
             'キー情報・値設定
             dsp_AsotoFileInfo.InValue = "発注管理番号＋_asoto.txt"
@@ -282,16 +282,16 @@ Partial Public Class MSE103
 
         'データが取得できなかったら、処理を中断する
         If dataPageMove.Rows.Count = 0 Then
-            If move = BaseForm.PageMoveType.Prev Then
+            If move = BaseForm.PageMoveType.BackPage Then
                 Call MessageManager.NoBackData()
             Else
                 Call MessageManager.NoNextData()
             End If
 
-            If MyBase.FormDisplayStatus = BaseForm.DisplayStatus.NewMode Then
+            If MyBase.FormDisplayStatus = BaseForm.DisplayStatus.Display Then
                 Call SetFocus(txt_AiteKaisya)
             Else
-                If MyBase.EditMode = BaseForm.EditModeType.INSERT Then
+                If MyBase.EditMode = BaseForm.EditModeType.NewDataAppend Then
                     Call SetFocus(txt_AiteKaisya)
                 Else
                     Call SetFocus(txt_KanriNo)
@@ -315,7 +315,7 @@ Partial Public Class MSE103
         ChangeFuncKeyEnabled()
 
         '表示状態変更
-        MyBase.EditMode = BaseForm.EditModeType.UPDATE
+        MyBase.EditMode = BaseForm.EditModeType.DataEdit
 
         '相手先会社にフォーカスをセット
         Call SetFocus(txt_AiteKaisya)
@@ -347,7 +347,7 @@ Partial Public Class MSE103
         ' In update mode, all T_HACHU rows for this number are queued for deletion before the
         ' inserts. The rows are then rebuilt from the grid and numbered again from 1, so a grid
         ' row removed since loading is not kept.
-        If MyBase.EditMode = BaseForm.EditModeType.INSERT Then
+        If MyBase.EditMode = BaseForm.EditModeType.NewDataAppend Then
             '発注売上伝票管理番号の最大値+1の取得
             knNo = 発注書管理番号取得()
         Else
@@ -437,7 +437,7 @@ Partial Public Class MSE103
                 strSql.Append(" SET")
                 strSql.Append("     削除区分 = " & CInt(SakujyoKbn.Available).ToString)
                 strSql.Append("    ,更新端末 = '" & MyBase.UserInfo.SvMyName & "'")
-                strSql.Append("    ,更新日時 = '" & Now.ToString("yyyyMMddhhmmss") & "'")
+                strSql.Append("    ,更新日時 = '" & Now.ToString("yyyyMMddHHmmss") & "'")
                 strSql.Append("    ,相手先会社コード = " & intAiteKaisya.ToString)
                 strSql.Append("    ,相手先担当者コード = " & intAiteTanto.ToString)
                 strSql.Append("    ,相手先メールアドレス = ''")
@@ -455,7 +455,7 @@ Partial Public Class MSE103
 
                 ' When updating with 本社用売上日 checked and the box visible, 0 is written; otherwise
                 ' the value from grid column 10 is kept.
-                If MyBase.EditMode = BaseForm.EditModeType.UPDATE And cbx_HonsyaUriYmd.Checked And cbx_HonsyaUriYmd.Visible = True Then
+                If MyBase.EditMode = BaseForm.EditModeType.DataEdit And cbx_HonsyaUriYmd.Checked And cbx_HonsyaUriYmd.Visible = True Then
                     strSql.Append("    ,本社用売上日 = 0")
                 Else
                     strSql.Append("    ,本社用売上日 = " & intHonsyaUri.ToString)
@@ -489,7 +489,7 @@ Partial Public Class MSE103
                 strSql.Append(" UPDATE T_TORIHIKI")
                 strSql.Append(" SET")
                 strSql.Append("     更新端末 = '" & MyBase.UserInfo.SvMyName & "'")
-                strSql.Append("    ,更新日時 = '" & Now.ToString("yyyyMMddhhmmss") & "'")
+                strSql.Append("    ,更新日時 = '" & Now.ToString("yyyyMMddHHmmss") & "'")
                 strSql.Append("    ,発注管理番号 = " & knNo.ToString)
                 strSql.Append(" WHERE 1 = 1 ")
                 strSql.Append(" AND   データ区分 = " & intDataKbn.ToString)
@@ -503,7 +503,7 @@ Partial Public Class MSE103
         Next    '「For i As Integer = 0 To spdSheet.RowCount - 1」のループ終了
 
         'データベース更新
-        If sqlCmd.Execute = MySqlDB.SqlDB.SqlStatus.LockError Then
+        If sqlCmd.Execute = MySqlDB.SqlDB.SqlStatus.SqlLock Then
             '重複時の処理
             MessageManager.LockMsg()
             ' Only a lock error stops the save. Any other status goes on to the message, the files
@@ -513,7 +513,7 @@ Partial Public Class MSE103
 
         '登録完了メッセージ表示
         message = String.Empty
-        If MyBase.EditMode = BaseForm.EditModeType.INSERT Then
+        If MyBase.EditMode = BaseForm.EditModeType.NewDataAppend Then
             ' The number is right-aligned to 8 characters, e.g. 123 shows as "     123".
             message = message & "発注管理№：［ " & knNo.ToString.PadLeft(8, " "c) & " ］で、"
         End If
@@ -634,7 +634,7 @@ Partial Public Class MSE103
         strSql.Append(" AND   発注管理番号 = " & CLng(MyUtility.clsUtil.nz(txt_KanriNo.OutValue, 0)).ToString)
         sqlCmd.AddQuery(strSql.ToString)
 
-        If sqlCmd.Execute = MySqlDB.SqlDB.SqlStatus.LockError Then
+        If sqlCmd.Execute = MySqlDB.SqlDB.SqlStatus.SqlLock Then
             MessageManager.LockMsg()
             Return False
         Else
@@ -672,7 +672,7 @@ Partial Public Class MSE103
         _Initializing = True
 
         Call FormClearKey()
-        Call MyBase.FormClearItem()
+        Call FormClearItem()
 
         _Initializing = False
 

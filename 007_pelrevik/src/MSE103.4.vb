@@ -70,7 +70,7 @@ Partial Public Class MSE103
         Me.lblSize12.Visible = False
         '新規の場合
 
-        If Me.EditMode = BaseForm.EditModeType.insertMode Then
+        If Me.EditMode = BaseForm.EditModeType.NewDataAppend Then
             Me.dsp_AsotoFileInfo.InValue = "発注管理番号＋_asoto.txt"
             Me.dsp_AsotoSize12FileInfo.InValue = "発注管理番号＋_nefuda.txt"
             Me.dsp_NefudaFileInfo.InValue = "発注管理番号＋_asotosize12.txt"
@@ -169,7 +169,7 @@ Partial Public Class MSE103
     ''' enabled.
     ''' </summary>
     Private Sub ChangeIsKeyEnabled(ByVal editMode As BaseForm.EditModeType)
-        If editMode = BaseForm.EditModeType.insertMode Then
+        If editMode = BaseForm.EditModeType.NewDataAppend Then
             With txt_KanriNo
                 .InValue = String.Empty
                 .IsKeyEnabled = False
@@ -307,18 +307,18 @@ Partial Public Class MSE103
             strInfoSql.Append(" SELECT")
             ' Next moves to the nearest lower number and previous to the nearest higher one. With
             ' orders 103, 104 and 106 and current 105, next gives 104 and previous gives 106.
-            If move = CommonForm.BaseForm.PageMoveType.nextMode Then
+            If move = CommonForm.BaseForm.PageMoveType.NextPage Then
                 strInfoSql.Append("  MAX(発注管理番号)")
-            ElseIf move = CommonForm.BaseForm.PageMoveType.preMode Then
+            ElseIf move = CommonForm.BaseForm.PageMoveType.BackPage Then
                 strInfoSql.Append("  MIN(発注管理番号)")
             End If
             strInfoSql.Append(" FROM")
             strInfoSql.Append("   T_HACHU")
             strInfoSql.Append(" WHERE")
             strInfoSql.Append("   COALESCE(削除区分,0) = " & 0.ToString)
-            If move = CommonForm.BaseForm.PageMoveType.nextMode Then
+            If move = CommonForm.BaseForm.PageMoveType.NextPage Then
                 strInfoSql.Append(" AND 発注管理番号 < " & CLng(nz(Me.txt_KanriNo.OutValue, 0)).ToString)
-            ElseIf move = CommonForm.BaseForm.PageMoveType.preMode Then
+            ElseIf move = CommonForm.BaseForm.PageMoveType.BackPage Then
                 strInfoSql.Append(" AND 発注管理番号 > " & CLng(nz(Me.txt_KanriNo.OutValue, 0)).ToString)
             End If
         End If

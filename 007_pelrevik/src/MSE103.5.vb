@@ -194,7 +194,7 @@ Partial Public Class MSE103
             ' A new order always warns once the index is taken. An existing order warns only when
             ' the index belongs to a different order number. The warning is a message only; the
             ' row keeps the values just filled in.
-            If Me.EditMode = InputForm.EditModeType.Insert Then '新規の場合は既存データチェック
+            If Me.EditMode = InputForm.EditModeType.NewDataAppend Then '新規の場合は既存データチェック
                 MyMessage.MessageManager.ErrorMsg("このIndexNoは別の発注書に反映済みです。")
             Else
                 If CLng(MyUtility.clsUtil.nz(spdSheet.Cells(targetRow, 11).Value, 0)) = CLng(MyUtility.clsUtil.nz(txt_KanriNo.OutValue, 0)) Then

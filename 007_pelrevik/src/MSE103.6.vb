@@ -382,7 +382,7 @@ Partial Class MSE103
             sb.Append(" AND   COALESCE(年月,0)     = " & CInt(Now.ToString("yyyyMM")).ToString())
             cmd.AddQuery(sb.ToString())
 
-            If cmd.Execute() = MySqlDB.SqlDB.SqlStatus.Lock Then
+            If cmd.Execute() = MySqlDB.SqlDB.SqlStatus.SqlLock Then
                 MyMessage.MessageManager.LockMsg()
                 Return False
             End If

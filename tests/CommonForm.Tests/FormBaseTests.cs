@@ -72,6 +72,20 @@ public class FormBaseTests
         Assert.False(f.Body.Enabled);
     }
 
+    [Fact]
+    public void PageMoveShowsTheRecordAndCancelGoesBackToKeyEntry()
+    {
+        using var f = new Screen();
+        f.Show();
+        f.Press(Keys.F2);
+        Assert.False(f.Key.Enabled);
+        Assert.True(f.Body.Enabled);
+
+        f.Press(Keys.F9);
+        Assert.True(f.Key.Enabled);
+        Assert.False(f.Body.Enabled);
+    }
+
     class Search : SearchForm
     {
         public Search() { ShowSplash = false; Shown += (s, e) => { FuncFind.PerformClick(); FuncSelect.PerformClick(); }; }

@@ -157,7 +157,7 @@ Public Class MastersTests
         s.SetActiveCell(at + 2, 0)
         Click(f, "btn_DeleteRow")
         s.Cells(at, 1).Text = "SS"
-        Assert.Equal({"登録します。よろしいですか？", "登録しました。" & vbCrLf & "再読込みします。"}, Click(f, "FuncSave", DialogResult.Yes))
+        Assert.Equal({"登録します。よろしいですか？", "登録しました。" & vbLf & "再読込みします。"}, Click(f, "FuncSave", DialogResult.Yes))
         Assert.Equal({"9901|SS|S札|1", "9903|L|L札|3"}, Rows("SELECT サイズコード, アソート用サイズ名称, 値札用サイズ名称, 並び順 FROM M_SIZE WHERE サイズコード >= 9900 ORDER BY 1"))
         Assert.Equal({"9901", "9903"}, Col(Grid(f), 0).Skip(at).Take(2))
         Close(f)
@@ -224,22 +224,23 @@ Public Class MastersTests
         Db.Exec("DELETE FROM M_MEISYO WHERE 区分ＩＤ = 965")
         Meisyo(965, 2, "二番")
         Meisyo(965, 1, "一番")
+        Meisyo(965, 3, "三番")
         Dim f As MSE992 = Names(965)
         Dim cmb As ExComboBox = Find(Of ExComboBox)(f, "cmb_KubunID")
         Assert.Contains("965:名称試験", cmb.Items.Cast(Of Object).Select(Function(i) cmb.GetItemText(i)))
         Dim s As SheetView = Grid(f)
-        Assert.Equal({"1", "2", "一番", "二番"}, Col(s, 0).Concat(Col(s, 1)))
+        Assert.Equal({"1", "2", "3", "一番", "二番", "三番"}, Col(s, 0).Concat(Col(s, 1)))
         Assert.Equal({999D, 10D}, {CDec(CType(s.GetCellType(0, 0), CellType.NumberCellType).MaximumValue), CDec(CType(s.GetCellType(0, 1), CellType.TextCellType).MaxLength)})
         Assert.False(Find(Of Label)(f, "lblMsg").Visible)
-        s.SetActiveCell(1, 0)
+        s.SetActiveCell(2, 0)
         Click(f, "btn_DeleteRow")
-        Assert.InRange(s.ActiveRowIndex, 0, s.RowCount - 1)
+        Assert.Equal({0, 2}, {s.ActiveRowIndex, s.RowCount})
         Click(f, "btn_InsRow")
         Fill(s, 0, "7", "七番")
         Click(f, "btn_AddRow")
         Fill(s, 1, "30", "三十番")
         Assert.Equal({"登録します。よろしいですか？", "登録しました。"}, Click(f, "FuncSave", DialogResult.Yes))
-        Assert.Equal({"1|96500001|一番", "7|96500007|七番", "30|96500030|三十番"}, Rows("SELECT 区分コード, 区分ＩＤコード, 区分名称 FROM M_MEISYO WHERE 区分ＩＤ = 965 ORDER BY 1"))
+        Assert.Equal({"1|96500001|一番", "2|96500002|二番", "7|96500007|七番", "30|96500030|三十番"}, Rows("SELECT 区分コード, 区分ＩＤコード, 区分名称 FROM M_MEISYO WHERE 区分ＩＤ = 965 ORDER BY 1"))
         Close(f)
     End Sub
 
@@ -257,7 +258,7 @@ Public Class MastersTests
         f = Names(967)
         Dim s As SheetView = Grid(f)
         Click(f, "btn_AddRow")
-        For Each c In {({"", "名", "コードが未入力です。"}), ({"1", "", "名称が未入力です。"}), ({"123", "名", "コードの入力文字数が制限を超えています。"}), ({"1", "名前三つ", "名称の入力文字数が制限を超えています。"}), ({"1", "名", "1行目と、2行目のコードが重複しています"})}
+        For Each c In {({"", "名", "コードが未入力です。"}), ({"1", "", "名称が未入力です。"}), ({"123", "名", "コードの入力文字数が制限を超えています。"}), ({"2", "名前三つ", "名称の入力文字数が制限を超えています。"}), ({"1", "名", "1行目と、2行目のコードが重複しています"})}
             Fill(s, 0, "1", "名")
             Fill(s, 1, c(0), c(1))
             Assert.Equal({c(2)}, Click(f, "FuncSave", DialogResult.Yes))
@@ -330,8 +331,8 @@ Public Class MastersTests
         Assert.Contains("91", listed)
         Assert.Equal({"92", "別メニュー"}, {s.Cells(r, 4).Text, s.Cells(r, 6).Text})
 
+        Fill(s, r, Nothing, Nothing, Nothing, Nothing, "91")
         s.SetActiveCell(r, 4)
-        s.Cells(r, 4).Value = 91
         Press(Find(Of FpSpread)(f, "spdList"), Keys.Tab)
         Assert.Equal("試験メニュー", s.Cells(r, 6).Text)
         Close(f)
