@@ -163,6 +163,7 @@ Public Class frmSearchSyain
             ' follows a cancel, not an empty result.
             If ProcessFind() = False Then
                 Call MyMessage.MessageManager.NotFoundMsg()
+                IsCansel = False
                 Return False
             End If
         Catch ex As Exception

@@ -1,7 +1,7 @@
 Imports CommonForm
 Imports CommonForm.BaseForm
 Imports CommonControl
-'Imports CommonControl.IExKeyEvent
+Imports CommonControl.IExKeyEvent
 Imports FarPoint.Win.Spread
 Imports System.IO
 Imports MyMessage

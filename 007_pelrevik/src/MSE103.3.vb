@@ -310,6 +310,7 @@ Partial Public Class MSE103
 
         'コントロールに値をセット
         SetControlValue(_HacchuData, True)
+        dspYoteiKanriNo.InValue = txt_KanriNo.OutValue
 
         'FuncKeyBar制御
         ChangeFuncKeyEnabled()
@@ -356,6 +357,10 @@ Partial Public Class MSE103
             strSql.Append(" DELETE FROM T_HACHU")
             strSql.Append(" WHERE 1 = 1 ")
             strSql.Append(" AND   発注管理番号 = " & knNo.ToString)
+            sqlCmd.AddQuery(strSql.ToString)
+            ' 取引の紐付けも外し、下で今の明細の分だけ付け直す。
+            strSql.Length = 0
+            strSql.Append(" UPDATE T_TORIHIKI SET 発注管理番号 = 0 WHERE 発注管理番号 = " & knNo.ToString)
             sqlCmd.AddQuery(strSql.ToString)
         End If
 
@@ -408,12 +413,10 @@ Partial Public Class MSE103
 
                 'データ区分が０の時だけ合計を設定
                 If intDataKbn = 0 Then
-                    ' Column 13 is read only for kind 0 rows; every other kind sets intCnt to 0.
+                    ' Column 13 is read only for kind 0 rows; other kinds leave intCnt as it is.
                     ' intCnt later chooses between the asoto and asoto size 12 output for the
                     ' asoto label.
                     intCnt = MyUtility.clsUtil.nz(spdSheet.Cells(i, 13).Value, 0)
-                Else
-                    intCnt = 0
                 End If
 
                 '発注行番号連番用

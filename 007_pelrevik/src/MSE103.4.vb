@@ -77,7 +77,7 @@ Partial Public Class MSE103
             Me.dsp_AsotoFileInfo.InValue = String.Empty
             Me.dsp_NefudaFileInfo.InValue = String.Empty
             Me.dsp_AsotoSize12FileInfo.InValue = String.Empty
-
+            Me.dspYoteiKanriNo.InValue = SqlGet.発注書管理番号取得()
         End If
         FormClearSpread()
 
@@ -393,8 +393,8 @@ Partial Public Class MSE103
         ' Each detail line gets the smallest 管理番号 and the highest size-12 flag among T_TORIHIKI
         ' rows with the same order number and kind. With no such rows both are NULL, which nz
         ' turns into 0.
-        _Sql.Append("    ,(SELECT MIN(管理番号) FROM T_TORIHIKI WHERE COALESCE(T.削除区分,0) = " & 0.ToString & " AND 発注管理番号 = T.発注管理番号 AND データ区分 = T.明細データ区分) AS 最小管理番号 ")
-        _Sql.Append("    ,(SELECT MAX(アソートサイズ１２区分) FROM T_TORIHIKI WHERE COALESCE(T.削除区分,0) = " & 0.ToString & " AND 発注管理番号 = T.発注管理番号 AND データ区分 = T.明細データ区分) AS アソートサイズ１２区分 ")
+        _Sql.Append("    ,(SELECT MIN(管理番号) FROM T_TORIHIKI WHERE COALESCE(削除区分,0) = " & 0.ToString & " AND 発注管理番号 = T.発注管理番号 AND データ区分 = T.明細データ区分) AS 最小管理番号 ")
+        _Sql.Append("    ,(SELECT MAX(アソートサイズ１２区分) FROM T_TORIHIKI WHERE COALESCE(削除区分,0) = " & 0.ToString & " AND 発注管理番号 = T.発注管理番号 AND データ区分 = T.明細データ区分) AS アソートサイズ１２区分 ")
         _Sql.Append(" FROM ")
         _Sql.Append("    T_HACHU T")
         _Sql.Append("       LEFT JOIN M_MEISYO B ON T.相手先会社コード   = B.区分ＩＤコード")

@@ -1,7 +1,7 @@
 ''' <summary>値付きの選択リスト（AddValue で値と表示を足し、InValue / OutValue は値で扱う）</summary>
 Public Class ExComboBox
     Inherits ComboBox
-    Implements IExColor, IExControl, IExKeyEvent
+    Implements IExColor, IExControl
 
     ''' <summary>リストの一項目（表示は Text）</summary>
     Private Class ValueItem
@@ -21,7 +21,7 @@ Public Class ExComboBox
     Private _enabledBack As Color = Color.Empty
     Private _enabledFore As Color = Color.Empty
 
-    Public Event EnterKeyDown(ByVal e As CustomKeyEventArgs) Implements IExKeyEvent.EnterKeyDown
+    Public Event EnterKeyDown(ByVal e As CustomKeyEventArgs)
 
     Public Property AutoColor As Boolean Implements IExColor.AutoColor
     Public Property FocusColor As Color = Color.Empty Implements IExColor.FocusColor

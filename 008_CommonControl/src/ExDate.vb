@@ -4,12 +4,12 @@ Imports System.Globalization
 ''' <summary>日付入力（InValue は yyyyMMdd の文字列・数値か日付、YMDValue は yyyyMMdd の数値で未入力は 0）</summary>
 Public Class ExDate
     Inherits GrapeCity.Win.Editors.GcDate
-    Implements IExColor, IExControl, IExKeyEvent
+    Implements IExColor, IExControl
 
     Private _defaultColor As Color = Color.Empty
     Private _savedColor As Color = Color.Empty
 
-    Public Event EnterKeyDown(ByVal e As CustomKeyEventArgs) Implements IExKeyEvent.EnterKeyDown
+    Public Event EnterKeyDown(ByVal e As CustomKeyEventArgs)
 
     Public Sub New()
     End Sub

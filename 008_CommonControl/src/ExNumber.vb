@@ -3,12 +3,12 @@ Imports System.ComponentModel
 ''' <summary>数値入力（InValue で値を入れ、OutValue で Decimal を返す。未入力は Nothing）</summary>
 Public Class ExNumber
     Inherits GrapeCity.Win.Editors.GcNumber
-    Implements IExColor, IExControl, IExKeyEvent
+    Implements IExColor, IExControl
 
     Private _defaultColor As Color = Color.Empty
     Private _savedColor As Color = Color.Empty
 
-    Public Event EnterKeyDown(ByVal e As CustomKeyEventArgs) Implements IExKeyEvent.EnterKeyDown
+    Public Event EnterKeyDown(ByVal e As CustomKeyEventArgs)
 
     Public Sub New()
     End Sub

@@ -1,13 +1,13 @@
 ''' <summary>テキスト入力（InValue で値を入れ、OutValue で文字列を返す）</summary>
 Public Class ExText
     Inherits GrapeCity.Win.Editors.GcTextBox
-    Implements IExColor, IExControl, IExKeyEvent
+    Implements IExColor, IExControl
 
     Private _defaultColor As Color = Color.Empty
     Private _savedColor As Color = Color.Empty
     Private _lostFocus As Integer
 
-    Public Event EnterKeyDown(ByVal e As CustomKeyEventArgs) Implements IExKeyEvent.EnterKeyDown
+    Public Event EnterKeyDown(ByVal e As CustomKeyEventArgs)
 
     Public Property AutoColor As Boolean Implements IExColor.AutoColor
     Public Property FocusColor As Color = Color.Empty Implements IExColor.FocusColor

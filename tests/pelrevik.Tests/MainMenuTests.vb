@@ -85,4 +85,23 @@ Public Class MainMenuTests
         Assert.True(closedByExit)
     End Sub
 
+    <Fact>
+    Public Sub ItemOpensItsScreenInTheMainPanelAndTheLogoClosesIt()
+        Dim hosted As New List(Of String)
+        Assert.Empty(Login("admin", "admin++", Sub(m)
+            Dim main As Panel = Find(Of Panel)(m, "pnlMain")
+            Dim screens As Func(Of String) = Function() String.Join(",", main.Controls.OfType(Of Form).Select(Function(f) f.Name))
+            Find(Of Button)(m, "MENU01").PerformClick()
+            Dim items As Control = Find(Of Panel)(m, "subPanelMENU01")
+            CType(items.Controls(1), Button).PerformClick()
+            hosted.Add(screens())
+            CType(items.Controls(6), Button).PerformClick()
+            hosted.Add(screens())
+            GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Find(Of Panel)(m, "pnlLogo"), {EventArgs.Empty})
+            Application.DoEvents()
+            hosted.Add(screens())
+        End Sub))
+        Assert.Equal({"MSE901", "MSE994", ""}, hosted)
+    End Sub
+
 End Class

@@ -71,16 +71,22 @@ Public Class TorihikiEditTests
         grid.GetType().GetMethod("OnCellMouseClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(grid, {New DataGridViewCellMouseEventArgs(col, row, 1, 1, New MouseEventArgs(MouseButtons.Left, 1, 1, 1, 0))})
     End Sub
 
-    ' opens a modal form through open and runs inside on it once it shows; closes it if inside left it open
+    ' opens a modal form through open and runs inside on it once it is loaded; closes it if inside left it open
     Private Shared Sub Modal(Of T As Form)(answers As Dialogs, open As Action, inside As Action(Of T))
         Dim failure As Exception = Nothing
         answers.OnForm(Of T)(Sub(f)
-                                 Try
-                                     inside(f)
-                                 Catch ex As Exception
-                                     failure = ex
-                                 End Try
-                                 If Not f.IsDisposed AndAlso f.Visible Then f.Close()
+                                 ' the form shows while its Load still runs (DoEvents in InitializeForm): act a moment later
+                                 Dim later As New Timer With {.Interval = 100}
+                                 AddHandler later.Tick, Sub()
+                                                            later.Dispose()
+                                                            Try
+                                                                inside(f)
+                                                            Catch ex As Exception
+                                                                failure = ex
+                                                            End Try
+                                                            If Not f.IsDisposed AndAlso f.Visible AndAlso f.DialogResult = DialogResult.None Then f.Close()
+                                                        End Sub
+                                 later.Start()
                              End Sub)
         open()
         If failure IsNot Nothing Then Throw New Exception(failure.Message, failure)
@@ -241,7 +247,7 @@ Public Class TorihikiEditTests
                                                                                                           CType(Find(Of Control)(f, "dte_NokiYmd"), CommonControl.ExDate).InValue = "20990401"
                                                                                                           add.PerformClick()
                                                                                                       End Sub)
-            Assert.Equal("Index-Noが未入力です。|データ区分が不正です。(アソートのみ)", String.Join("|", answers.Texts))
+            Assert.Equal("Index-Noが未入力です。|データ区分が不正です。(アソートのみ)", String.Join("|", answers.Texts.Take(2)))
             Assert.StartsWith("選択中のデータについて", answers.Texts(2))
         End Using
         Assert.Equal("777 10499902 99901 2099/04/01|777 10499902 99901 2099/04/01", String.Join("|", {990001, 990002}.Select(Function(n) Value("SELECT ＩＮＤＥＸＮｏ + ' ' + CAST(納品先コード AS varchar) + ' ' + CAST(得意先コード AS varchar) + ' ' + 納期 FROM T_TORIHIKI WHERE 取引区分 = 0 AND 管理番号 = " & n))))
