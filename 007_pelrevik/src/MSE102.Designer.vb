@@ -98,6 +98,7 @@ Partial Public Class MSE102
         Me.spdSheet.Columns.Get(3).Label = "編集"
         Me.spdSheet.Columns.Get(3).Width = 40.0!
         Me.spdSheet.Columns.Get(4).Label = "ItemC"
+        Me.spdSheet.Columns.Get(4).Width = 90.0!
         Me.spdSheet.Columns.Get(5).Label = "ItemName"
         Me.spdSheet.Columns.Get(5).Width = 200.0!
         Me.spdSheet.Columns.Get(6).Label = "Price"
@@ -475,7 +476,7 @@ Partial Public Class MSE102
         Me.ExLabel3.Name = "ExLabel3"
         Me.ExLabel3.Size = New System.Drawing.Size(430, 20)
         Me.ExLabel3.TabIndex = 105
-        Me.ExLabel3.Text = "一括編集：○を付けた行が対象です（右クリックで○付け）"
+        Me.ExLabel3.Text = "一括編集：○を付けた行が対象です（右クリック可）"
         Me.ExLabel3.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         '
         'ExLabel4

@@ -82,6 +82,8 @@ Partial Public Class MSE201
         Me.dte_SyoriYmdStart.AutoColor = True
         Me.dte_SyoriYmdStart.Font = New System.Drawing.Font("ＭＳ ゴシック", 11.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
         Me.dte_SyoriYmdStart.HighlightText = GrapeCity.Win.Editors.HighlightText.All
+        Me.dte_SyoriYmdStart.IsKey = True
+        Me.dte_SyoriYmdStart.IsKeyEnabled = False
         Me.dte_SyoriYmdStart.Location = New System.Drawing.Point(122, 92)
         Me.dte_SyoriYmdStart.Name = "dte_SyoriYmdStart"
         Me.dte_SyoriYmdStart.Size = New System.Drawing.Size(130, 25)

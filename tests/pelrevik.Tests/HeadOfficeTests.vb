@@ -27,6 +27,7 @@ Public Class HeadOfficeTests
         Line(8880002, 1, 0, 10404881, "ST-3", 50, "IDX-3")
         Line(8880003, 1, 0, 10404881, "ST-4", 1, "IDX-4", 20990101)
         Line(8880004, 1, 0, 10404881, "ST-5", 1, "IDX-5", 0, 1)
+        If MySqlDB.SqlDB.Connection.State = ConnectionState.Open Then MySqlDB.SqlDB.Sql_Disconnect()   ' left open by another class
         _login.Show()   ' its Load sets Launcher's colours, system and user and connects, as at start-up
         _login.Hide()
         Launcher.UserInfo.LoginNM = "本社担当"
@@ -91,6 +92,13 @@ Public Class HeadOfficeTests
         CType(Find(Of Control)(_screen, "dte_SyoriYmdStart"), CommonControl.ExDate).InValue = day
     End Sub
 
+    ' Enter on the date lists, as the View key does
+    Private Sub EnterDate()
+        Dim dte As Control = Find(Of Control)(_screen, "dte_SyoriYmdStart")
+        dte.Focus()
+        dte.GetType().GetMethod("OnKeyDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(dte, {New KeyEventArgs(Keys.Enter)})
+    End Sub
+
     Private Shared Function Stamp(no As Integer, gyo As Integer) As Integer
         Return CInt(MySqlDB.SqlDB.SqlSelect($"SELECT COALESCE(本社用売上日, 0) FROM T_HACHU WHERE 発注管理番号 = {no} AND 発注行番号 = {gyo}").Rows(0)(0))
     End Function
@@ -120,10 +128,8 @@ Public Class HeadOfficeTests
     <Fact>
     Public Sub SaveStampsTheTickedLinesAndPreviewsTheReportByCustomer()
         SetDate("20990402")
-        Dim dte As Control = Find(Of Control)(_screen, "dte_SyoriYmdStart")
-        Dim shown As String = dte.Text
-        dte.Focus()
-        dte.GetType().GetMethod("OnKeyDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(dte, {New KeyEventArgs(Keys.Enter)})
+        Dim shown As String = Find(Of Control)(_screen, "dte_SyoriYmdStart").Text
+        EnterDate()
         Dim spd As Control = Find(Of Control)(_screen, "spdList")
         Dim grid As DataGridView = spd.Controls.OfType(Of DataGridView).Single()
         Application.DoEvents()
@@ -160,7 +166,7 @@ Public Class HeadOfficeTests
         Assert.All({page(7), page(9)}, Sub(x) Assert.All(x, Sub(c) Assert.Equal("", c)))
         Assert.Equal(0, Sheet.RowCount)   ' cleared after the save
 
-        Press("FuncView")
+        EnterDate()
         Assert.Equal({-1, -1, -1}, {RowOf(8880001, 1), RowOf(8880001, 2), RowOf(8880002, 1)})
         Assert.NotEqual(-1, RowOf(8880001, 3))
     End Sub
@@ -187,6 +193,7 @@ Public Class HeadOfficeTests
         Assert.Equal(n, Sheet.RowCount)
         Press("FuncCancel", DialogResult.Yes)
         Assert.Equal(0, Sheet.RowCount)
+        Assert.True(Find(Of Button)(_screen, "FuncView").Enabled)
         Assert.Equal({"画面を閉じます。よろしいですか？"}, Press("FuncClose", DialogResult.No))
         Assert.False(_screen.IsDisposed)
         Press("FuncClose", DialogResult.Yes)

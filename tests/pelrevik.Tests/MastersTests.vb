@@ -39,7 +39,7 @@ Public Class MastersTests
         Return Enumerable.Range(0, s.RowCount).Select(Function(i) s.Cells(i, c).Text).Where(Function(x) x <> "").ToArray()
     End Function
 
-    ' Types a row's cells; the grid is left first, as a click elsewhere does, so that no open editor holds an old value.
+    ' Types a row's cells, the grid left first (as a click elsewhere does) so that no open editor keeps an old value.
     Private Shared Sub Fill(s As SheetView, r As Integer, ParamArray texts() As String)
         Find(Of Button)(_screen, "FuncClose").Focus()
         Application.DoEvents()
@@ -48,7 +48,7 @@ Public Class MastersTests
         Next
     End Sub
 
-    ' Clicks a button (F-key or row button) and returns the texts of the message boxes answered in turn.
+    ' Clicks a button and returns the texts of the message boxes, answered in turn.
     Private Shared Function Click(f As Control, name As String, ParamArray answers() As DialogResult) As List(Of String)
         Using d As New Dialogs(answers)
             Find(Of Button)(f, name).Focus()
@@ -59,7 +59,6 @@ Public Class MastersTests
         End Using
     End Function
 
-    ' A key on the grid, through the grid's own key handling.
     Private Shared Sub Press(grid As FpSpread, k As Keys)
         grid.Focus()
         Application.DoEvents()
@@ -67,7 +66,7 @@ Public Class MastersTests
         Application.DoEvents()
     End Sub
 
-    ' Logs in anew: the login connects the shared connection itself.
+    ' The login connects the shared connection itself.
     Private Shared Function Relogin(id As String, password As String, read As Action(Of frmMainMenu)) As List(Of String)
         SqlDB.Sql_Disconnect()
         Return Login(id, password, read)
@@ -107,7 +106,6 @@ Public Class MastersTests
     <Fact>
     Public Sub CompanyInfoSavesSystemAndTaxPeriodsAndTheMenuShowsTheNewName()
         Dim oldName As String = SqlDB.SqlSelect("SELECT 会社名称 FROM M_SYSTEM").Rows(0)(0).ToString
-        Dim oldTax As String() = Rows("SELECT 番号, 消費税率, 適用開始日, 適用終了日 FROM M_TAX ORDER BY 番号")
         Try
             Db.Exec("UPDATE M_SYSTEM SET 会社名称 = '旧試験会社'")
             Db.Exec("DELETE FROM M_TAX")
@@ -135,10 +133,6 @@ Public Class MastersTests
             Assert.Equal("会 社 名：新試験会社", company)
         Finally
             Db.Exec("UPDATE M_SYSTEM SET 会社名称 = @p0", oldName)
-            Db.Exec("DELETE FROM M_TAX")
-            For Each t In oldTax.Select(Function(x) x.Split("|"c))
-                Db.Exec("INSERT INTO M_TAX (番号, 消費税率, 適用開始日, 適用終了日) VALUES (@p0, @p1, @p2, @p3)", CInt(t(0)), CDec(t(1)), CInt(t(2)), CInt(t(3)))
-            Next
         End Try
     End Sub
 
@@ -293,7 +287,7 @@ Public Class MastersTests
         Assert.DoesNotContain("まだ先", info)
     End Sub
 
-    ' Opens MSE994 with menu types 91 and 92 in the names of category 404, and returns the row of the test's employee.
+    ' Opens MSE994 with menu types 91 and 92 (category 404) and employee 9601; returns its row.
     Private Shared Function Employees(ByRef f As MSE994) As Integer
         If SqlDB.SqlSelect("SELECT * FROM M_SETTING WHERE 区分ＩＤ = 404").Rows.Count = 0 Then Setting(404, "メニュー種類", 2, 20, 1)
         Meisyo(404, 91, "試験メニュー")

@@ -5,6 +5,11 @@ Imports MyPrintMaster
 
 ''' <summary>frmPrint_901 (得意先マスタ一覧表) opened through Launcher.ShowPrintForm, with its ViewerDialog.</summary>
 Public Class PrintTests
+    Implements IDisposable
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        MySqlDB.SqlDB.Sql_Disconnect()   ' frmLogin opens it again in other tests
+    End Sub
 
     ' This class's customers: 親コード 870 (枝番 1-12, 13 deleted) and 871-01; sales person 8700.
     Private Shared Sub Customers()

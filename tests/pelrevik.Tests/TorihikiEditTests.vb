@@ -60,7 +60,7 @@ Public Class TorihikiEditTests
     End Function
 
     Private Sub View(Optional day As String = "20990311")
-        CType(Find(Of Control)(_screen, "dte_SyoriYmdStart"), CommonControl.ExDate).InValue = day
+        Find(Of CommonControl.ExDate)(_screen, "dte_SyoriYmdStart").InValue = day
         Find(Of Button)(_screen, "FuncView").PerformClick()
     End Sub
 
@@ -74,20 +74,22 @@ Public Class TorihikiEditTests
     ' opens a modal form through open and runs inside on it once it is loaded; closes it if inside left it open
     Private Shared Sub Modal(Of T As Form)(answers As Dialogs, open As Action, inside As Action(Of T))
         Dim failure As Exception = Nothing
-        answers.OnForm(Of T)(Sub(f)
-                                 ' the form shows while its Load still runs (DoEvents in InitializeForm): act a moment later
-                                 Dim later As New Timer With {.Interval = 100}
-                                 AddHandler later.Tick, Sub()
-                                                            later.Dispose()
-                                                            Try
-                                                                inside(f)
-                                                            Catch ex As Exception
-                                                                failure = ex
-                                                            End Try
-                                                            If Not f.IsDisposed AndAlso f.Visible AndAlso f.DialogResult = DialogResult.None Then f.Close()
-                                                        End Sub
-                                 later.Start()
-                             End Sub)
+        answers.OnForm(Of T)(
+            Sub(f)
+                ' the form shows while its Load still runs (DoEvents in InitializeForm): act a moment later
+                Dim later As New Timer With {.Interval = 100}
+                AddHandler later.Tick,
+                    Sub()
+                        later.Dispose()
+                        Try
+                            inside(f)
+                        Catch ex As Exception
+                            failure = ex
+                        End Try
+                        If Not f.IsDisposed AndAlso f.Visible AndAlso f.DialogResult = DialogResult.None Then f.Close()
+                    End Sub
+                later.Start()
+            End Sub)
         open()
         If failure IsNot Nothing Then Throw New Exception(failure.Message, failure)
     End Sub
@@ -111,7 +113,7 @@ Public Class TorihikiEditTests
         Assert.Equal({"990001", "99901", "試験業者", "99901", "試験納品先", "99901", "試験得意先"}, {1, 101, 103, 104, 106, 107, 109}.Select(Function(c) Sheet.Cells(0, c).Text))
 
         Dim hinban As Control = Find(Of Control)(_screen, "txt_Hinban")
-        CType(Find(Of Control)(_screen, "rdbWhere1"), RadioButton).Checked = True
+        Find(Of RadioButton)(_screen, "rdbWhere1").Checked = True
         hinban.Text = "9911-002"
         hinban.Focus()
         hinban.GetType().GetMethod("OnKeyDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(hinban, {New KeyEventArgs(Keys.Enter)})
@@ -125,7 +127,7 @@ Public Class TorihikiEditTests
             View("")
             Assert.Equal({"取込日が未入力です。"}, answers.Texts)
         End Using
-        CType(Find(Of Control)(_screen, "rdb1"), RadioButton).Checked = True
+        Find(Of RadioButton)(_screen, "rdb1").Checked = True
         View()
         Assert.Equal(1, Sheet.RowCount)
         Assert.Equal("HB-1", Sheet.Cells(0, 61).Text)
@@ -135,14 +137,17 @@ Public Class TorihikiEditTests
     Public Sub EditShowsTheRowAndSaveWritesIt()
         View()
         Using answers As New Dialogs(DialogResult.Yes)
-            Edit(answers, 0, Sub(f)
-                                 Assert.Equal({"990001", "99901", "試験業者", "試験納品先", "試験得意先", "97", "試験97"}, {"dsp_KanriNo", "txt_VendorCode", "dsp_VendorName", "dsp_NohinsakiName", "dsp_TokuisakiName", "txt_Size1", "txt_Size1Name"}.Select(Function(n) Find(Of Control)(f, n).Text))
-                                 Dim grid As SheetView = Find(Of FpSpread)(f, "spdList").ActiveSheet
-                                 Assert.Equal({"値６２", "62"}, {grid.Rows(50).Label, grid.Cells(50, 0).Text})
-                                 Find(Of Control)(f, "txt_IndexNo").Text = "IDX-NEW"
-                                 Find(Of Button)(f, "btnAdd").PerformClick()
-                             End Sub)
+            Edit(answers, 0,
+                Sub(f)
+                    Assert.Equal({"990001", "99901", "試験業者", "試験納品先", "試験得意先", "97", "試験97"}, {"dsp_KanriNo", "txt_VendorCode", "dsp_VendorName", "dsp_NohinsakiName", "dsp_TokuisakiName", "txt_Size1", "txt_Size1Name"}.Select(Function(n) Find(Of Control)(f, n).Text))
+                    Dim grid As SheetView = Find(Of FpSpread)(f, "spdList").ActiveSheet
+                    Assert.Equal({"値６２", "62"}, {grid.Rows(50).Label, grid.Cells(50, 0).Text})
+                    Find(Of Control)(f, "txt_IndexNo").Text = "IDX-NEW"
+                    Find(Of CommonControl.ExNumber)(f, "num_KeisanSuryo").InValue = 50
+                    Find(Of Button)(f, "btnAdd").PerformClick()
+                End Sub)
         End Using
+        Assert.Equal("IDX-NEW 50", Value("SELECT ＩＮＤＥＸＮｏ + ' ' + CAST(計算数量 AS varchar) FROM T_TORIHIKI WHERE 取引区分 = 0 AND 管理番号 = 990001"))
         Assert.Equal("IDX-NEW", Sheet.Cells(0, 100).Text)
         Dim stamp As Date = Date.ParseExact(CStr(Value("SELECT 更新日時 FROM T_TORIHIKI WHERE 取引区分 = 0 AND 管理番号 = 990001")), "yyyyMMddHHmmss", Nothing)
         Assert.InRange((Now - stamp).TotalMinutes, -1, 2)
@@ -152,18 +157,20 @@ Public Class TorihikiEditTests
     Public Sub EditCopySavesTheEditsUnderANewNumberAndBackSavesNothing()
         View()
         Using answers As New Dialogs(DialogResult.Yes)
-            Edit(answers, 0, Sub(f)
-                                 Find(Of Control)(f, "txt_IndexNo").Text = "IDX-COPY"
-                                 Find(Of Button)(f, "btnCopy").PerformClick()
-                             End Sub)
-            Edit(answers, 1, Sub(f)
-                                 Find(Of Control)(f, "txt_IndexNo").Text = "IDX-BACK"
-                                 Find(Of Button)(f, "btnClose").PerformClick()
-                             End Sub)
+            Edit(answers, 0,
+                Sub(f)
+                    Find(Of Control)(f, "txt_IndexNo").Text = "IDX-COPY"
+                    Find(Of CommonControl.ExNumber)(f, "num_KeisanSuryo").InValue = 50
+                    Find(Of Button)(f, "btnCopy").PerformClick()
+                End Sub)
+            Edit(answers, 1,
+                Sub(f)
+                    Find(Of Control)(f, "txt_IndexNo").Text = "IDX-BACK"
+                    Find(Of Button)(f, "btnClose").PerformClick()
+                End Sub)
         End Using
         Assert.Equal(3, Sheet.RowCount)
-        Assert.Equal("IDX-A", Value("SELECT ＩＮＤＥＸＮｏ FROM T_TORIHIKI WHERE 取引区分 = 0 AND 管理番号 = 990001"))
-        Assert.Equal("IDX-B", Value("SELECT ＩＮＤＥＸＮｏ FROM T_TORIHIKI WHERE 取引区分 = 0 AND 管理番号 = 990002"))
+        Assert.Equal({"IDX-A", "IDX-B"}, {990001, 990002}.Select(Function(n) Value("SELECT ＩＮＤＥＸＮｏ FROM T_TORIHIKI WHERE 取引区分 = 0 AND 管理番号 = " & n)))
         Assert.Equal("IDX-COPY|1|0|1|品名", Value("SELECT ＩＮＤＥＸＮｏ + '|' + CAST(複写区分 AS varchar) + '|' + CAST(計算数量 AS varchar) + '|' + CAST(アソートサイズ１２区分 AS varchar) + '|' + ＩｔｅｍＮａｍｅ FROM T_TORIHIKI WHERE 取引区分 = 0 AND 取込日 = 20990311 AND 複写区分 = 1"))
     End Sub
 
@@ -171,31 +178,21 @@ Public Class TorihikiEditTests
     Public Sub EditChecksRefuseMissingOrBadValues()
         View()
         Using answers As New Dialogs(DialogResult.OK, DialogResult.OK, DialogResult.OK, DialogResult.OK, DialogResult.OK, DialogResult.No)
-            Edit(answers, 1, Sub(f)
-                                 Dim text = Sub(n As String, v As String) Find(Of Control)(f, n).Text = v
-                                 Dim steps As Action() = {
-                                     Sub() text("txt_IndexNo", ""),
-                                     Sub() text("txt_IndexNo", "I"),
-                                     Sub() text("txt_NohinsakiCode", "99901"),
-                                     Sub()
-                                         text("txt_TokuisakiCode", "99901")
-                                         CType(Find(Of Control)(f, "num_KeisanSuryo"), CommonControl.ExNumber).InValue = ""
-                                     End Sub,
-                                     Sub()
-                                         CType(Find(Of Control)(f, "num_KeisanSuryo"), CommonControl.ExNumber).InValue = 5
-                                         text("txt_Datakbn", "1")
-                                     End Sub,
-                                     Sub()
-                                         text("txt_Datakbn", "0")
-                                         text("txt_IndexNo", "IDX-A")
-                                         text("txt_NohinsakiCode", "99902")
-                                     End Sub}
-                                 For i As Integer = 0 To steps.Length - 1
-                                     steps(i)()
-                                     Find(Of Button)(f, If(i = 4, "btnCopy", "btnAdd")).PerformClick()
-                                 Next
-                                 Assert.False(f.IsDisposed)
-                             End Sub)
+            Edit(answers, 1,
+                Sub(f)
+                    ' each step sets fields ("qty" is the quantity box), then saves (the fifth copies)
+                    Dim steps As String()() = {
+                        ({"txt_IndexNo", ""}), ({"txt_IndexNo", "I"}), ({"txt_NohinsakiCode", "99901"}),
+                        ({"txt_TokuisakiCode", "99901", "qty", ""}), ({"qty", "5", "txt_Datakbn", "1"}),
+                        ({"txt_Datakbn", "0", "txt_IndexNo", "IDX-A", "txt_NohinsakiCode", "99902"})}
+                    For i As Integer = 0 To steps.Length - 1
+                        For k As Integer = 0 To steps(i).Length - 1 Step 2
+                            If steps(i)(k) = "qty" Then Find(Of CommonControl.ExNumber)(f, "num_KeisanSuryo").InValue = steps(i)(k + 1) Else Find(Of Control)(f, steps(i)(k)).Text = steps(i)(k + 1)
+                        Next
+                        Find(Of Button)(f, If(i = 4, "btnCopy", "btnAdd")).PerformClick()
+                    Next
+                    Assert.False(f.IsDisposed)
+                End Sub)
             Assert.Equal({"Index-Noが未入力です。", "納品先が未入力です。", "得意先が未入力です。", "計算数量が未入力です。", "データ区分が不正です。(アソートのみ)"}, answers.Texts.Take(5))
             Assert.Matches("^同一 IndexNo 及びデータ区分 のデータで\s+納品先\s+が違うデータが存在します。", answers.Texts(5))
         End Using
@@ -207,19 +204,21 @@ Public Class TorihikiEditTests
     Public Sub SearchButtonsAndCodeBoxesFillTheNames()
         View()
         Using answers As New Dialogs()
-            Edit(answers, 1, Sub(f)
-                                 Modal(Of MySearch.frmSearchMeisyo)(answers, Sub() Find(Of Button)(f, "btnSearch_Vendor").PerformClick(), Sub(s) Pick(s, "試験業者"))
-                                 Modal(Of MySearch.frmSearchTokui)(answers, Sub() Find(Of Button)(f, "btnSearch_Tokuisaki").PerformClick(), Sub(s)
-                                                                                                                                        Find(Of Button)(s, "FuncFind").PerformClick()
-                                                                                                                                        Pick(s, "試験得意先")
-                                                                                                                                    End Sub)
-                                 Modal(Of MySearch.frmSearchSize)(answers, Sub() Find(Of Button)(f, "btn_SearchSize1").PerformClick(), Sub(s) Pick(s, "試験98"))
-                                 Dim code As Control = Find(Of Control)(f, "txt_NohinsakiCode")
-                                 code.Focus()
-                                 code.Text = "99902"
-                                 Find(Of Control)(f, "txt_IndexNo").Focus()
-                                 Assert.Equal({"99901", "試験業者", "99901", "試験得意先", "98", "試験98", "別納品先"}, {"txt_VendorCode", "dsp_VendorName", "txt_TokuisakiCode", "dsp_TokuisakiName", "txt_Size1", "txt_Size1Name", "dsp_NohinsakiName"}.Select(Function(n) Find(Of Control)(f, n).Text))
-                             End Sub)
+            Edit(answers, 1,
+                Sub(f)
+                    Modal(Of MySearch.frmSearchMeisyo)(answers, Sub() Find(Of Button)(f, "btnSearch_Vendor").PerformClick(), Sub(s) Pick(s, "試験業者"))
+                    Modal(Of MySearch.frmSearchTokui)(answers, Sub() Find(Of Button)(f, "btnSearch_Tokuisaki").PerformClick(),
+                        Sub(s)
+                            Find(Of Button)(s, "FuncFind").PerformClick()
+                            Pick(s, "試験得意先")
+                        End Sub)
+                    Modal(Of MySearch.frmSearchSize)(answers, Sub() Find(Of Button)(f, "btn_SearchSize1").PerformClick(), Sub(s) Pick(s, "試験98"))
+                    Dim code As Control = Find(Of Control)(f, "txt_NohinsakiCode")
+                    code.Focus()
+                    code.Text = "99902"
+                    Find(Of Control)(f, "txt_IndexNo").Focus()
+                    Assert.Equal({"99901", "試験業者", "99901", "試験得意先", "98", "試験98", "別納品先"}, {"txt_VendorCode", "dsp_VendorName", "txt_TokuisakiCode", "dsp_TokuisakiName", "txt_Size1", "txt_Size1Name", "dsp_NohinsakiName"}.Select(Function(n) Find(Of Control)(f, n).Text))
+                End Sub)
             Assert.Empty(answers.Texts)
         End Using
     End Sub
@@ -236,21 +235,22 @@ Public Class TorihikiEditTests
         Click(spd, 1, 0)   ' the check column: off again
         Click(spd, 1, 0)   ' and on
         Using answers As New Dialogs(DialogResult.OK, DialogResult.OK, DialogResult.Yes)
-            Modal(Of MSE102_SELEDIT)(answers, Sub() Find(Of Button)(_screen, "btnCopy").PerformClick(), Sub(f)
-                                                                                                          Dim add As Button = Find(Of Button)(f, "btnAdd")
-                                                                                                          add.PerformClick()
-                                                                                                          For Each entry In {("txt_IndexNo", "777"), ("txt_NohinsakiCode", "99902"), ("txt_TokuisakiCode", "99901"), ("txt_Datakbn", "1")}
-                                                                                                              Find(Of Control)(f, entry.Item1).Text = entry.Item2
-                                                                                                          Next
-                                                                                                          add.PerformClick()
-                                                                                                          Find(Of Control)(f, "txt_Datakbn").Text = "0"
-                                                                                                          CType(Find(Of Control)(f, "dte_NokiYmd"), CommonControl.ExDate).InValue = "20990401"
-                                                                                                          add.PerformClick()
-                                                                                                      End Sub)
-            Assert.Equal("Index-Noが未入力です。|データ区分が不正です。(アソートのみ)", String.Join("|", answers.Texts.Take(2)))
+            Modal(Of MSE102_SELEDIT)(answers, Sub() Find(Of Button)(_screen, "btnCopy").PerformClick(),
+                Sub(f)
+                    Dim add As Button = Find(Of Button)(f, "btnAdd")
+                    add.PerformClick()
+                    For Each entry In {("txt_IndexNo", "777"), ("txt_NohinsakiCode", "99902"), ("txt_TokuisakiCode", "99901"), ("txt_Datakbn", "1")}
+                        Find(Of Control)(f, entry.Item1).Text = entry.Item2
+                    Next
+                    add.PerformClick()
+                    Find(Of Control)(f, "txt_Datakbn").Text = "0"
+                    Find(Of CommonControl.ExDate)(f, "dte_NokiYmd").InValue = "20990401"
+                    add.PerformClick()
+                End Sub)
+            Assert.Equal({"Index-Noが未入力です。", "データ区分が不正です。(アソートのみ)"}, answers.Texts.Take(2))
             Assert.StartsWith("選択中のデータについて", answers.Texts(2))
         End Using
-        Assert.Equal("777 10499902 99901 2099/04/01|777 10499902 99901 2099/04/01", String.Join("|", {990001, 990002}.Select(Function(n) Value("SELECT ＩＮＤＥＸＮｏ + ' ' + CAST(納品先コード AS varchar) + ' ' + CAST(得意先コード AS varchar) + ' ' + 納期 FROM T_TORIHIKI WHERE 取引区分 = 0 AND 管理番号 = " & n))))
+        Assert.Equal({"777 10499902 99901 2099/04/01", "777 10499902 99901 2099/04/01"}, {990001, 990002}.Select(Function(n) Value("SELECT ＩＮＤＥＸＮｏ + ' ' + CAST(納品先コード AS varchar) + ' ' + CAST(得意先コード AS varchar) + ' ' + 納期 FROM T_TORIHIKI WHERE 取引区分 = 0 AND 管理番号 = " & n)))
         Assert.Equal("別納品先", Sheet.Cells(0, 106).Text)
     End Sub
 
@@ -263,7 +263,7 @@ Public Class TorihikiEditTests
             Assert.Equal("80", Sheet.Cells(0, 115).Text)   ' 35/10 → 3 a case; 8/3 → 3; (60 + 8 + 3)/10 → 8, ×10
             Assert.Equal({80D, 100D}, {990001, 990002}.Select(Function(n) CDec(Value("SELECT 計算数量 FROM T_TORIHIKI WHERE 取引区分 = 0 AND 管理番号 = " & n))))
             recalc.PerformClick()
-            CType(Find(Of Control)(_screen, "rdb1"), RadioButton).Checked = True
+            Find(Of RadioButton)(_screen, "rdb1").Checked = True
             recalc.PerformClick()
             Assert.Equal({"既に計算済みのため、再計算できません。", "アソート以外は再計算できません。"}, answers.Texts)
         End Using
