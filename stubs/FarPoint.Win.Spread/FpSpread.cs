@@ -102,6 +102,7 @@ namespace FarPoint.Win.Spread
         public void EndInit() { init = false; Dirty(); }
 
         // ---- model to grid ----
+        internal void CommitEdit() { if (!syncing && grid.IsCurrentCellInEditMode) grid.EndEdit(); }
         internal void Dirty() { dirty = true; Post(); grid.Invalidate(); }
         internal void Repaint() { grid.Invalidate(); }
         void Post()
@@ -130,7 +131,7 @@ namespace FarPoint.Win.Spread
                 bool reshape = grid.ColumnCount != nc || grid.RowCount != nr
                     || Enumerable.Range(0, nc).Any(c => grid.Columns[c].Visible != s.cols[c].visible)
                     || Enumerable.Range(0, Math.Min(nr, grid.RowCount)).Any(r => grid.Rows[r].Visible != s.rows[r].visible);
-                if (reshape) grid.CurrentCell = null;
+                if (reshape) { if (grid.IsCurrentCellInEditMode) grid.CancelEdit(); grid.CurrentCell = null; }
                 else if (grid.IsCurrentCellInEditMode) grid.EndEdit();
                 grid.EditMode = permanent ? DataGridViewEditMode.EditOnEnter : DataGridViewEditMode.EditOnKeystrokeOrF2;
                 grid.ScrollBars = (hPolicy == ScrollBarPolicy.Never ? ScrollBars.None : ScrollBars.Horizontal) | (vPolicy == ScrollBarPolicy.Never ? ScrollBars.None : ScrollBars.Vertical);

@@ -179,7 +179,7 @@ namespace FarPoint.Win.Spread
             set { Get(sv.rhCols[sv.rhCols.Count - 1], true, sv.RowHeader).Value = value; }
         }
         public void ResetBackColor() { BackColor = Color.Empty; }
-        public void Remove() { sv.rows.Remove(this); sv.Changed(true); }
+        public void Remove() { sv.Changing(); sv.rows.Remove(this); sv.Changed(true); }
     }
 
     public class Column : StyleInfo
@@ -218,7 +218,7 @@ namespace FarPoint.Win.Spread
         public Row Get(int index) => list[index];
         public int Count { get { return list.Count; } set { if (list == sv.rows) sv.RowCount = value; } }
         public Row Default { get; } = new Row(null);
-        public void Remove(int row, int count) { list.RemoveRange(row, Math.Min(count, list.Count - row)); sv.Changed(true); }
+        public void Remove(int row, int count) { sv.Changing(); list.RemoveRange(row, Math.Min(count, list.Count - row)); sv.Changed(true); }
     }
 
     public class Columns
@@ -272,6 +272,12 @@ namespace FarPoint.Win.Spread
             Reset();
         }
 
+        // rows are about to move: an edit in progress goes into the cell it was made in first
+        internal void Changing()
+        {
+            if (owner != null && owner.ActiveSheet == this) owner.CommitEdit();
+        }
+
         internal void Changed(bool layout)
         {
             if (owner != null && owner.ActiveSheet == this) { if (layout) owner.Dirty(); else owner.Repaint(); }
@@ -301,7 +307,7 @@ namespace FarPoint.Win.Spread
         public int RowCount
         {
             get { return rows.Count; }
-            set { if (value < rows.Count) rows.RemoveRange(value, rows.Count - value); while (rows.Count < value) rows.Add(new Row(this)); Changed(true); }
+            set { Changing(); if (value < rows.Count) rows.RemoveRange(value, rows.Count - value); while (rows.Count < value) rows.Add(new Row(this)); Changed(true); }
         }
         public int ColumnCount
         {
@@ -327,6 +333,7 @@ namespace FarPoint.Win.Spread
 
         public void AddRows(int row, int count)
         {
+            Changing();
             for (int i = 0; i < count; i++) rows.Insert(Math.Min(row, rows.Count), new Row(this));
             Changed(true);
         }

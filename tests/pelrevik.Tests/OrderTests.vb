@@ -157,12 +157,16 @@ Public Class OrderTests
         EnterKey()
     End Sub
 
-    ' the Enter key in the order number box
-    Private Sub EnterKey()
-        Box("txt_KanriNo").Focus()
-        Application.DoEvents()
-        Raise(Box("txt_KanriNo"), "OnKeyDown", New KeyEventArgs(Keys.Enter))
-    End Sub
+    ' the Enter key in the order number box; returns the messages shown
+    Private Function EnterKey() As List(Of String)
+        Using d As New Dialogs()
+            Box("txt_KanriNo").Focus()
+            Application.DoEvents()
+            Raise(Box("txt_KanriNo"), "OnKeyDown", New KeyEventArgs(Keys.Enter))
+            Application.DoEvents()
+            Return d.Texts
+        End Using
+    End Function
 
     <Fact>
     Public Sub NewOrderTakesHeaderFromSearchesAndLinesFromTheDataKind()

@@ -19,6 +19,7 @@ Public Module Session
                                                     m.Close()
                                                 End Try
                                             End Sub)
+            MySqlDB.SqlDB.Sql_Disconnect()   ' as at the program's start, whatever a test before left open
             Dim form As New frmLogin
             form.Show()
             Find(Of Control)(form, "txtLoginCode").Text = id
