@@ -35,8 +35,16 @@ namespace CommonForm
         /// </summary>
         protected virtual bool EditClick() => true;
 
-        private void btnNew_Click(object sender, EventArgs e) => NewClick();
+        private void btnNew_Click(object sender, EventArgs e) { if (NewClick()) ShowStatus(); }
 
-        private void btnEdit_Click(object sender, EventArgs e) => EditClick();
+        private void btnEdit_Click(object sender, EventArgs e) { if (EditClick()) ShowStatus(); }
+
+        // 新規・編集で決まった表示状態に合わせて、キー項目とファンクションキーの使用可否とフォーカスを変える
+        private void ShowStatus()
+        {
+            ChangeKeyControl();
+            ChangeFuncKeyEnabled();
+            ExcuteFocus();
+        }
     }
 }

@@ -48,7 +48,7 @@ Public Class frmSearchTorihiki
             ' both.
             Dim tmpkbn As String = Me.cmb_DataKbn.OutValue
             Select Case tmpkbn
-                Case CStr(DataKbn.Asort)
+                Case DataKbn.Asort
                     Me.spdSheet.ColumnHeader.Cells(0, 0).Text = "取引区分" & vbNewLine & "データ区分"
                     Me.spdSheet.ColumnHeader.Cells(0, 1).Text = "取込日" & vbNewLine & "納　期"
                     Me.spdSheet.ColumnHeader.Cells(0, 2).Text = "Index-No"
@@ -57,7 +57,7 @@ Public Class frmSearchTorihiki
                     Me.spdSheet.ColumnHeader.Cells(0, 5).Text = "ItemC" & vbNewLine & "ItemName"
                     Me.spdSheet.ColumnHeader.Cells(0, 6).Text = "計算数量" & vbNewLine & "（予備含）"
                     Me.ExLabel4.Text = "ItemC"
-                Case CStr(DataKbn.Nesage), CStr(DataKbn.SealNesage)
+                Case DataKbn.Nesage, DataKbn.SealNesage
                     Me.spdSheet.ColumnHeader.Cells(0, 0).Text = "取引区分" & vbNewLine & "データ区分"
                     Me.spdSheet.ColumnHeader.Cells(0, 1).Text = "取込日" & vbNewLine & "納　期"
                     Me.spdSheet.ColumnHeader.Cells(0, 2).Text = "Index-No"
@@ -363,12 +363,12 @@ Public Class frmSearchTorihiki
             ' typed in txt_itemC does not narrow the search. Quotes are doubled so the value stays
             ' inside the LIKE literal.
             Select Case cmb_DataKbn.OutValue
-                Case CStr(DataKbn.Asort)
+                Case DataKbn.Asort
                     If clsUtil.nz(Me.txt_itemC.OutValue(), "").ToString().Length = 0 Then
                     Else
                         strWhere &= " AND   T.ＩｔｅｍＣ LIKE  '%" & clsUtil.nz(Me.txt_itemC.OutValue(), "").ToString().Replace("'", "''") & "%'"
                     End If
-                Case CStr(DataKbn.Nesage)
+                Case DataKbn.Nesage
                     If clsUtil.nz(Me.txt_itemC.OutValue(), "").ToString().Length = 0 Then
                     Else
                         strWhere &= " AND   T.品番 LIKE  '%" & clsUtil.nz(Me.txt_itemC.OutValue(), "").ToString().Replace("'", "''") & "%'"

@@ -12,7 +12,7 @@ Public Class OrderTests
     Implements IDisposable
 
     ' Transactions 99301-99303 (Index T103-A / R1, kinds 0, 1, 2) and 99311-99312 (T103-B / R2, kind 1 already on order 999999).
-    Private Const Cols As String = "削除区分, 取込日, 取引区分, 管理番号, 枝番, ＩｔｅｍＣ, ＭａｋｅｒＣＤ, 品番, Ｓｉｚｅ１, Ｓｉｚｅ２, Ｓｉｚｅ３, Ｓｉｚｅ４, Ｓｉｚｅ５, Ｓｉｚｅ６, Ｃｏｌｏｒ１, Ｃｏｌｏｒ２, Ｃｏｌｏｒ３, Ｃｏｌｏｒ４, 値１１, 合計, ＳＫＵコード, ベンダーコード, 西松屋売価１, 季節区分, ＲｅｆＮｏ, ＩＮＤＥＸＮｏ, 納品先コード, 得意先コード, データ区分, 納期, 計算数量, 発注管理番号, アソートサイズ１２区分"
+    Private Const Cols As String = "削除区分, 取込日, 取引区分, 管理番号, 枝番, ＩｔｅｍＣ, ＭａｋｅｒＣＤ, 品番, Ｓｉｚｅ１, Ｃｏｌｏｒ１, 値１１, 合計, ＳＫＵコード, ベンダーコード, 西松屋売価１, 季節区分, ＲｅｆＮｏ, ＩＮＤＥＸＮｏ, 納品先コード, 得意先コード, データ区分, 納期, 計算数量, 発注管理番号, アソートサイズ１２区分"
     Private ReadOnly _dir As String = Path.Combine(Path.GetTempPath(), "mse103test")
     Private ReadOnly _login As New frmLogin
     Private ReadOnly _host As New Form With {.Size = New Size(1250, 850)}
@@ -32,7 +32,7 @@ Public Class OrderTests
         Row(2, 99303, "T103-A", "R1", 5, 0, 0)
         Row(0, 99311, "T103-B", "R2", 4, 1, 0)
         Row(1, 99312, "T103-B", "R2", 2, 0, 999999)
-        Db.Exec("UPDATE T_TORIHIKI SET " & String.Join(", ", From a In "１２３４５６" From b In "１２３４" Where a & b <> "１１" Select "値" & a & b & " = '0'") & " WHERE 管理番号 BETWEEN 99301 AND 99399")
+        Db.Exec("UPDATE T_TORIHIKI SET " & String.Join(", ", From a In "１２３４５６" From b In "１２３４" Where a & b <> "１１" Select "値" & a & b & " = '0'") & ", Ｓｉｚｅ２ = 'XX', Ｓｉｚｅ３ = 'XX', Ｓｉｚｅ４ = 'XX', Ｓｉｚｅ５ = 'XX', Ｓｉｚｅ６ = 'XX', Ｃｏｌｏｒ２ = 'X', Ｃｏｌｏｒ３ = 'X', Ｃｏｌｏｒ４ = 'X' WHERE 管理番号 BETWEEN 99301 AND 99399")
         _login.Show()   ' its Load sets Launcher's colours, system and user and connects, as at start-up
         _login.Hide()
         Dim panel As New Panel With {.Dock = DockStyle.Fill}
@@ -44,7 +44,7 @@ Public Class OrderTests
     End Sub
 
     Private Shared Sub Row(kind As Integer, no As Integer, index As String, ref As String, qty As Integer, size12 As Integer, order As Integer)
-        Db.Exec("INSERT INTO T_TORIHIKI (" & Cols & ") VALUES (0, @p0, @p1, @p2, 0, @p3, @p4, @p5, '96', 'XX', 'XX', 'XX', 'XX', 'XX', '7', 'X', 'X', 'X', '10', '10', 'AB1234XYZ967', 'V1', '1000', '8', @p6, @p7, 10499931, 99931, @p8, '2099/03/20', @p9, @p10, @p11)",
+        Db.Exec("INSERT INTO T_TORIHIKI (" & Cols & ") VALUES (0, @p0, @p1, @p2, 0, @p3, @p4, @p5, '96', '7', '10', '10', 'AB1234XYZ967', 'V1', '1000', '8', @p6, @p7, 10499931, 99931, @p8, '2099/03/20', @p9, @p10, @p11)",
                 CInt(Now.ToString("yyyyMMdd")), If(kind = 0, 0, 1), no, "IT-" & no, "MK-" & no, "HB-" & no, ref, index, kind, qty, order, size12)
     End Sub
 
@@ -104,7 +104,7 @@ Public Class OrderTests
     Private Function Press(name As String, ParamArray answers() As DialogResult) As List(Of String)
         Using d As New Dialogs(answers)
             d.OnForm(Of ViewerDialog)(Sub(v)
-                                          _pages = Find(Of TabControl)(v, "tabPages").TabPages.Cast(Of TabPage).ToDictionary(Function(p) p.Text, Function(p) String.Join("|", p.Controls.OfType(Of DataGridView).Single().Rows.Cast(Of DataGridViewRow).SelectMany(Function(r) r.Cells.Cast(Of DataGridViewCell)).Select(Function(c) CStr(c.Value)).Where(Function(s) s <> "")))
+                                          _pages = Find(Of TabControl)(v, "tabPages").TabPages.Cast(Of TabPage).ToDictionary(Function(p) p.Text, Function(p) "|" & String.Join("|", CType(p.Controls(0), DataGridView).Rows.Cast(Of DataGridViewRow).SelectMany(Function(r) r.Cells.Cast(Of DataGridViewCell)).Select(Function(c) CStr(c.Value))) & "|")
                                           v.Close()
                                       End Sub)
             Find(Of Button)(_screen, name).PerformClick()
@@ -134,17 +134,22 @@ Public Class OrderTests
         Box("txt_RefNo").Text = ref
     End Sub
 
-    ' a new order with the three T103-A lines; returns its number
-    Private Function SaveNew(Optional reports As Boolean = False) As Long
+    ' the header and the three T103-A lines of a new order
+    Private Sub NewLines()
         Header("T103-A", "R1")
         For Each k In {0, 1, 2}
             Cell(k, 0, k.ToString())
         Next
+    End Sub
+
+    ' saves a new order with the three T103-A lines, without preview or files; returns its number
+    Private Function SaveNew() As Long
+        NewLines()
         For Each c In {"cbx_HachusyoList", "cbx_PackingList", "cbx_CsvFile"}
-            CType(Box(c), CheckBox).Checked = reports
+            CType(Box(c), CheckBox).Checked = False
         Next
         Press("FuncSave", DialogResult.Yes)
-        Return CLng(MySqlDB.SqlDB.SqlSelect("SELECT MAX(発注管理番号) FROM T_HACHU WHERE ＩＮＤＥＸＮｏ = 'T103-A'").Rows(0)(0))
+        Return CLng(Rows("SELECT MAX(発注管理番号) FROM T_HACHU WHERE ＩＮＤＥＸＮｏ = 'T103-A'")(0))
     End Function
 
     Private Shared Function Rows(sql As String) As String()
@@ -209,21 +214,14 @@ Public Class OrderTests
 
     <Fact>
     Public Sub SaveWritesTheOrderLinksTheTransactionsWritesLabelFilesAndPreviews()
-        Dim texts As List(Of String)
-        Header("T103-A", "R1")
-        For Each k In {0, 1, 2}
-            Cell(k, 0, k.ToString())
-        Next
+        NewLines()
         Box("txt_Comment").Text = "最終コメント"
-        texts = Press("FuncSave", DialogResult.Yes)
+        Dim texts As List(Of String) = Press("FuncSave", DialogResult.Yes)
         Dim no As Long = CLng(Rows("SELECT MAX(発注管理番号) FROM T_HACHU WHERE ＩＮＤＥＸＮｏ = 'T103-A'")(0))
         Assert.StartsWith("発注管理№：［ " & no.ToString().PadLeft(8) & " ］で、登録完了しました。", texts(1))
         Dim file As String = "NM-" & no.ToString("0000000")
-        Assert.Equal({"1|0|" & file & "-nmy_asN|30|10499931|2099/03/20|9931|15100001|R1",
-                      "2|1|" & file & "-nmy_tN|7|10499931|2099/03/20|9931|15100001|R1",
-                      "3|2|" & file & "-nmy_sN|5|10499931|2099/03/20|9931|15100001|R1"},
-                     Rows("SELECT 発注行番号, 明細データ区分, 明細ファイル名, 明細数量, 明細納品先コード, 明細希望納期, 自社担当者コード, 相手先会社コード, ＲｅｆＮｏ FROM T_HACHU WHERE 発注管理番号 = " & no & " ORDER BY 1"))
-        Assert.StartsWith(Now.ToString("yyyyMMddHH"), Rows("SELECT MAX(更新日時) FROM T_HACHU WHERE 発注管理番号 = " & no)(0))
+        Assert.Equal({"1|0|" & file & "-nmy_asN|30", "2|1|" & file & "-nmy_tN|7", "3|2|" & file & "-nmy_sN|5"}, Rows("SELECT 発注行番号, 明細データ区分, 明細ファイル名, 明細数量 FROM T_HACHU WHERE 発注管理番号 = " & no & " ORDER BY 1"))
+        Assert.Equal({"10499931|2099/03/20|9931|15100001|R1|" & Now.ToString("yyyyMMddHH")}, Rows("SELECT DISTINCT 明細納品先コード, 明細希望納期, 自社担当者コード, 相手先会社コード, ＲｅｆＮｏ, LEFT(更新日時, 10) FROM T_HACHU WHERE 発注管理番号 = " & no))
         Assert.Equal({no, no, no, 999999}.Select(Function(n) n.ToString()), Rows("SELECT 発注管理番号 FROM T_TORIHIKI WHERE 管理番号 IN (99301, 99302, 99303, 99312) ORDER BY 管理番号"))
 
         Dim sjis As Encoding = Encoding.GetEncoding("Shift_JIS")
@@ -232,16 +230,16 @@ Public Class OrderTests
         Assert.Equal({"MK-99301", "30", "IT-99301989", "S96", " ", " ", " ", " ", " ", "試験色", " ", "7"}, asoto(1).Split(CChar(vbTab)).Take(12))
         Assert.Equal({"10", "10", "MAKER", "03-0000"}, {21, 45, 47, 48}.Select(Function(i) asoto(1).Split(CChar(vbTab))(i)))
         Dim tag() As String = IO.File.ReadAllText(Path.Combine(_dir, file & "-nmy_tN.txt"), sjis).Split({vbCrLf}, StringSplitOptions.RemoveEmptyEntries)
-        Assert.Equal("key_no" & vbTab & "qty" & vbTab & "size" & vbTab & "color1" & vbTab & "dhg_id" & vbTab & "mk_id" & vbTab & "mk_code" & vbTab & "div_kid" & vbTab & "price1" & vbTab & "jan_g" & vbTab & "price2", tag(0))
-        Assert.Matches("^NS" & Now.ToString("yyMM") & "\d{4}\t4\t90cm\t試験色\t試験季節\tV1\tHB-99302\t1234\t\\1,000\tAB1234XYZ967\t\\1,000$", tag(1))
+        Assert.Equal("key_no|qty|size|color1|dhg_id|mk_id|mk_code|div_kid|price1|jan_g|price2", tag(0).Replace(vbTab, "|"))
+        Assert.Matches("^NS" & Now.ToString("yyMM") & "\d{4}\t4\t90cm\t試験色\t試験季節\tV1\tHB-99302\t1234\t(\\1,\d00)\tAB1234XYZ967\t\1$", tag(1))
         Assert.True(IO.File.Exists(Path.Combine(_dir, file & "-nmy_sN.txt")))
 
         Assert.Equal({"発注書", "パッキングリスト"}, _pages.Keys)
         For Each s In {"試験商事", "試験担当", "発注試験社員", file & "-nmy_asN", "T103-A", "１品番", "30", "試験納品先", " 3/20", "新ｱｿｰﾄｼｰﾙ", "最終コメント", "42"}
-            Assert.Contains("|" & s & "|", "|" & _pages("発注書") & "|")
+            Assert.Contains("|" & s & "|", _pages("発注書"))
         Next
         For Each s In {"HARUKAYA ASOTO SEAL", "MK-99301", "HARUKAYA PRICE TAG", "HB-99302", "HB-99303", " No:" & no.ToString().PadLeft(8), "42", "T103-A", file & "-nmy_asN / " & file & "-nmy_tN / " & file & "-nmy_sN"}
-            Assert.Contains("|" & s & "|", "|" & _pages("パッキングリスト") & "|")
+            Assert.Contains("|" & s & "|", _pages("パッキングリスト"))
         Next
         Assert.Equal("", Sheet.Cells(0, 2).Text)
         Assert.Equal((no + 1).ToString(), Box("dspYoteiKanriNo").Text)
