@@ -8,7 +8,7 @@ export MONO_IOMAP=all LANG=ja_JP.UTF-8
 pass=0; fail=0
 for t in tests/*/bin/Release/*.Tests.dll; do
   dir=$(dirname "$t")
-  xvfb-run -a -s "-screen 0 1280x1024x24" mono "$dir/xunit.console.exe" "$t" -nologo -noappdomain -parallel none -xml "$dir/result.xml" || true
+  timeout 1500 xvfb-run -a -s "-screen 0 1280x1024x24" mono "$dir/xunit.console.exe" "$t" -nologo -noappdomain -parallel none -xml "$dir/result.xml" || true
   pass=$((pass + $(grep -o 'passed="[0-9]*"' "$dir/result.xml" | head -1 | tr -dc 0-9)))
   fail=$((fail + $(grep -o 'failed="[0-9]*"' "$dir/result.xml" | head -1 | tr -dc 0-9)))
 done
