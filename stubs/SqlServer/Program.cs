@@ -397,7 +397,8 @@ class Tds(TcpClient client)
 
     void B(string s) { w.Write((byte)s.Length); w.Write(U.GetBytes(s)); }
 
-    // T-SQL -> PostgreSQL: CONVERT(type, x[, style]) -> CAST(x AS type) (bare DECIMAL is DECIMAL(18,0) in T-SQL),
+    // T-SQL -> PostgreSQL: CONVERT(type, x[, style]) -> CAST(x AS type) (bare DECIMAL is DECIMAL(18,0) in T-SQL;
+    // to an integer type through tsql_int, since T-SQL gives 0 for a blank string),
     // LIKE -> ILIKE (SQL Server's default collation ignores case), @name -> $n for sp_executesql parameters.
     static string Translate(string s, List<string> names)
     {
@@ -415,7 +416,9 @@ class Tds(TcpClient client)
             {
                 string type = a[0].Trim();
                 if (type.Equals("DECIMAL", StringComparison.OrdinalIgnoreCase) || type.Equals("NUMERIC", StringComparison.OrdinalIgnoreCase)) type += "(18,0)";
-                o.Append("CAST(").Append(Translate(a[1], names)).Append(" AS ").Append(type).Append(')');
+                // T-SQL converts a blank string to 0 for integer types; tsql_int (made by start) does that
+                bool integer = type.ToUpperInvariant() is "INT" or "INTEGER" or "BIGINT" or "SMALLINT";
+                o.Append("CAST(").Append(integer ? "tsql_int(" : "").Append(Translate(a[1], names)).Append(integer ? ")" : "").Append(" AS ").Append(type).Append(')');
                 e = end;
             }
             else o.Append(word);
