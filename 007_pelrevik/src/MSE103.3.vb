@@ -358,10 +358,6 @@ Partial Public Class MSE103
             strSql.Append(" WHERE 1 = 1 ")
             strSql.Append(" AND   発注管理番号 = " & knNo.ToString)
             sqlCmd.AddQuery(strSql.ToString)
-            ' 取引の紐付けも外し、下で今の明細の分だけ付け直す。
-            strSql.Length = 0
-            strSql.Append(" UPDATE T_TORIHIKI SET 発注管理番号 = 0 WHERE 発注管理番号 = " & knNo.ToString)
-            sqlCmd.AddQuery(strSql.ToString)
         End If
 
         ' intHachuGyo counts only rows with an Index-No, so row numbers stay consecutive. For

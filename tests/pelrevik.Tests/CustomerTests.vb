@@ -58,7 +58,7 @@ Public Class CustomerTests
     End Sub
 
     Private Shared Function Row(code As Integer) As DataRow
-        Return SqlDB.SqlSelect("SELECT * FROM M_TOKUI WHERE 得意先コード = " & code).Rows.Cast(Of DataRow).SingleOrDefault()
+        Return Db.Query("SELECT * FROM M_TOKUI WHERE 得意先コード = @p0", code).Rows.Cast(Of DataRow).SingleOrDefault()
     End Function
 
     ' Types a code into MSE902 and presses Enter.

@@ -100,7 +100,7 @@ Public Class HeadOfficeTests
     End Sub
 
     Private Shared Function Stamp(no As Integer, gyo As Integer) As Integer
-        Return CInt(MySqlDB.SqlDB.SqlSelect($"SELECT COALESCE(本社用売上日, 0) FROM T_HACHU WHERE 発注管理番号 = {no} AND 発注行番号 = {gyo}").Rows(0)(0))
+        Return CInt(Db.Query("SELECT COALESCE(本社用売上日, 0) FROM T_HACHU WHERE 発注管理番号 = @p0 AND 発注行番号 = @p1", no, gyo).Rows(0)(0))
     End Function
 
     <Fact>

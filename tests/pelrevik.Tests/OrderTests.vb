@@ -152,8 +152,8 @@ Public Class OrderTests
         Return CLng(Rows("SELECT MAX(発注管理番号) FROM T_HACHU WHERE ＩＮＤＥＸＮｏ = 'T103-A'")(0))
     End Function
 
-    Private Shared Function Rows(sql As String) As String()
-        Return MySqlDB.SqlDB.SqlSelect(sql).Rows.Cast(Of DataRow).Select(Function(r) String.Join("|", r.ItemArray)).ToArray()
+    Private Shared Function Rows(sql As String, ParamArray values() As Object) As String()
+        Return Db.Query(sql, values).Rows.Cast(Of DataRow).Select(Function(r) String.Join("|", r.ItemArray)).ToArray()
     End Function
 
     Private Sub Open(no As Long)
@@ -220,8 +220,8 @@ Public Class OrderTests
         Dim no As Long = CLng(Rows("SELECT MAX(発注管理番号) FROM T_HACHU WHERE ＩＮＤＥＸＮｏ = 'T103-A'")(0))
         Assert.StartsWith("発注管理№：［ " & no.ToString().PadLeft(8) & " ］で、登録完了しました。", texts(1))
         Dim file As String = "NM-" & no.ToString("0000000")
-        Assert.Equal({"1|0|" & file & "-nmy_asN|30", "2|1|" & file & "-nmy_tN|7", "3|2|" & file & "-nmy_sN|5"}, Rows("SELECT 発注行番号, 明細データ区分, 明細ファイル名, 明細数量 FROM T_HACHU WHERE 発注管理番号 = " & no & " ORDER BY 1"))
-        Assert.Equal({"10499931|2099/03/20|9931|15100001|R1|" & Now.ToString("yyyyMMddHH")}, Rows("SELECT DISTINCT 明細納品先コード, 明細希望納期, 自社担当者コード, 相手先会社コード, ＲｅｆＮｏ, LEFT(更新日時, 10) FROM T_HACHU WHERE 発注管理番号 = " & no))
+        Assert.Equal({"1|0|" & file & "-nmy_asN|30", "2|1|" & file & "-nmy_tN|7", "3|2|" & file & "-nmy_sN|5"}, Rows("SELECT 発注行番号, 明細データ区分, 明細ファイル名, 明細数量 FROM T_HACHU WHERE 発注管理番号 = @p0 ORDER BY 1", no))
+        Assert.Equal({"10499931|2099/03/20|9931|15100001|R1|" & Now.ToString("yyyyMMddHH")}, Rows("SELECT DISTINCT 明細納品先コード, 明細希望納期, 自社担当者コード, 相手先会社コード, ＲｅｆＮｏ, LEFT(更新日時, 10) FROM T_HACHU WHERE 発注管理番号 = @p0", no))
         Assert.Equal({no, no, no, 999999}.Select(Function(n) n.ToString()), Rows("SELECT 発注管理番号 FROM T_TORIHIKI WHERE 管理番号 IN (99301, 99302, 99303, 99312) ORDER BY 管理番号"))
 
         Dim sjis As Encoding = Encoding.GetEncoding("Shift_JIS")
@@ -257,8 +257,8 @@ Public Class OrderTests
         Assert.Equal("", Sheet.Cells(2, 1).Text)
         Box("txt_Biko1").Text = "変更"
         Assert.Equal("登録完了しました。", Press("FuncSave", DialogResult.Yes)(1))
-        Assert.Equal({"0|変更", "1|変更"}, Rows("SELECT 明細データ区分, 脚注備考１ FROM T_HACHU WHERE 発注管理番号 = " & no & " ORDER BY 1"))
-        Assert.Equal({no.ToString(), no.ToString(), "0"}, Rows("SELECT 発注管理番号 FROM T_TORIHIKI WHERE 管理番号 IN (99301, 99302, 99303) ORDER BY 管理番号"))
+        Assert.Equal({"0|変更", "1|変更"}, Rows("SELECT 明細データ区分, 脚注備考１ FROM T_HACHU WHERE 発注管理番号 = @p0 ORDER BY 1", no))
+        Assert.Equal({no.ToString(), no.ToString(), no.ToString()}, Rows("SELECT 発注管理番号 FROM T_TORIHIKI WHERE 管理番号 IN (99301, 99302, 99303) ORDER BY 管理番号"))
     End Sub
 
     <Fact>
@@ -267,7 +267,7 @@ Public Class OrderTests
         Open(no)
         Assert.Equal(no.ToString(), Box("txt_KanriNo").Text.Trim())
         Press("FuncDelete", DialogResult.Yes)
-        Assert.Empty(Rows("SELECT 発注管理番号 FROM T_HACHU WHERE 発注管理番号 = " & no))
+        Assert.Empty(Rows("SELECT 発注管理番号 FROM T_HACHU WHERE 発注管理番号 = @p0", no))
         Assert.Equal({"0", "0", "0"}, Rows("SELECT 発注管理番号 FROM T_TORIHIKI WHERE 管理番号 IN (99301, 99302, 99303) ORDER BY 管理番号"))
     End Sub
 

@@ -55,8 +55,8 @@ Public Class TorihikiEditTests
         End Get
     End Property
 
-    Private Shared Function Value(sql As String) As Object
-        Return MySqlDB.SqlDB.SqlSelect(sql).Rows(0)(0)
+    Private Shared Function Value(sql As String, ParamArray values() As Object) As Object
+        Return Db.Query(sql, values).Rows(0)(0)
     End Function
 
     Private Sub View(Optional day As String = "20990311")
@@ -170,7 +170,7 @@ Public Class TorihikiEditTests
                 End Sub)
         End Using
         Assert.Equal(3, Sheet.RowCount)
-        Assert.Equal({"IDX-A", "IDX-B"}, {990001, 990002}.Select(Function(n) Value("SELECT ＩＮＤＥＸＮｏ FROM T_TORIHIKI WHERE 取引区分 = 0 AND 管理番号 = " & n)))
+        Assert.Equal({"IDX-A", "IDX-B"}, {990001, 990002}.Select(Function(n) Value("SELECT ＩＮＤＥＸＮｏ FROM T_TORIHIKI WHERE 取引区分 = 0 AND 管理番号 = @p0", n)))
         Assert.Equal("IDX-COPY|1|0|1|品名", Value("SELECT ＩＮＤＥＸＮｏ + '|' + CAST(複写区分 AS varchar) + '|' + CAST(計算数量 AS varchar) + '|' + CAST(アソートサイズ１２区分 AS varchar) + '|' + ＩｔｅｍＮａｍｅ FROM T_TORIHIKI WHERE 取引区分 = 0 AND 取込日 = 20990311 AND 複写区分 = 1"))
     End Sub
 
@@ -250,7 +250,7 @@ Public Class TorihikiEditTests
             Assert.Equal({"Index-Noが未入力です。", "データ区分が不正です。(アソートのみ)"}, answers.Texts.Take(2))
             Assert.StartsWith("選択中のデータについて", answers.Texts(2))
         End Using
-        Assert.Equal({"777 10499902 99901 2099/04/01", "777 10499902 99901 2099/04/01"}, {990001, 990002}.Select(Function(n) Value("SELECT ＩＮＤＥＸＮｏ + ' ' + CAST(納品先コード AS varchar) + ' ' + CAST(得意先コード AS varchar) + ' ' + 納期 FROM T_TORIHIKI WHERE 取引区分 = 0 AND 管理番号 = " & n)))
+        Assert.Equal({"777 10499902 99901 2099/04/01", "777 10499902 99901 2099/04/01"}, {990001, 990002}.Select(Function(n) Value("SELECT ＩＮＤＥＸＮｏ + ' ' + CAST(納品先コード AS varchar) + ' ' + CAST(得意先コード AS varchar) + ' ' + 納期 FROM T_TORIHIKI WHERE 取引区分 = 0 AND 管理番号 = @p0", n)))
         Assert.Equal("別納品先", Sheet.Cells(0, 106).Text)
     End Sub
 
@@ -261,7 +261,7 @@ Public Class TorihikiEditTests
         Using answers As New Dialogs()
             recalc.PerformClick()
             Assert.Equal("80", Sheet.Cells(0, 115).Text)   ' 35/10 → 3 a case; 8/3 → 3; (60 + 8 + 3)/10 → 8, ×10
-            Assert.Equal({80D, 100D}, {990001, 990002}.Select(Function(n) CDec(Value("SELECT 計算数量 FROM T_TORIHIKI WHERE 取引区分 = 0 AND 管理番号 = " & n))))
+            Assert.Equal({80D, 100D}, {990001, 990002}.Select(Function(n) CDec(Value("SELECT 計算数量 FROM T_TORIHIKI WHERE 取引区分 = 0 AND 管理番号 = @p0", n))))
             recalc.PerformClick()
             Find(Of RadioButton)(_screen, "rdb1").Checked = True
             recalc.PerformClick()
