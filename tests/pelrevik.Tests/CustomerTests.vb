@@ -13,19 +13,8 @@ Public Class CustomerTests
     Private Shared ReadOnly Prices As String() = (From a In {"売", "入"} From b In {"課税", "非課税"} From c In {"アソート", "下げ値札", "シール値札"} Select $"{a}単価{b}{c}").ToArray()
     Private Shared ReadOnly PriceBoxes As String() = (From a In {"Uri", "Iri"} From b In {"Kazei", "HiKazei"} From c In {"Asoto", "Label", "Seal"} Select $"num_{a}Tanka{b}{c}").ToArray()
 
-    ' Opens a screen in a panel as the main menu does, with the login context frmLogin sets.
     Private Shared Function Open(Of T As CommonForm.BaseForm)(screen As T) As T
-        If Launcher.ColorInfo Is Nothing Then Launcher.ColorInfo = New ColorInfo
-        Launcher.MySystem = New MySystem
-        Launcher.UserInfo = New UserInfo
-        If SqlDB.Connection.State <> ConnectionState.Open Then SqlDB.Sql_Connect(True)
-        Dim host As New Form With {.Width = 1100, .Height = 800}
-        Dim pnl As New Panel With {.Dock = DockStyle.Fill}
-        host.Controls.Add(pnl)
-        host.Show()
-        Launcher.ShowFormMenu(screen, host, pnl, 0)
-        Application.DoEvents()
-        Return screen
+        Return OpenScreen(screen)
     End Function
 
     Private Shared Sub Close(screen As Form)

@@ -10,20 +10,9 @@ Imports pelrevik
 ''' <summary>Company (MSE900), size (MSE901), name-category (MSE991), name (MSE992), notice (MSE993) and employee (MSE994) masters.</summary>
 Public Class MastersTests
 
-    ' Opens a screen in a panel as the main menu does, with the login context frmLogin sets.
     Private Shared Function Open(Of T As CommonForm.BaseForm)(screen As T) As T
-        If Launcher.ColorInfo Is Nothing Then Launcher.ColorInfo = New ColorInfo
-        Launcher.MySystem = New MySystem
-        Launcher.UserInfo = New UserInfo
-        If SqlDB.Connection.State <> ConnectionState.Open Then SqlDB.Sql_Connect(True)
-        Dim host As New Form With {.Width = 1200, .Height = 900}
-        Dim pnl As New Panel With {.Dock = DockStyle.Fill}
-        host.Controls.Add(pnl)
-        host.Show()
-        Launcher.ShowFormMenu(screen, host, pnl, 0)
-        Application.DoEvents()
         _screen = screen
-        Return screen
+        Return OpenScreen(screen)
     End Function
     Private Shared _screen As Form
 

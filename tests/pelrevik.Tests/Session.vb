@@ -1,3 +1,6 @@
+Imports FormLauncher
+Imports MyInfo
+Imports MySqlDB
 Imports pelrevik
 
 ''' <summary>Logs in through frmLogin's own controls and finds controls by name, as a user would reach them.</summary>
@@ -30,6 +33,21 @@ Public Module Session
             If Not form.IsDisposed Then form.Close()
             Return answered.Texts
         End Using
+    End Function
+
+    ' Opens a screen in a panel as the main menu does, with the login context frmLogin sets.
+    Public Function OpenScreen(Of T As CommonForm.BaseForm)(screen As T) As T
+        If Launcher.ColorInfo Is Nothing Then Launcher.ColorInfo = New ColorInfo
+        Launcher.MySystem = New MySystem
+        Launcher.UserInfo = New UserInfo
+        If SqlDB.Connection.State <> ConnectionState.Open Then SqlDB.Sql_Connect(True)
+        Dim host As New Form With {.Width = 1200, .Height = 900}
+        Dim pnl As New Panel With {.Dock = DockStyle.Fill}
+        host.Controls.Add(pnl)
+        host.Show()
+        Launcher.ShowFormMenu(screen, host, pnl, 0)
+        Application.DoEvents()
+        Return screen
     End Function
 
 End Module
