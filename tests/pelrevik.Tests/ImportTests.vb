@@ -20,6 +20,7 @@ Public Class ImportTests
     Public Sub New()
         Directory.CreateDirectory(_done)
         Cleanup()
+        MySqlDB.SqlDB.Sql_Disconnect()   ' whatever a test before left open, as at start-up
         _login.Show()   ' its Load sets Launcher's colours, system and user and connects, as at start-up
         _login.Hide()
         _host.Controls.Add(New Panel With {.Dock = DockStyle.Fill})

@@ -33,6 +33,7 @@ Public Class OrderTests
         Row(0, 99311, "T103-B", "R2", 4, 1, 0)
         Row(1, 99312, "T103-B", "R2", 2, 0, 999999)
         Db.Exec("UPDATE T_TORIHIKI SET " & String.Join(", ", From a In "１２３４５６" From b In "１２３４" Where a & b <> "１１" Select "値" & a & b & " = '0'") & ", Ｓｉｚｅ２ = 'XX', Ｓｉｚｅ３ = 'XX', Ｓｉｚｅ４ = 'XX', Ｓｉｚｅ５ = 'XX', Ｓｉｚｅ６ = 'XX', Ｃｏｌｏｒ２ = 'X', Ｃｏｌｏｒ３ = 'X', Ｃｏｌｏｒ４ = 'X' WHERE 管理番号 BETWEEN 99301 AND 99399")
+        MySqlDB.SqlDB.Sql_Disconnect()   ' whatever a test before left open, as at start-up
         _login.Show()   ' its Load sets Launcher's colours, system and user and connects, as at start-up
         _login.Hide()
         Dim panel As New Panel With {.Dock = DockStyle.Fill}

@@ -22,6 +22,7 @@ Public Class TorihikiEditTests
         Row(0, 990002, 0, "9911-002", 100, 0, 0, 0, "IDX-B")
         Row(1, 990001, 0, "", 0, 0, 0, 0, "")
         Row(0, 990003, 9, "9911-003", 0, 0, 0, 0, "")
+        MySqlDB.SqlDB.Sql_Disconnect()   ' whatever a test before left open, as at start-up
         _login.Show()   ' its Load sets Launcher's colours, system and user and connects, as at start-up
         _login.Hide()
         Dim panel As New Panel With {.Dock = DockStyle.Fill}
