@@ -630,7 +630,7 @@ namespace CommonForm
         /// <summary>
         /// フォーカスコントロール情報を管理するフィールド
         /// </summary>
-        private Control _focusControl;
+        private protected Control _focusControl;
 
         /// <summary>
         /// エラーコントロール情報を管理するフィールド

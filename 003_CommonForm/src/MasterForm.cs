@@ -166,12 +166,14 @@ namespace CommonForm
         /// </summary>
         private void Func_Click(object sender, EventArgs e)
         {
-            // A page move shows the record it reached; a cancel or delete of a keyed record goes
-            // back to key entry (screens without key fields redisplay themselves).
+            // A page move shows the record it reached. A cancel or a delete of a keyed record goes
+            // back to key entry (a delete clears the screen first, as a cancel does), and so does a
+            // save that sends the focus back to a key field; screens without key fields redisplay
+            // themselves.
             if (sender == FuncBack) { if (BackPageClick()) ChangeDisplayStatus(DisplayStatus.Display); }
             else if (sender == FuncNext) { if (NextPageClick()) ChangeDisplayStatus(DisplayStatus.Display); }
-            else if (sender == FuncSave) SaveClick();
-            else if (sender == FuncDelete) { if (DeleteClick() && HasKeyControl(Controls)) ChangeDisplayStatus(DisplayStatus.NotDisplay); }
+            else if (sender == FuncSave) { if (SaveClick() && _focusControl is IExControl key && key.IsKey) ChangeDisplayStatus(DisplayStatus.NotDisplay); }
+            else if (sender == FuncDelete) { if (DeleteClick() && HasKeyControl(Controls) && ProcessCancel()) ChangeDisplayStatus(DisplayStatus.NotDisplay); }
             else if (sender == FuncView) ViewClick();
             else if (sender == FuncPrint) PrintClick();
             else if (sender == FuncCancel) { if (CancelClick() && HasKeyControl(Controls)) ChangeDisplayStatus(DisplayStatus.NotDisplay); }

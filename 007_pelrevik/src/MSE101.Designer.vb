@@ -220,7 +220,7 @@ Partial Class MSE101
         Me.rdb0.AutoColor = True
         Me.rdb0.AutoSize = True
         Me.rdb0.Font = New System.Drawing.Font("ＭＳ ゴシック", 11.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
-        Me.rdb0.IsKey = False
+        Me.rdb0.IsKey = True
         Me.rdb0.IsKeyEnabled = False
         Me.rdb0.Location = New System.Drawing.Point(6, 3)
         Me.rdb0.Name = "rdb0"
@@ -235,7 +235,7 @@ Partial Class MSE101
         Me.rdb1.AutoColor = True
         Me.rdb1.AutoSize = True
         Me.rdb1.Font = New System.Drawing.Font("ＭＳ ゴシック", 11.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
-        Me.rdb1.IsKey = False
+        Me.rdb1.IsKey = True
         Me.rdb1.IsKeyEnabled = False
         Me.rdb1.Location = New System.Drawing.Point(126, 3)
         Me.rdb1.Name = "rdb1"
@@ -248,7 +248,7 @@ Partial Class MSE101
         Me.rdb2.AutoColor = True
         Me.rdb2.AutoSize = True
         Me.rdb2.Font = New System.Drawing.Font("ＭＳ ゴシック", 11.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
-        Me.rdb2.IsKey = False
+        Me.rdb2.IsKey = True
         Me.rdb2.IsKeyEnabled = False
         Me.rdb2.Location = New System.Drawing.Point(226, 3)
         Me.rdb2.Name = "rdb2"

@@ -265,8 +265,8 @@ Partial Public Class MSE102
         '
         Me.rdb0.AutoColor = True
         Me.rdb0.AutoSize = True
-        Me.rdb0.Checked = True
         Me.rdb0.Font = New System.Drawing.Font("ＭＳ ゴシック", 11.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.rdb0.IsKey = True
         Me.rdb0.Location = New System.Drawing.Point(5, 3)
         Me.rdb0.Name = "rdb0"
         Me.rdb0.Size = New System.Drawing.Size(90, 19)
@@ -281,6 +281,7 @@ Partial Public Class MSE102
         Me.rdb1.AutoColor = True
         Me.rdb1.AutoSize = True
         Me.rdb1.Font = New System.Drawing.Font("ＭＳ ゴシック", 11.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.rdb1.IsKey = True
         Me.rdb1.Location = New System.Drawing.Point(110, 3)
         Me.rdb1.Name = "rdb1"
         Me.rdb1.Size = New System.Drawing.Size(60, 19)
@@ -294,6 +295,7 @@ Partial Public Class MSE102
         Me.rdb2.AutoColor = True
         Me.rdb2.AutoSize = True
         Me.rdb2.Font = New System.Drawing.Font("ＭＳ ゴシック", 11.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.rdb2.IsKey = True
         Me.rdb2.Location = New System.Drawing.Point(190, 3)
         Me.rdb2.Name = "rdb2"
         Me.rdb2.Size = New System.Drawing.Size(200, 19)

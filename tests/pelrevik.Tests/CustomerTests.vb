@@ -184,6 +184,26 @@ Public Class CustomerTests
         Close(f)
     End Sub
 
+    <Fact>
+    Public Sub AfterADeleteANewCodeStartsFromAnEmptyScreen()
+        Customer(97751, "削除後商店")
+        Db.Exec("DELETE FROM M_TOKUI WHERE 得意先コード = 97752")
+        Dim f As MSE902 = ShowCustomer(97751)
+        Using answers As New Dialogs(DialogResult.Yes, DialogResult.Yes)
+            Click(f, "FuncDelete")
+            Find(Of ExText)(f, "txt_CODE").Text = "97752"
+            Press(Find(Of ExText)(f, "txt_CODE"), Keys.Enter)
+            Assert.Equal({"新しい情報を登録します．．．", "", "", ""}, {"lbl_EditMsg", "txt_NAME", "txt_HonsyaCode", "num_UriTankaKazeiAsoto"}.Select(Function(n) Text(f, n)))
+            For Each nv In {({"txt_NAME", "新商店"}), ({"txt_HonsyaCode", "5"}), ({"txt_AsotoMaker", "新メーカー"})}
+                Find(Of ExText)(f, nv(0)).InValue = nv(1)
+            Next
+            Click(f, "FuncSave")
+        End Using
+        Dim r As DataRow = Row(97752)
+        Assert.Equal({"新商店", "", "00005", "0.00"}, {"得意先名", "電話番号", "本社用得意先コード", Prices(0)}.Select(Function(c) String.Format("{0:0.00}", r(c))))
+        Close(f)
+    End Sub
+
     ' Runs a search in frmSearchTokui: combo value, text, then the Find key; returns the codes listed.
     Private Shared Function Search(s As Form, how As String, words As String) As String()
         Find(Of ExComboBox)(s, "cmb_TKKANA").InValue = how

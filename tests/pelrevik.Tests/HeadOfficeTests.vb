@@ -165,6 +165,7 @@ Public Class HeadOfficeTests
         Assert.Equal({"課税", "本社品名B", "50", "H882"}, {page(12)(0), page(12)(1), page(12)(3), page(12)(11)})
         Assert.All({page(7), page(9)}, Sub(x) Assert.All(x, Sub(c) Assert.Equal("", c)))
         Assert.Equal(0, Sheet.RowCount)   ' cleared after the save
+        Assert.True(Find(Of Button)(_screen, "FuncView").Enabled)
 
         EnterDate()
         Assert.Equal({-1, -1, -1}, {RowOf(8880001, 1), RowOf(8880001, 2), RowOf(8880002, 1)})

@@ -167,6 +167,22 @@ Public Class ImportTests
     End Sub
 
     <Fact>
+    Public Sub TwoWorkbooksAreImportedOneAfterTheOther()
+        Open()
+        Using answers As New Dialogs(DialogResult.Yes, DialogResult.Yes)
+            Choose("rdb1", TagBook(10))
+            Press("FuncView")
+            Press("FuncSave")
+            Assert.False(Find(Of Button)(_screen, "FuncSave").Enabled)
+            Choose("rdb0", AssortBook(100))
+            Press("FuncView")
+            Press("FuncSave")
+            Assert.Equal({"登録します。よろしいですか？", "登録します。よろしいですか？"}, answers.Texts)
+        End Using
+        Assert.Equal({1, 1, 2}, {Saved(TagRows).Rows.Count, Saved("ＩｔｅｍＣ = 'IMPTEST'").Rows.Count, Directory.GetFiles(_done).Length})
+    End Sub
+
+    <Fact>
     Public Sub ViewRefusesMissingFileMissingDoneFolderAndWrongLayout()
         Open()
         Using answers As New Dialogs()
@@ -211,6 +227,8 @@ Public Class ImportTests
             Assert.Equal(1, Sheet.RowCount)
             Press("FuncCancel")
             Assert.Equal(0, Sheet.RowCount)
+            Press("FuncView")
+            Assert.Equal(1, Sheet.RowCount)
             Press("FuncClose")
         End Using
         Assert.True(_screen.IsDisposed)

@@ -263,6 +263,18 @@ Public Class OrderTests
     End Sub
 
     <Fact>
+    Public Sub AnEditedOrderSavedGoesBackToNumberEntryAndTheNextNewOrderTakesTheNextNumber()
+        Dim no As Long = SaveNew()
+        Open(no)
+        Box("txt_Biko1").Text = "変更"
+        Press("FuncSave", DialogResult.Yes)
+        Assert.Equal({True, False, False}, {Box("txt_KanriNo").Enabled, Box("txt_IndexNo").Enabled, Find(Of Button)(_screen, "FuncSave").Enabled})
+        Db.Exec("UPDATE T_TORIHIKI SET 発注管理番号 = 0 WHERE 管理番号 BETWEEN 99301 AND 99303")
+        Press("btnNew", DialogResult.Yes)
+        Assert.Equal(no + 1, SaveNew())
+    End Sub
+
+    <Fact>
     Public Sub DeleteUnlinksTheTransactionsAndRemovesTheOrder()
         Dim no As Long = SaveNew()
         Open(no)

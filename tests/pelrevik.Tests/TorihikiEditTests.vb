@@ -115,8 +115,11 @@ Public Class TorihikiEditTests
 
         Dim hinban As Control = Find(Of Control)(_screen, "txt_Hinban")
         Find(Of RadioButton)(_screen, "rdbWhere1").Checked = True
-        hinban.Text = "9911-002"
         hinban.Focus()
+        For Each c As Char In "9911-002"   ' typed (WM_CHAR), as the kind checked at opening lets it
+            GetType(Control).GetMethod("WndProc", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(hinban, {Message.Create(hinban.Handle, &H102, New IntPtr(AscW(c)), IntPtr.Zero)})
+        Next
+        Assert.Equal("9911-002", hinban.Text)
         hinban.GetType().GetMethod("OnKeyDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(hinban, {New KeyEventArgs(Keys.Enter)})
         Assert.Equal("990002", Sheet.Cells(0, 1).Text)
         Assert.Equal(1, Sheet.RowCount)
