@@ -27,6 +27,7 @@ namespace FarPoint.Win.Spread
     {
         internal readonly List<SheetView> sheets = new List<SheetView>();
         readonly Grid grid;
+        readonly HScrollBar hbar = new Bar { Dock = DockStyle.Bottom, LargeChange = 1 };
         bool init, dirty, posted, syncing, initEdit, permanent, replace, entered;
         int busy;
         ScrollBarPolicy hPolicy, vPolicy;
@@ -44,6 +45,8 @@ namespace FarPoint.Win.Spread
             Sheets = new SheetViewCollection(this);
             grid = new Grid(this) { Dock = DockStyle.Fill };
             Controls.Add(grid);
+            Controls.Add(hbar);
+            hbar.ValueChanged += (o, e) => { CommitEdit(); for (int c = 0; ActiveSheet != null && c < Math.Min(grid.ColumnCount, ActiveSheet.cols.Count); c++) grid.Columns[c].Visible = Shown(c); };
             grid.CellValueNeeded += (o, e) =>
             {
                 Cell x = Peek(e.RowIndex, e.ColumnIndex);
@@ -60,7 +63,7 @@ namespace FarPoint.Win.Spread
             grid.CellBeginEdit += (o, e) =>
             {
                 Cell x = Peek(e.RowIndex, e.ColumnIndex);
-                if (x == null || x.Locked || !x.EffType.Editable || !grid.ContainsFocus) { e.Cancel = true; return; }
+                if (x == null || x.Locked || !x.EffType.Editable || !grid.ContainsFocus || !Shown(e.ColumnIndex)) { e.Cancel = true; return; }
                 initEdit = true;
                 if (IsHandleCreated) BeginInvoke(new Action(() => initEdit = false));
             };
@@ -69,7 +72,8 @@ namespace FarPoint.Win.Spread
             grid.CurrentCellChanged += CurrentChanged;
             grid.CellPainting += PaintCell;
             grid.Paint += PaintSpans;
-            grid.CellMouseClick += (o, e) => { if (e.Button == MouseButtons.Left && e.RowIndex >= 0 && e.ColumnIndex >= 0) ClickCell(e.RowIndex, e.ColumnIndex); };
+            // raised once Mono's grid is done with the click: it reads the clicked cell again after this event
+            grid.CellMouseClick += (o, e) => { if (e.Button == MouseButtons.Left && e.RowIndex >= 0 && e.ColumnIndex >= 0) BeginInvoke(new Action(() => ClickCell(e.RowIndex, e.ColumnIndex))); };
             grid.CellDoubleClick += (o, e) => { if (e.RowIndex >= 0 && e.ColumnIndex >= 0) CellDoubleClick?.Invoke(this, new CellClickEventArgs()); };
             grid.MouseDown += (o, e) => OnMouseDown(e);
             grid.ColumnWidthChanged += (o, e) => { if (!syncing && ActiveSheet != null && e.Column.Index < ActiveSheet.cols.Count) ActiveSheet.cols[e.Column.Index].width = e.Column.Width; };
@@ -88,8 +92,7 @@ namespace FarPoint.Win.Spread
         public void SetViewportLeftColumn(int viewport, int column)
         {
             SyncNow();
-            for (int c = Math.Max(0, column); c < grid.ColumnCount; c++)
-                if (grid.Columns[c].Visible && !grid.Columns[c].Frozen) { grid.FirstDisplayedScrollingColumnIndex = c; return; }
+            hbar.Value = Math.Max(hbar.Minimum, Math.Min(hbar.Maximum, column));
         }
 
         public void SetViewportTopRow(int viewport, int row)
@@ -110,6 +113,17 @@ namespace FarPoint.Win.Spread
             if (!posted && !init && IsHandleCreated && !IsDisposed) { posted = true; BeginInvoke(new Action(SyncNow)); }
         }
 
+        // Mono's grid neither keeps frozen columns nor skips hidden ones when it scrolls sideways: the
+        // spread scrolls itself, hiding the columns between the frozen ones and hbar.Value
+        bool Shown(int c) => ActiveSheet.cols[c].visible && (c < ActiveSheet.frozen || c >= hbar.Value);
+
+        // scrolls sideways until column c is in view
+        void Reveal(int c)
+        {
+            if (c >= hbar.Minimum && c < hbar.Value) hbar.Value = c;
+            while (c > hbar.Value && grid.GetColumnDisplayRectangle(c, false).Right > grid.ClientSize.Width - SystemInformation.VerticalScrollBarWidth) hbar.Value++;
+        }
+
         // the cell at (r, c) of the active sheet, or a blank stand-in that is not stored
         Cell Peek(int r, int c)
         {
@@ -128,13 +142,15 @@ namespace FarPoint.Win.Spread
             try
             {
                 int nc = s.cols.Count, nr = nc == 0 ? 0 : s.rows.Count;
+                hbar.Minimum = s.frozen;
+                hbar.Maximum = Math.Max(s.frozen, Enumerable.Range(0, nc).LastOrDefault(c => s.cols[c].visible));
                 bool reshape = grid.ColumnCount != nc || grid.RowCount != nr
-                    || Enumerable.Range(0, nc).Any(c => grid.Columns[c].Visible != s.cols[c].visible)
+                    || Enumerable.Range(0, nc).Any(c => grid.Columns[c].Visible != Shown(c))
                     || Enumerable.Range(0, Math.Min(nr, grid.RowCount)).Any(r => grid.Rows[r].Visible != s.rows[r].visible);
                 if (reshape) { if (grid.IsCurrentCellInEditMode) grid.CancelEdit(); grid.CurrentCell = null; }
                 else if (grid.IsCurrentCellInEditMode) grid.EndEdit();
                 grid.EditMode = permanent ? DataGridViewEditMode.EditOnEnter : DataGridViewEditMode.EditOnKeystrokeOrF2;
-                grid.ScrollBars = (hPolicy == ScrollBarPolicy.Never ? ScrollBars.None : ScrollBars.Horizontal) | (vPolicy == ScrollBarPolicy.Never ? ScrollBars.None : ScrollBars.Vertical);
+                grid.ScrollBars = vPolicy == ScrollBarPolicy.Never ? ScrollBars.None : ScrollBars.Vertical;
                 grid.AllowUserToResizeColumns = s.Columns.Default.Resizable;
                 if (grid.ColumnCount != nc) grid.ColumnCount = nc;
                 for (int c = 0; c < nc; c++)
@@ -143,8 +159,7 @@ namespace FarPoint.Win.Spread
                     DataGridViewColumn gc = grid.Columns[c];
                     gc.SortMode = DataGridViewColumnSortMode.NotSortable;
                     gc.Width = Math.Max(2, (int)col.width);
-                    gc.Visible = col.visible;
-                    gc.Frozen = c < s.frozen;
+                    gc.Visible = Shown(c);
                 }
                 if (grid.RowCount != nr) grid.RowCount = nr;
                 for (int r = 0; r < nr; r++)
@@ -159,6 +174,7 @@ namespace FarPoint.Win.Spread
                 grid.ColumnHeadersHeight = Math.Max(4, (int)s.chRows.Sum(r => r.height));
                 grid.RowHeadersVisible = s.RowHeader.visible;
                 grid.RowHeadersWidth = Math.Max(4, (int)s.rhCols.Sum(c => c.width));
+                hbar.Visible = hPolicy == ScrollBarPolicy.Always || hPolicy == ScrollBarPolicy.AsNeeded && (grid.RowHeadersVisible ? grid.RowHeadersWidth : 0) + s.cols.Where(c => c.visible).Sum(c => Math.Max(2, (int)c.width)) > ClientSize.Width;
                 int ar = s.ActiveRowIndex, ac = s.ActiveColumnIndex;
                 if (ar >= 0 && ac >= 0 && ar < grid.RowCount && ac < nc && grid.Rows[ar].Visible && grid.Columns[ac].Visible)
                 {
@@ -209,6 +225,7 @@ namespace FarPoint.Win.Spread
         {
             SheetView s = ActiveSheet;
             DataGridViewCell cc = grid.CurrentCell;
+            if (s != null && cc != null) Reveal(cc.ColumnIndex);
             if (syncing || s == null || cc == null) return;
             int r0 = s.ActiveRowIndex, c0 = s.ActiveColumnIndex;
             if (cc.RowIndex == r0 && cc.ColumnIndex == c0) return;
@@ -226,9 +243,15 @@ namespace FarPoint.Win.Spread
             DataGridViewCell cc = grid.CurrentCell;
             Keys code = k & Keys.KeyCode, mod = k & Keys.Modifiers;
             if (ActiveSheet == null || cc == null || (mod != Keys.None && mod != Keys.Shift)) return false;
+            // Left from the first scrolled column in view brings the one before it back into view
+            if (code == Keys.Left && cc.ColumnIndex == hbar.Value && hbar.Value > hbar.Minimum) hbar.Value--;
+            // Mono leaves the focus in the hidden editor after Escape, where keys typed are lost
+            if (code == Keys.Escape && grid.IsCurrentCellInEditMode) { grid.CancelEdit(); grid.Focus(); return true; }
             if (code == Keys.Tab || code == Keys.Enter) { MoveCell(cc.RowIndex, cc.ColumnIndex, mod == Keys.None, code == Keys.Tab); return true; }
             return code == Keys.Space && mod == Keys.None && !grid.IsCurrentCellInEditMode && ClickCell(cc.RowIndex, cc.ColumnIndex);
         }
+
+        internal bool Preview(ref Message m) => ProcessKeyPreview(ref m);
 
         // Tab runs through the cells row by row (skipping hidden and TabStop = False cells) and raises
         // Advance past the last or before the first; Enter moves to the next or previous row.
@@ -250,7 +273,7 @@ namespace FarPoint.Win.Spread
         void Go(int r, int c)
         {
             SyncNow();
-            if (r < grid.RowCount && c < grid.ColumnCount && grid.Columns[c].Visible) grid.CurrentCell = grid[c, r];
+            if (r < grid.RowCount && c < grid.ColumnCount && ActiveSheet.cols[c].visible) { Reveal(c); grid.CurrentCell = grid[c, r]; }
         }
 
         bool ClickCell(int r, int c)
@@ -395,6 +418,9 @@ namespace FarPoint.Win.Spread
             }
         }
 
+        // the spread's own sideways scroll bar; a click on it leaves the focus in the grid
+        class Bar : HScrollBar { internal Bar() { SetStyle(ControlStyles.Selectable, false); } }
+
         class Grid : DataGridView
         {
             readonly FpSpread sp;
@@ -411,8 +437,11 @@ namespace FarPoint.Win.Spread
                 DoubleBuffered = true;
                 ShowCellToolTips = false;
                 RowTemplate.Height = 20;
+                HorizontalScrollBar.ValueChanged += (o, e) => HorizontalScrollBar.Value = 0;   // the spread scrolls sideways itself
             }
             protected override bool ProcessCmdKey(ref Message msg, Keys keyData) => sp.Key(keyData) || base.ProcessCmdKey(ref msg, keyData);
+            // Mono's grid withholds from the form's KeyPreview every key its editor takes; F1-F12 go on to the form
+            protected override bool ProcessKeyPreview(ref Message m) => m.Msg == 0x100 && (Keys)(int)m.WParam >= Keys.F1 && (Keys)(int)m.WParam <= Keys.F12 ? sp.Preview(ref m) : base.ProcessKeyPreview(ref m);
         }
     }
 }

@@ -301,6 +301,22 @@ Public Class OrderTests
         Assert.Equal("NM-" & second.ToString("0000000") & "-nmy_sN", Sheet.Cells(2, 2).Text)
     End Sub
 
+    ' F7 is this screen's Save key (InputForm's keys)
+    <Fact>
+    Public Sub SaveKeyPressedInAnEditedLineAsksToSave()
+        NewLines()
+        Dim spd As FpSpread = Find(Of FpSpread)(_screen, "spdList")
+        Sheet.SetActiveCell(0, 9)
+        spd.Focus()
+        Application.DoEvents()
+        Dim editor As Control = spd.EditingControl
+        Assert.True(editor.Visible)
+        Using d As New Dialogs(DialogResult.No)
+            editor.GetType().GetMethod("WndProc", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(editor, {Message.Create(editor.Handle, &H100, New IntPtr(Keys.F7), IntPtr.Zero)})
+            Assert.Equal({"登録します。よろしいですか？"}, d.Texts)
+        End Using
+    End Sub
+
     <Fact>
     Public Sub CancelAndCloseAskAndAct()
         Header("T103-A", "R1")

@@ -69,7 +69,9 @@ Public Class TorihikiEditTests
     Private Shared Sub Click(spd As Control, row As Integer, col As Integer)
         Application.DoEvents()
         Dim grid As DataGridView = spd.Controls.OfType(Of DataGridView).Single()
-        grid.GetType().GetMethod("OnCellMouseClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(grid, {New DataGridViewCellMouseEventArgs(col, row, 1, 1, New MouseEventArgs(MouseButtons.Left, 1, 1, 1, 0))})
+        Dim cell As Rectangle = grid.GetCellDisplayRectangle(col, row, False)
+        grid.GetType().GetMethod("OnMouseClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(grid, {New MouseEventArgs(MouseButtons.Left, 1, cell.X + 5, cell.Y + 5, 0)})
+        Application.DoEvents()
     End Sub
 
     ' opens a modal form through open and runs inside on it once it is loaded; closes it if inside left it open
