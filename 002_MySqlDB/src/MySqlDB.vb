@@ -111,6 +111,7 @@ Public Class SqlserCommand
     Dim _sqlConnection As SqlClient.SqlConnection
     Dim _sqlTransaction As SqlClient.SqlTransaction = Nothing
     Dim _queryList As List(Of String)
+    Dim _values As New Dictionary(Of Integer, Object())
 
     Public Sub New(ByVal sqlConnection As SqlClient.SqlConnection)
         _sqlConnection = sqlConnection
@@ -118,6 +119,14 @@ Public Class SqlserCommand
     End Sub
 
     Public Sub AddQuery(ByVal query As String)
+        _queryList.Add(query)
+    End Sub
+
+    ''' <summary>
+    ''' Queues a statement whose values stand in it as @p0, @p1, ... in the order given.
+    ''' </summary>
+    Public Sub AddQuery(ByVal query As String, ByVal ParamArray values() As Object)
+        _values(_queryList.Count) = values
         _queryList.Add(query)
     End Sub
 
@@ -138,8 +147,14 @@ Public Class SqlserCommand
                     ' All queued statements run in list order on one command and one
                     ' transaction, and the first failure skips the rest and rolls back the
                     ' ones already run.
+                    Dim n As Integer = 0
                     For Each query As String In _queryList
                         sqlCommand.CommandText = query
+                        sqlCommand.Parameters.Clear()
+                        For i As Integer = 0 To If(_values.ContainsKey(n), _values(n).Length, 0) - 1
+                            sqlCommand.Parameters.AddWithValue("@p" & i, _values(n)(i))
+                        Next
+                        n += 1
                         sqlsrea = query.ToString
                         sqlCommand.ExecuteNonQuery()
                         ' Letting the message loop run between statements lets form events
@@ -169,6 +184,7 @@ Public Class SqlserCommand
             ' batch committed, rolled back or threw, and a failed batch must be queued again
             ' before it can be retried.
             _queryList = New List(Of String)()
+            _values.Clear()
         End Try
 
         Return rtnValue

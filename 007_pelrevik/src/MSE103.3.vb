@@ -358,6 +358,8 @@ Partial Public Class MSE103
             strSql.Append(" WHERE 1 = 1 ")
             strSql.Append(" AND   発注管理番号 = " & knNo.ToString)
             sqlCmd.AddQuery(strSql.ToString)
+            ' The rows the order linked are freed, as ProcessDelete does; the lines below link theirs again.
+            sqlCmd.AddQuery(" UPDATE T_TORIHIKI SET 発注管理番号 = 0 WHERE 発注管理番号 = @p0", knNo)
         End If
 
         ' intHachuGyo counts only rows with an Index-No, so row numbers stay consecutive. For

@@ -259,7 +259,13 @@ Public Class OrderTests
         Box("txt_Biko1").Text = "変更"
         Assert.Equal("登録完了しました。", Press("FuncSave", DialogResult.Yes)(1))
         Assert.Equal({"0|変更", "1|変更"}, Rows("SELECT 明細データ区分, 脚注備考１ FROM T_HACHU WHERE 発注管理番号 = @p0 ORDER BY 1", no))
-        Assert.Equal({no.ToString(), no.ToString(), no.ToString()}, Rows("SELECT 発注管理番号 FROM T_TORIHIKI WHERE 管理番号 IN (99301, 99302, 99303) ORDER BY 管理番号"))
+        Assert.Equal({no.ToString(), no.ToString(), "0"}, Rows("SELECT 発注管理番号 FROM T_TORIHIKI WHERE 管理番号 IN (99301, 99302, 99303) ORDER BY 管理番号"))
+        ' the removed line's rows are free for a new order
+        Press("btnNew", DialogResult.Yes)
+        Header("T103-A", "R1")
+        Assert.Empty(Cell(0, 0, "2"))
+        Assert.StartsWith("発注管理№", Press("FuncSave", DialogResult.Yes)(1))
+        Assert.Equal({(no + 1).ToString()}, Rows("SELECT 発注管理番号 FROM T_TORIHIKI WHERE 管理番号 = 99303"))
     End Sub
 
     <Fact>
