@@ -270,3 +270,7 @@ CREATE TABLE T_NIPPO (
 );
 
 INSERT INTO M_SYSTEM (会社コード) VALUES (1);
+-- Name category 404 (menu types, fixed, not editable by users): each type selects pelrevik_menu<type>.xml
+-- beside the exe; MSE994 gives a login ID only a type other than 0, so type 1 is the one shipped.
+INSERT INTO M_SETTING (削除区分, 区分ＩＤ, 区分ＩＤ名称, コード桁数, 名称桁数, ユーザ編集区分) VALUES (0, 404, 'メニュー種類', 1, 20, 0);
+INSERT INTO M_MEISYO (削除区分, 区分ＩＤ, 区分コード, 区分ＩＤコード, 区分名称) VALUES (0, 404, 1, 40400001, '標準メニュー');

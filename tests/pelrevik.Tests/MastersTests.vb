@@ -276,13 +276,12 @@ Public Class MastersTests
         Assert.DoesNotContain("まだ先", info)
     End Sub
 
-    ' Opens MSE994 with menu types 91 and 92 (category 404) and employee 9601; returns its row.
-    Private Shared Function Employees(ByRef f As MSE994) As Integer
-        If SqlDB.SqlSelect("SELECT * FROM M_SETTING WHERE 区分ＩＤ = 404").Rows.Count = 0 Then Setting(404, "メニュー種類", 2, 20, 1)
-        Meisyo(404, 91, "試験メニュー")
-        Meisyo(404, 92, "別メニュー")
+    ' Opens MSE994 with menu types 8 and 9 added to category 404 as schema.sql ships it, and employee 9601; returns its row.
+    Private Shared Function Employees(ByRef f As MSE994, Optional login As String = "tester96", Optional menu As Integer = 40400008) As Integer
+        Meisyo(404, 8, "試験メニュー")
+        Meisyo(404, 9, "別メニュー")
         Db.Exec("DELETE FROM M_SYAIN WHERE 社員コード = 9601 OR ログインＩＤ = 'tester96'")
-        Db.Exec("INSERT INTO M_SYAIN (削除区分, 社員コード, 社員名称, ログインＩＤ, パスワード, メニュー種類) VALUES (0, 9601, '試験社員', 'tester96', 'pw96', 40400091)")
+        Db.Exec("INSERT INTO M_SYAIN (削除区分, 社員コード, 社員名称, ログインＩＤ, パスワード, メニュー種類) VALUES (0, 9601, '試験社員', @p0, 'pw96', @p1)", login, menu)
         f = Open(New MSE994)
         Return Array.IndexOf(Col(Grid(f), 0), "9601")
     End Function
@@ -292,7 +291,7 @@ Public Class MastersTests
         Dim f As MSE994 = Nothing
         Dim r As Integer = Employees(f)
         Dim s As SheetView = Grid(f)
-        Assert.Equal({"試験社員", "tester96", "pw96", "91", "試験メニュー", "0", "有効"}, {1, 2, 3, 4, 6, 7, 8}.Select(Function(c) s.Cells(r, c).Text))
+        Assert.Equal({"試験社員", "tester96", "pw96", "8", "試験メニュー", "0", "有効"}, {1, 2, 3, 4, 6, 7, 8}.Select(Function(c) s.Cells(r, c).Text))
         Dim mask = Function() CType(s.GetCellType(r, 3), CellType.TextCellType).PasswordChar
         Assert.Equal("*"c, mask())
         Click(f, "btnPassWord")
@@ -305,41 +304,45 @@ Public Class MastersTests
             answers.OnForm(Of MySearch.frmSearchMeisyo)(Sub(q)
                 Dim g As FpSpread = Find(Of FpSpread)(q, "spdList")
                 listed = Col(g.ActiveSheet, 0)
-                g.ActiveSheet.SetActiveCell(Array.IndexOf(listed, "92"), 0)
+                g.ActiveSheet.SetActiveCell(Array.IndexOf(listed, "9"), 0)
                 Press(g, Keys.Enter)
             End Sub)
             s.SetActiveCell(r, 5)
             Press(Find(Of FpSpread)(f, "spdList"), Keys.Space)
         End Using
-        Assert.Contains("91", listed)
-        Assert.Equal({"92", "別メニュー"}, {s.Cells(r, 4).Text, s.Cells(r, 6).Text})
+        Assert.Contains("8", listed)
+        Assert.Equal({"9", "別メニュー"}, {s.Cells(r, 4).Text, s.Cells(r, 6).Text})
 
-        Fill(s, r, Nothing, Nothing, Nothing, Nothing, "91")
+        Fill(s, r, Nothing, Nothing, Nothing, Nothing, "8")
         s.SetActiveCell(r, 4)
         Press(Find(Of FpSpread)(f, "spdList"), Keys.Tab)
         Assert.Equal("試験メニュー", s.Cells(r, 6).Text)
         Close(f)
     End Sub
 
+    ' On the schema as shipped: category 404 holds menu type 1 (標準メニュー), served by pelrevik_menu1.xml.
     <Fact>
-    Public Sub AnEmployeeSavedHereLogsInWithTheMenuOfItsMenuType()
-        Dim menuFile As String = Path.Combine(Application.StartupPath, "pelrevik_menu92.xml")
-        File.WriteAllText(menuFile, "<MAINMENU><APP><G TITLE=""社員試験,03""><ITEM>社員マスタ,SHOW,0,MSE994</ITEM></G></APP></MAINMENU>")
-        Try
-            Dim f As MSE994 = Nothing
-            Dim r As Integer = Employees(f)
-            Dim s As SheetView = Grid(f)
-            Fill(s, r, Nothing, "改名社員", "tester96", "newpw")
-            s.Cells(r, 4).Value = 92
-            Assert.Equal({"登録します。よろしいですか？", "登録しました。"}, Click(f, "FuncSave", DialogResult.Yes))
-            Assert.Equal({"0|改名社員|tester96|newpw|40400092"}, Rows("SELECT 削除区分, 社員名称, ログインＩＤ, パスワード, メニュー種類 FROM M_SYAIN WHERE 社員コード = 9601"))
-            Close(f)
-            Dim title As String = Nothing
-            Assert.Empty(Relogin("tester96", "newpw", Sub(m) title = Find(Of Button)(m, "MENU00").Text.Trim))
-            Assert.Equal("社員試験", title)
-        Finally
-            File.Delete(menuFile)
-        End Try
+    Public Sub AnEmployeeGivenALoginAndTheShippedMenuTypeLogsInToThatMenu()
+        Dim f As MSE994 = Nothing
+        Dim r As Integer = Employees(f, Nothing, 0)
+        Dim s As SheetView = Grid(f)
+        Fill(s, r, Nothing, "改名社員", "tester96", "newpw")
+        Using answers As New Dialogs()
+            answers.OnForm(Of MySearch.frmSearchMeisyo)(Sub(q)
+                Dim g As FpSpread = Find(Of FpSpread)(q, "spdList")
+                g.ActiveSheet.SetActiveCell(Array.IndexOf(Col(g.ActiveSheet, 0), "1"), 0)
+                Press(g, Keys.Enter)
+            End Sub)
+            s.SetActiveCell(r, 5)
+            Press(Find(Of FpSpread)(f, "spdList"), Keys.Space)
+        End Using
+        Assert.Equal("標準メニュー", s.Cells(r, 6).Text)
+        Assert.Equal({"登録します。よろしいですか？", "登録しました。"}, Click(f, "FuncSave", DialogResult.Yes))
+        Assert.Equal({"0|改名社員|tester96|newpw|40400001"}, Rows("SELECT 削除区分, 社員名称, ログインＩＤ, パスワード, メニュー種類 FROM M_SYAIN WHERE 社員コード = 9601"))
+        Close(f)
+        Dim title As String = Nothing
+        Assert.Empty(Relogin("tester96", "newpw", Sub(m) title = Find(Of Button)(m, "MENU00").Text.Trim))
+        Assert.Equal("取引", title)
     End Sub
 
     <Fact>
