@@ -281,6 +281,7 @@ Public Class TorihikiEditTests
         Using answers As New Dialogs(DialogResult.Yes, DialogResult.Yes)
             Find(Of Button)(_screen, "FuncCancel").PerformClick()
             Assert.Equal(0, Sheet.RowCount)
+            Assert.True(Find(Of Button)(_screen, "FuncView").Enabled)
             Find(Of Button)(_screen, "FuncClose").PerformClick()
             Assert.Equal(2, answers.Texts.Count)
         End Using
