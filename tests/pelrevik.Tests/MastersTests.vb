@@ -286,6 +286,22 @@ Public Class MastersTests
         Return Array.IndexOf(Col(Grid(f), 0), "9601")
     End Function
 
+    ' Picks menu type code in the name search that Space on row r's menu button opens; returns the codes it listed.
+    Private Shared Function PickMenu(f As MSE994, r As Integer, code As String) As String()
+        Dim listed As String() = Nothing
+        Using answers As New Dialogs()
+            answers.OnForm(Of MySearch.frmSearchMeisyo)(Sub(q)
+                Dim g As FpSpread = Find(Of FpSpread)(q, "spdList")
+                listed = Col(g.ActiveSheet, 0)
+                g.ActiveSheet.SetActiveCell(Array.IndexOf(listed, code), 0)
+                Press(g, Keys.Enter)
+            End Sub)
+            Grid(f).SetActiveCell(r, 5)
+            Press(Find(Of FpSpread)(f, "spdList"), Keys.Space)
+        End Using
+        Return listed
+    End Function
+
     <Fact>
     Public Sub EmployeesShowMenuNamesTogglePasswordsAndTakeTheMenuFromTheNameSearch()
         Dim f As MSE994 = Nothing
@@ -299,18 +315,7 @@ Public Class MastersTests
         Click(f, "btnPassWord")
         Assert.Equal("*"c, mask())
 
-        Dim listed As String() = Nothing
-        Using answers As New Dialogs()
-            answers.OnForm(Of MySearch.frmSearchMeisyo)(Sub(q)
-                Dim g As FpSpread = Find(Of FpSpread)(q, "spdList")
-                listed = Col(g.ActiveSheet, 0)
-                g.ActiveSheet.SetActiveCell(Array.IndexOf(listed, "9"), 0)
-                Press(g, Keys.Enter)
-            End Sub)
-            s.SetActiveCell(r, 5)
-            Press(Find(Of FpSpread)(f, "spdList"), Keys.Space)
-        End Using
-        Assert.Contains("8", listed)
+        Assert.Contains("8", PickMenu(f, r, "9"))
         Assert.Equal({"9", "別メニュー"}, {s.Cells(r, 4).Text, s.Cells(r, 6).Text})
 
         Fill(s, r, Nothing, Nothing, Nothing, Nothing, "8")
@@ -327,15 +332,7 @@ Public Class MastersTests
         Dim r As Integer = Employees(f, Nothing, 0)
         Dim s As SheetView = Grid(f)
         Fill(s, r, Nothing, "改名社員", "tester96", "newpw")
-        Using answers As New Dialogs()
-            answers.OnForm(Of MySearch.frmSearchMeisyo)(Sub(q)
-                Dim g As FpSpread = Find(Of FpSpread)(q, "spdList")
-                g.ActiveSheet.SetActiveCell(Array.IndexOf(Col(g.ActiveSheet, 0), "1"), 0)
-                Press(g, Keys.Enter)
-            End Sub)
-            s.SetActiveCell(r, 5)
-            Press(Find(Of FpSpread)(f, "spdList"), Keys.Space)
-        End Using
+        PickMenu(f, r, "1")
         Assert.Equal("標準メニュー", s.Cells(r, 6).Text)
         Assert.Equal({"登録します。よろしいですか？", "登録しました。"}, Click(f, "FuncSave", DialogResult.Yes))
         Assert.Equal({"0|改名社員|tester96|newpw|40400001"}, Rows("SELECT 削除区分, 社員名称, ログインＩＤ, パスワード, メニュー種類 FROM M_SYAIN WHERE 社員コード = 9601"))
