@@ -157,9 +157,6 @@ Public Class SqlserCommand
                         n += 1
                         sqlsrea = query.ToString
                         sqlCommand.ExecuteNonQuery()
-                        ' Letting the message loop run between statements lets form events
-                        ' fire while the transaction is still open.
-                        Application.DoEvents()
                     Next
 
                 End Using

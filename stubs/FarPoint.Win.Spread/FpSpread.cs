@@ -92,7 +92,7 @@ namespace FarPoint.Win.Spread
         public void SetViewportLeftColumn(int viewport, int column)
         {
             SyncNow();
-            hbar.Value = Math.Max(hbar.Minimum, Math.Min(hbar.Maximum, column));
+            hbar.Value = Math.Min(hbar.Maximum, Step(column));
         }
 
         public void SetViewportTopRow(int viewport, int row)
@@ -114,14 +114,18 @@ namespace FarPoint.Win.Spread
         }
 
         // Mono's grid neither keeps frozen columns nor skips hidden ones when it scrolls sideways: the
-        // spread scrolls itself, hiding the columns between the frozen ones and hbar.Value
-        bool Shown(int c) => ActiveSheet.cols[c].visible && (c < ActiveSheet.frozen || c >= hbar.Value);
+        // spread scrolls itself, hiding the first hbar.Value visible columns after the frozen ones
+        bool Shown(int c) => ActiveSheet.cols[c].visible && (c < ActiveSheet.frozen || Step(c) >= hbar.Value);
+
+        // how many visible columns after the frozen ones stand before column c: its scroll step
+        int Step(int c) => Enumerable.Range(ActiveSheet.frozen, Math.Max(0, c - ActiveSheet.frozen)).Count(i => ActiveSheet.cols[i].visible);
 
         // scrolls sideways until column c is in view
         void Reveal(int c)
         {
-            if (c >= hbar.Minimum && c < hbar.Value) hbar.Value = c;
-            while (c > hbar.Value && grid.GetColumnDisplayRectangle(c, false).Right > grid.ClientSize.Width - SystemInformation.VerticalScrollBarWidth) hbar.Value++;
+            int k = Step(c);
+            if (c >= ActiveSheet.frozen && k < hbar.Value) hbar.Value = k;
+            while (k > hbar.Value && grid.GetColumnDisplayRectangle(c, false).Right > grid.ClientSize.Width - grid.VBarWidth) hbar.Value++;
         }
 
         // the cell at (r, c) of the active sheet, or a blank stand-in that is not stored
@@ -142,8 +146,7 @@ namespace FarPoint.Win.Spread
             try
             {
                 int nc = s.cols.Count, nr = nc == 0 ? 0 : s.rows.Count;
-                hbar.Minimum = s.frozen;
-                hbar.Maximum = Math.Max(s.frozen, Enumerable.Range(0, nc).LastOrDefault(c => s.cols[c].visible));
+                hbar.Maximum = Math.Max(0, Step(nc) - 1);
                 bool reshape = grid.ColumnCount != nc || grid.RowCount != nr
                     || Enumerable.Range(0, nc).Any(c => grid.Columns[c].Visible != Shown(c))
                     || Enumerable.Range(0, Math.Min(nr, grid.RowCount)).Any(r => grid.Rows[r].Visible != s.rows[r].visible);
@@ -176,9 +179,10 @@ namespace FarPoint.Win.Spread
                 grid.RowHeadersWidth = Math.Max(4, (int)s.rhCols.Sum(c => c.width));
                 hbar.Visible = hPolicy == ScrollBarPolicy.Always || hPolicy == ScrollBarPolicy.AsNeeded && (grid.RowHeadersVisible ? grid.RowHeadersWidth : 0) + s.cols.Where(c => c.visible).Sum(c => Math.Max(2, (int)c.width)) > ClientSize.Width;
                 int ar = s.ActiveRowIndex, ac = s.ActiveColumnIndex;
-                if (ar >= 0 && ac >= 0 && ar < grid.RowCount && ac < nc && grid.Rows[ar].Visible && grid.Columns[ac].Visible)
+                // the active cell a screen sets becomes the current cell, scrolled into view
+                if (ar >= 0 && ac >= 0 && ar < grid.RowCount && ac < nc && grid.Rows[ar].Visible && s.cols[ac].visible)
                 {
-                    if (grid.CurrentCell == null || grid.CurrentCell.RowIndex != ar || grid.CurrentCell.ColumnIndex != ac) grid.CurrentCell = grid[ac, ar];
+                    if (grid.CurrentCell == null || grid.CurrentCell.RowIndex != ar || grid.CurrentCell.ColumnIndex != ac) { Reveal(ac); grid.CurrentCell = grid[ac, ar]; }
                 }
                 else if (grid.CurrentCell != null) { s.activeRow = grid.CurrentCell.RowIndex; s.activeCol = grid.CurrentCell.ColumnIndex; }
             }
@@ -244,7 +248,7 @@ namespace FarPoint.Win.Spread
             Keys code = k & Keys.KeyCode, mod = k & Keys.Modifiers;
             if (ActiveSheet == null || cc == null || (mod != Keys.None && mod != Keys.Shift)) return false;
             // Left from the first scrolled column in view brings the one before it back into view
-            if (code == Keys.Left && cc.ColumnIndex == hbar.Value && hbar.Value > hbar.Minimum) hbar.Value--;
+            if (code == Keys.Left && cc.ColumnIndex >= ActiveSheet.frozen && Step(cc.ColumnIndex) == hbar.Value && hbar.Value > 0) hbar.Value--;
             // Mono leaves the focus in the hidden editor after Escape, where keys typed are lost
             if (code == Keys.Escape && grid.IsCurrentCellInEditMode) { grid.CancelEdit(); grid.Focus(); return true; }
             if (code == Keys.Tab || code == Keys.Enter) { MoveCell(cc.RowIndex, cc.ColumnIndex, mod == Keys.None, code == Keys.Tab); return true; }
@@ -439,9 +443,16 @@ namespace FarPoint.Win.Spread
                 RowTemplate.Height = 20;
                 HorizontalScrollBar.ValueChanged += (o, e) => HorizontalScrollBar.Value = 0;   // the spread scrolls sideways itself
             }
+            internal int VBarWidth => VerticalScrollBar.Visible ? VerticalScrollBar.Width : 0;
             protected override bool ProcessCmdKey(ref Message msg, Keys keyData) => sp.Key(keyData) || base.ProcessCmdKey(ref msg, keyData);
-            // Mono's grid withholds from the form's KeyPreview every key its editor takes; F1-F12 go on to the form
-            protected override bool ProcessKeyPreview(ref Message m) => m.Msg == 0x100 && (Keys)(int)m.WParam >= Keys.F1 && (Keys)(int)m.WParam <= Keys.F12 ? sp.Preview(ref m) : base.ProcessKeyPreview(ref m);
+            // Mono's grid withholds from the form's KeyPreview every key its editor takes; F1-F12 go on to
+            // the form, after the edit goes into its cell as a click on a button does
+            protected override bool ProcessKeyPreview(ref Message m)
+            {
+                if (m.Msg != 0x100 || (Keys)(int)m.WParam < Keys.F1 || (Keys)(int)m.WParam > Keys.F12) return base.ProcessKeyPreview(ref m);
+                sp.CommitEdit();
+                return sp.Preview(ref m);
+            }
         }
     }
 }

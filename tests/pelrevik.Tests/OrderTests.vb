@@ -307,20 +307,25 @@ Public Class OrderTests
         Assert.Equal("NM-" & second.ToString("0000000") & "-nmy_sN", Sheet.Cells(2, 2).Text)
     End Sub
 
-    ' F7 is this screen's Save key (InputForm's keys)
+    ' F7 is this screen's Save key (InputForm's keys); pressed while a STYLE № is typed, it saves the typed text
     <Fact>
-    Public Sub SaveKeyPressedInAnEditedLineAsksToSave()
+    Public Sub SaveKeyPressedInAnEditedLineSavesTheTypedText()
         NewLines()
+        For Each c In {"cbx_HachusyoList", "cbx_PackingList", "cbx_CsvFile"}
+            CType(Box(c), CheckBox).Checked = False
+        Next
         Dim spd As FpSpread = Find(Of FpSpread)(_screen, "spdList")
-        Sheet.SetActiveCell(0, 9)
+        Sheet.SetActiveCell(0, 3)
         spd.Focus()
         Application.DoEvents()
         Dim editor As Control = spd.EditingControl
         Assert.True(editor.Visible)
-        Using d As New Dialogs(DialogResult.No)
+        editor.Text = "打鍵中品番"
+        Using d As New Dialogs(DialogResult.Yes)
             editor.GetType().GetMethod("WndProc", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(editor, {Message.Create(editor.Handle, &H100, New IntPtr(Keys.F7), IntPtr.Zero)})
-            Assert.Equal({"登録します。よろしいですか？"}, d.Texts)
+            Assert.Equal("登録します。よろしいですか？", d.Texts(0))
         End Using
+        Assert.Equal({"打鍵中品番"}, Rows("SELECT 明細主な品番 FROM T_HACHU WHERE ＩＮＤＥＸＮｏ = 'T103-A' AND 発注行番号 = 1"))
     End Sub
 
     <Fact>

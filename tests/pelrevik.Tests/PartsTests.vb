@@ -2,7 +2,7 @@ Imports System.IO
 Imports CommonControl
 Imports MyUtility
 
-' The rules of MyUtility and CommonControl that the screens rest on.
+' The rules of MyUtility, CommonControl and MySqlDB that the screens rest on.
 Public Class PartsTests
 
     <Fact>
@@ -20,6 +20,31 @@ Public Class PartsTests
             Assert.Equal({124D, 125D, 124D, 100D, 0D}, {clsUtil.ComputeTax(1244, 0, 20240101), clsUtil.ComputeTax(1244, 1, 20240101), clsUtil.ComputeTax(1244, 2, 20240101),
                                                        clsUtil.ComputeTax(1244, 0, 20190930), clsUtil.ComputeTax(1244, 0, 20140331)})
         Finally
+            MySqlDB.SqlDB.Sql_Disconnect()
+            Db.Exec("DELETE FROM M_TAX")
+        End Try
+    End Sub
+
+    ' A screen's save (SqlserCommand) lets no other work of the window run inside its transaction
+    ' on the shared connection, as the main menu's Activated query would.
+    <Fact>
+    Public Sub AQueryPostedBeforeASaveRunsAfterItsTransaction()
+        Db.Exec("DELETE FROM M_TAX")
+        Dim window As New Form
+        Dim count As Object = Nothing
+        Try
+            MySqlDB.SqlDB.Sql_Connect(True)
+            window.Show()
+            window.BeginInvoke(New Action(Sub() count = MySqlDB.SqlDB.SqlSelect("SELECT COUNT(*) FROM M_TAX").Rows(0)(0)))
+            Dim save As MySqlDB.SqlserCommand = MySqlDB.SqlDB.GetCommand()
+            save.AddQuery("INSERT INTO M_TAX (番号, 消費税率, 適用開始日, 適用終了日) VALUES (1, 0.08, 20140401, 20190930)")
+            save.AddQuery("INSERT INTO M_TAX (番号, 消費税率, 適用開始日, 適用終了日) VALUES (2, 0.1, 20191001, 0)")
+            Assert.Equal(MySqlDB.SqlDB.SqlStatus.SqlNomal, save.Execute())
+            Assert.Null(count)
+            Application.DoEvents()
+            Assert.Equal(2, CInt(count))
+        Finally
+            window.Dispose()
             MySqlDB.SqlDB.Sql_Disconnect()
             Db.Exec("DELETE FROM M_TAX")
         End Try
