@@ -160,6 +160,7 @@ Public Class MastersTests
         Fill(s, r - 1, "9911", "名", "札")
         Fill(s, r, "9911", "名", "札")
         Assert.Equal({"サイズコードが重複しています。"}, Click(f, "FuncSave", DialogResult.Yes))
+        Assert.True(f.ContainsFocus)   ' the keyboard is back in the screen to mend the code
         Assert.Equal({"入力内容を取り消します。よろしいですか？"}, Click(f, "FuncCancel", DialogResult.No))
         Assert.Equal("9911", Grid(f).Cells(r, 0).Text)
         Click(f, "FuncCancel", DialogResult.Yes)
