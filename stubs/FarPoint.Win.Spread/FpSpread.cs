@@ -247,8 +247,15 @@ namespace FarPoint.Win.Spread
             DataGridViewCell cc = grid.CurrentCell;
             Keys code = k & Keys.KeyCode, mod = k & Keys.Modifiers;
             if (ActiveSheet == null || cc == null || (mod != Keys.None && mod != Keys.Shift)) return false;
-            // Left from the first scrolled column in view brings the one before it back into view
-            if (code == Keys.Left && cc.ColumnIndex >= ActiveSheet.frozen && Step(cc.ColumnIndex) == hbar.Value && hbar.Value > 0) hbar.Value--;
+            // Mono's grid moves Left and Right only onto the next column, and not onto a hidden one: the
+            // spread moves to the next shown column and scrolls it into view
+            if ((code == Keys.Left || code == Keys.Right) && mod == Keys.None && !grid.IsCurrentCellInEditMode)
+            {
+                int d = code == Keys.Left ? -1 : 1, c = cc.ColumnIndex + d;
+                while (c >= 0 && c < ActiveSheet.cols.Count && !ActiveSheet.cols[c].visible) c += d;
+                if (c >= 0 && c < ActiveSheet.cols.Count) Go(cc.RowIndex, c);
+                return true;
+            }
             // Mono leaves the focus in the hidden editor after Escape, where keys typed are lost
             if (code == Keys.Escape && grid.IsCurrentCellInEditMode) { grid.CancelEdit(); grid.Focus(); return true; }
             if (code == Keys.Tab || code == Keys.Enter) { MoveCell(cc.RowIndex, cc.ColumnIndex, mod == Keys.None, code == Keys.Tab); return true; }
