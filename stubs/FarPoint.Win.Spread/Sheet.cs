@@ -291,7 +291,7 @@ namespace FarPoint.Win.Spread
         {
             rows.Clear(); cols.Clear(); chRows.Clear(); rhCols.Clear();
             chRows.Add(new Row(this, ColumnHeader));
-            rhCols.Add(new Column(this, 36));   // MSE103 sizes its grid to hold its columns, the row numbers and the border in this
+            rhCols.Add(new Column(this, 36));   // MSE103's grid holds its columns, row numbers and border with no wider one
             ColumnHeader.DefaultStyle = new StyleInfo(this); ColumnHeader.visible = true;
             RowHeader.DefaultStyle = new StyleInfo(this); RowHeader.visible = true;
             activeRow = activeCol = frozen = 0;
