@@ -213,8 +213,14 @@ namespace FarPoint.Win.Spread
         // Mono raises Enter again whenever focus moves between the grid and its editor: only the first counts
         protected override void OnEnter(EventArgs e) { if (!entered) { entered = true; base.OnEnter(e); } }
 
+        // Mono raises Leave on the spread when it activates the window again and re-selects the screen
+        // that holds it, although the focus stays in the spread: only a leave that takes the window's
+        // active control out of the spread counts
         protected override void OnLeave(EventArgs e)
         {
+            Control a = TopLevelControl;
+            while (a is ContainerControl k && k.ActiveControl != null) a = k.ActiveControl;
+            if (a == this || Contains(a)) return;
             entered = false;
             SheetView s = ActiveSheet;
             if (s != null && s.ActiveRowIndex >= 0)

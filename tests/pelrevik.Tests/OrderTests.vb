@@ -153,6 +153,12 @@ Public Class OrderTests
         Return CLng(Rows("SELECT MAX(発注管理番号) FROM T_HACHU WHERE ＩＮＤＥＸＮｏ = 'T103-A'")(0))
     End Function
 
+    ' a key pressed in the grid's cell editor, as the keyboard sends it
+    Private Sub KeyInEditor(key As Keys)
+        Dim editor As Control = Find(Of FpSpread)(_screen, "spdList").EditingControl
+        editor.GetType().GetMethod("WndProc", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(editor, {Message.Create(editor.Handle, &H100, New IntPtr(key), IntPtr.Zero)})
+    End Sub
+
     Private Shared Function Rows(sql As String, ParamArray values() As Object) As String()
         Return Db.Query(sql, values).Rows.Cast(Of DataRow).Select(Function(r) String.Join("|", r.ItemArray)).ToArray()
     End Function
@@ -322,10 +328,27 @@ Public Class OrderTests
         Assert.True(editor.Visible)
         editor.Text = "打鍵中品番"
         Using d As New Dialogs(DialogResult.Yes)
-            editor.GetType().GetMethod("WndProc", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(editor, {Message.Create(editor.Handle, &H100, New IntPtr(Keys.F7), IntPtr.Zero)})
+            KeyInEditor(Keys.F7)
             Assert.Equal("登録します。よろしいですか？", d.Texts(0))
         End Using
         Assert.Equal({"打鍵中品番"}, Rows("SELECT 明細主な品番 FROM T_HACHU WHERE ＩＮＤＥＸＮｏ = 'T103-A' AND 発注行番号 = 1"))
+    End Sub
+
+    ' F7 on an empty line refuses; when its message box closes, Mono re-selects the screen as the window
+    ' is activated again while the keyboard stays in the grid: no leave of the grid, so the line is not looked up
+    <Fact>
+    Public Sub TheWindowActivatedAgainAfterAMessageBoxLooksUpNoLine()
+        Header("T103-A", "R1")
+        Sheet.SetActiveCell(0, 0)
+        Find(Of FpSpread)(_screen, "spdList").Focus()
+        Application.DoEvents()
+        Using d As New Dialogs()
+            KeyInEditor(Keys.F7)
+            GetType(Form).GetMethod("SelectActiveControl", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(_host, Nothing)
+            Application.DoEvents()
+            Assert.Equal({"明細が入力されていません。"}, d.Texts)
+        End Using
+        Assert.Equal("", Sheet.Cells(0, 1).Text)
     End Sub
 
     <Fact>
