@@ -162,7 +162,8 @@ Public Class SqlserCommand
                 End Using
 
                 ' トランザクション終了
-                CommitTrans()
+                ' A failed commit is raised like a failed statement, so no caller reports it as saved.
+                _sqlTransaction.Commit()
 
             Catch ex As Exception
                 Rollback()
