@@ -276,8 +276,10 @@ Partial Public Class frmSearchHacchu
 
                 'キー値取得
                 For r As Integer = 0 To rng.Count - 1
-                    key.Add(.Cells(.ActiveRowIndex, SpdCol.KanriNo).Value.ToString)
-                    key.Add(.Cells(.ActiveRowIndex, SpdCol.IndexNo).Value.ToString)
+                    For i As Integer = rng(r).Row To rng(r).Row + rng(r).RowCount - 1
+                        key.Add(.Cells(i, SpdCol.KanriNo).Value.ToString)
+                        key.Add(.Cells(i, SpdCol.IndexNo).Value.ToString)
+                    Next
                 Next
 
             End If
