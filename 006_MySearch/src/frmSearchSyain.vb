@@ -231,11 +231,14 @@ Public Class frmSearchSyain
                 If sel.Count <= 0 Then Return False
                 For i As Integer = 0 To sel.Count - 1
                     '選択範囲の行
-                    Dim rowIndex As Integer = If(sel(i).Row < 0, i, sel(i).Row)
-                    'キー1
-                    datavalue.Add(.Cells(rowIndex, SpdCol.CODE).Value)
-                    'キー2
-                    dataname.Add(.Cells(rowIndex, SpdCol.NAME).Value)
+                    Dim firstRow As Integer = If(sel(i).Row < 0, 0, sel(i).Row)
+                    Dim lastRow As Integer = If(sel(i).Row < 0, .RowCount - 1, sel(i).Row + sel(i).RowCount - 1)
+                    For rowIndex As Integer = firstRow To lastRow
+                        'キー1
+                        datavalue.Add(.Cells(rowIndex, SpdCol.CODE).Value)
+                        'キー2
+                        dataname.Add(.Cells(rowIndex, SpdCol.NAME).Value)
+                    Next
                 Next
             End If
 
@@ -245,7 +248,7 @@ Public Class frmSearchSyain
             ' This list is never filled, so the caller always receives it empty.
             SearchValue2 = datavalue2
             SearchName = dataname
-            ' This is one entry in single mode and one per selection range in multi mode.
+            ' This is one entry in single mode and one per selected row in multi mode.
             SelectCount = datavalue.Count
 
             '後処理
