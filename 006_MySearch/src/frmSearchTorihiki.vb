@@ -296,9 +296,11 @@ Public Class frmSearchTorihiki
                 Return False
             End If
             For i = 0 To ar.Count - 1 Step 1
-                strKanriNo.Add(spd.Cells(spd.ActiveRowIndex, SpdCol.HideKanriNo).Value.ToString()) '非表示管理番号
-                strKanriNo.Add(spd.Cells(spd.ActiveRowIndex, SpdCol.IndexNo).Value.ToString()) 'Index-No
-                strKanriNo.Add(spd.Cells(spd.ActiveRowIndex, SpdCol.RefNo).Value.ToString()) 'Ref-No
+                For r As Integer = ar(i).Row To ar(i).Row + ar(i).RowCount - 1
+                    strKanriNo.Add(spd.Cells(r, SpdCol.HideKanriNo).Value.ToString()) '非表示管理番号
+                    strKanriNo.Add(spd.Cells(r, SpdCol.IndexNo).Value.ToString()) 'Index-No
+                    strKanriNo.Add(spd.Cells(r, SpdCol.RefNo).Value.ToString()) 'Ref-No
+                Next
             Next
         End If
         spd = Nothing
@@ -554,7 +556,7 @@ Public Class frmSearchTorihiki
 
         ' Exceptions are reported inside this method, so FindClick does not follow them with a
         ' not-found message.
-        Return True
+        Return dt Is Nothing OrElse dt.Rows.Count > 0
 
     End Function
     ''' <summary>
