@@ -21,7 +21,7 @@ Partial Public Class MSE101
     '---------------------------------------------------------------------------
     Protected Overrides Function ProcessDisplay() As Boolean
 
-        ' The grid stays hidden while rows are added. It is shown again after the Finally block,
+        ' The grid stays hidden while rows are added. It is shown again after loading,
         ' so it reappears even when loading fails.
         spdList.Visible = False
         Me.Cursor = System.Windows.Forms.Cursors.WaitCursor
@@ -48,8 +48,7 @@ Partial Public Class MSE101
         cntBlk = 0
         strData = String.Empty
         iRowCount = 0
-        ' If the open below fails, RowCount is still 0 from the reset above. The user then gets
-        ' the no-data message rather than an error dialog.
+        ' If the open below fails, the grid is emptied and the user gets an error dialog.
         Try
 
             ' Excel起動
@@ -65,7 +64,7 @@ Partial Public Class MSE101
                 Dim i, r, blkCnt, iRow As Integer
 
                 ' i is never changed, so it stays 0. Source column numbers below are therefore
-                ' blkCnt itself, or i + n read as column n.
+                ' blkCnt itself.
                 i = 0
                 ' Starting at -1 makes the first data row grid row 0. Each data row raises
                 ' RowCount by one before its cells are written.
@@ -84,10 +83,9 @@ Partial Public Class MSE101
 
                     ''Validate First column
                     If .Cells(r, 1).Value Is Nothing Then
-                        ' cntBlk is never reset, so it counts blank rows across the whole sheet,
-                        ' not only consecutive ones. A Nothing cell adds 1 here and 1 again below.
-                        ' The count goes 2, 4, 6, 8, 10, then reaches 11 on the sixth Nothing cell
-                        ' and the loop ends.
+                        ' cntBlk is reset on each data row, so it counts consecutive blank rows.
+                        ' A Nothing cell adds 1 here only, and the loop ends once the count
+                        ' reaches 11.
                         cntBlk = cntBlk + 1
                         If cntBlk > 10 Then
                             Exit For
@@ -99,10 +97,11 @@ Partial Public Class MSE101
                         ' Rows whose first cell is Nothing or only spaces are skipped without
                         ' adding a grid row. Space-only cells add 1 to cntBlk but never trigger
                         ' the exit check themselves.
-                        cntBlk = cntBlk + 1
+                        Continue For
                     ElseIf nz(.Cells(r, 1).Value, "").ToString.Trim.Length = 0 Then
                         cntBlk = cntBlk + 1
                     Else
+                        cntBlk = 0
 
                         ' Only rows with text in column 1 reach here. Grid rows are therefore
                         ' packed, with no gaps for skipped sheet rows.
@@ -135,48 +134,48 @@ Partial Public Class MSE101
                             spdSheet.Cells(iRowCount, 8).Value = nz(.Cells(r, blkCnt).Value, "").ToString           ''CTNクラス(%)
                             If rdb2.Checked Then
                                 blkCnt = blkCnt + 1
-                                ' The extra rdb2 cells read the fixed column i + n instead of
-                                ' blkCnt, but blkCnt still advances. So with rdb2 every later
+                                ' The extra rdb2 cells read the next source column at blkCnt,
+                                ' and blkCnt advances. So with rdb2 every later
                                 ' source column sits one further right per extra cell. For
                                 ' example, grid column 10 reads source column 9 under rdb0 and
                                 ' source column 10 under rdb2.
-                                spdSheet.Cells(iRowCount, 9).Value = nz(.Cells(r, i + 8).Value, "").ToString           ''CTN入り数
+                                spdSheet.Cells(iRowCount, 9).Value = nz(.Cells(r, blkCnt).Value, "").ToString           ''CTN入り数
                             End If
 
                             blkCnt = blkCnt + 1
                             spdSheet.Cells(iRowCount, 10).Value = nz(.Cells(r, blkCnt).Value, "").ToString           ''部品名
                             If rdb2.Checked Then
                                 blkCnt = blkCnt + 1
-                                ' Same rule as column 9: the source column is fixed at i + 10,
-                                ' while blkCnt still moves on.
-                                spdSheet.Cells(iRowCount, 11).Value = nz(.Cells(r, i + 10).Value, "").ToString           ''部品名(日本語)
+                                ' Same rule as column 9: the source column is blkCnt,
+                                ' which moves on.
+                                spdSheet.Cells(iRowCount, 11).Value = nz(.Cells(r, blkCnt).Value, "").ToString           ''部品名(日本語)
                             End If
 
                             blkCnt = blkCnt + 1
                             spdSheet.Cells(iRowCount, 12).Value = nz(.Cells(r, blkCnt).Value, "").ToString           ''受注数
                             If rdb2.Checked Then
                                 blkCnt = blkCnt + 1
-                                spdSheet.Cells(iRowCount, 13).Value = nz(.Cells(r, i + 12).Value, "").ToString           ''完成予定
+                                spdSheet.Cells(iRowCount, 13).Value = nz(.Cells(r, blkCnt).Value, "").ToString           ''完成予定
                             End If
 
                             blkCnt = blkCnt + 1
                             spdSheet.Cells(iRowCount, 14).Value = nz(.Cells(r, blkCnt).Value, "").ToString           ''Balance
                             If rdb2.Checked Then
                                 blkCnt = blkCnt + 1
-                                spdSheet.Cells(iRowCount, 15).Value = nz(.Cells(r, i + 14).Value, "").ToString           ''完成予定
+                                spdSheet.Cells(iRowCount, 15).Value = nz(.Cells(r, blkCnt).Value, "").ToString           ''完成予定
                             End If
 
                             blkCnt = blkCnt + 1
                             spdSheet.Cells(iRowCount, 16).Value = nz(.Cells(r, blkCnt).Value, "").ToString           ''M/O
                             If rdb2.Checked Then
                                 blkCnt = blkCnt + 1
-                                spdSheet.Cells(iRowCount, 17).Value = nz(.Cells(r, i + 16).Value, "").ToString           ''完成予定
+                                spdSheet.Cells(iRowCount, 17).Value = nz(.Cells(r, blkCnt).Value, "").ToString           ''完成予定
                             End If
                             blkCnt = blkCnt + 1
                             spdSheet.Cells(iRowCount, 18).Value = nz(.Cells(r, blkCnt).Value, "").ToString           ''Before
                             If rdb2.Checked Then
                                 blkCnt = blkCnt + 1
-                                spdSheet.Cells(iRowCount, 19).Value = nz(.Cells(r, i + 18).Value, "").ToString           ''完成予定
+                                spdSheet.Cells(iRowCount, 19).Value = nz(.Cells(r, blkCnt).Value, "").ToString           ''完成予定
                             End If
 
                             ' Worked count: under rdb0 grid column 20 reads source column 14 and
@@ -495,9 +494,15 @@ Partial Public Class MSE101
             End With
 
         Catch ex As Exception
-            ' Any error is only written to the console. Rows loaded before the failure stay in the
-            ' grid, and the method goes on to the row-count check as if the read had ended.
+            ' Any error is written to the console and shown to the user. Rows loaded before the
+            ' failure are cleared, and the method reports failure.
             Console.WriteLine(ex.StackTrace)
+            spdSheet.RowCount = 0
+            spdList.Visible = True
+            Me.Cursor = System.Windows.Forms.Cursors.Default
+            ErrorMsg(ex.Message)
+            SetFocus(txt_CsvFileName)
+            Return False
         Finally
             '-----------------------object接続切断------------------------
             If oSheet IsNot Nothing Then Runtime.InteropServices.Marshal.FinalReleaseComObject(oSheet) : oSheet = Nothing
@@ -522,8 +527,8 @@ Partial Public Class MSE101
 
         spdList.Visible = True
         Me.Cursor = System.Windows.Forms.Cursors.Default
-        ' An empty result covers three cases: no data rows, a blank first column throughout, or a
-        ' failed open. All three show the same message and send focus back to the file name.
+        ' An empty result covers two cases: no data rows, or a blank first column throughout.
+        ' Both show the same message and send focus back to the file name.
         If spdSheet.RowCount > 0 Then
             ' Focus goes to the first cell only when at least one row was loaded.
             SetFocus(spdList, 0, 0)

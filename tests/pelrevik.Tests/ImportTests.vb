@@ -167,6 +167,17 @@ Public Class ImportTests
     End Sub
 
     <Fact>
+    Public Sub BlankRowsBetweenDataRowsLoseNoLaterRow()
+        Open()
+        Choose("rdb1", Book("gaps.xlsx", 32, "西松屋修正日", Sub(ws, r) If r Mod 2 = 0 Then ws.Cell(r, 1).Value = "'" & Style, 13))
+        Using answers As New Dialogs()
+            Press("FuncView")
+            Assert.Empty(answers.Texts)
+        End Using
+        Assert.Equal(7, Sheet.RowCount)   ' six blank rows, one before each data row but the first
+    End Sub
+
+    <Fact>
     Public Sub TwoWorkbooksAreImportedOneAfterTheOther()
         Open()
         Using answers As New Dialogs(DialogResult.Yes, DialogResult.Yes)
