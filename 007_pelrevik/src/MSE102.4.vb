@@ -70,6 +70,7 @@ Partial Public Class MSE102
             End If
         Catch ex As Exception
             Call MyMessage.MessageManager.ExceptionMsg(ex)
+            Return False
         End Try
 
         Return True
