@@ -349,6 +349,8 @@ Partial Public Class MSE102
         'MOD START 2014/03/13 検索項目修正
         If rdb0.Checked = True Then
             sWhere.Append(" AND   T.取引区分 = " & 0)
+        ElseIf rdb2.Checked = True Then
+            sWhere.Append(" AND   T.取引区分 = " & 2)
         Else
             sWhere.Append(" AND   T.取引区分 = " & 1)
         End If
