@@ -24,6 +24,7 @@ Partial Public Class MSE102_EDIT
         txt_NohinsakiCode.InValue = String.Empty
         txt_TokuisakiCode.InValue = String.Empty
         txt_Datakbn.InValue = String.Empty
+        dte_NokiYmd.InValue = String.Empty
         num_KeisanSuryo.InValue = String.Empty
         dsp_TorihikiKbn.InValue = String.Empty
         dsp_KanriNo.InValue = String.Empty
