@@ -319,7 +319,8 @@ Partial Public Class MSE102_EDIT
             If Me.rdb2.Checked = True Then
 
                 'タグの値から同じサイズコードだったら検索する必要ない
-                If CInt(MyUtility.clsUtil.nz(size.Tag, 0)) = CInt(MyUtility.clsUtil.nz(size.OutValue, 0)) Then
+                If CInt(MyUtility.clsUtil.nz(size.Tag, 0)) = CInt(MyUtility.clsUtil.nz(size.OutValue, 0)) _
+                        AndAlso MyUtility.clsUtil.nz(sizeName.OutValue, "").ToString <> String.Empty Then
                 Else
                     isSearch = True
                 End If
