@@ -280,6 +280,8 @@ Partial Public Class MSE103
             nz(txt_RefNo.Tag, "").ToString = nz(txt_RefNo.OutValue, "").ToString Then
             Return
         End If
+        txt_IndexNo.Tag = nz(txt_IndexNo.OutValue, "").ToString
+        txt_RefNo.Tag = nz(txt_RefNo.OutValue, "").ToString
         Dim blnErr As Boolean = False
         For iRow As Integer = 0 To spdSheet.RowCount - 1
             If nz(spdSheet.Cells(iRow, 2).Value, "").ToString.Length = 0 Then
@@ -629,7 +631,7 @@ Partial Public Class MSE103
             If Not IsSavable() Then Return False
 
             If MessageManager.ComfirmeMsg(MessageManager.MsgType.Save) = Windows.Forms.DialogResult.Yes Then
-                ProcessSave()
+                If Not ProcessSave() Then Return False
 
                 ' After saving a new order the form is cleared for the next entry and stays in new
                 ' mode. After saving an edit it cancels back to the management number.

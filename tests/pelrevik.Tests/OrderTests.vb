@@ -366,7 +366,7 @@ Public Class OrderTests
     End Sub
 
     <Fact>
-    Public Sub ChangedIndexClearsTheLinesAndAnAssortSize12LineWritesTheSize12File()
+    Public Sub ChangedIndexClearsTheLinesOnceAndAnAssortSize12LineWritesTheSize12File()
         Header("T103-B", "R2")
         Cell(0, 0, "0")
         Raise(Box("txt_IndexNo"), "OnEnter", EventArgs.Empty)
@@ -376,6 +376,8 @@ Public Class OrderTests
         Box("txt_RefNo").Text = "R1"
         Cell(0, 0, "0")
         Cell(1, 0, "1")
+        Raise(Box("txt_RefNo"), "OnEnter", EventArgs.Empty)
+        Assert.Empty(Enter("txt_RefNo", "R1"))   ' passing through an unchanged Ref-No keeps the lines
         Assert.True(Box("lblSize12").Visible)
         Press("FuncSave", DialogResult.Yes)
         Dim asoto As String = Directory.GetFiles(_dir, "*-nmy_asN.txt").Single()
