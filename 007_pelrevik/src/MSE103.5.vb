@@ -218,7 +218,6 @@ Partial Public Class MSE103
             For i As Integer = row To row + row2 - 1
                 For j As Integer = 0 To spdSheet.ColumnCount - 1
                     spdSheet.Cells(i, j).Tag = String.Empty
-                    spdSheet.Cells(i + 1, j).Tag = String.Empty
                 Next
             Next
         Catch ex As Exception
