@@ -177,7 +177,7 @@ Partial Class MSE103
         Dim enc As System.Text.Encoding
         Dim csvDir As String
         Dim line As String
-        Dim sw As System.IO.StreamWriter
+        Dim sw As System.IO.StreamWriter = Nothing
         Dim keyNo As String
 
         Try
@@ -390,6 +390,7 @@ Partial Class MSE103
             Return True
 
         Catch ex As Exception
+            If sw IsNot Nothing Then sw.Close()
             MyMessage.MessageManager.ErrorMsg(ex.Message)
         End Try
     End Function
