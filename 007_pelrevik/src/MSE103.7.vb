@@ -16,6 +16,7 @@ Partial Public Class MSE103
     ''' </summary>
     Private Function Me_MakeCSVAsoto(ByVal plngHacchuKanriNo As Long,
                                  ByVal csvfileName As String) As Boolean
+        Dim SW As StreamWriter = Nothing
         Try
             Dim objDT As DataTable                   'DataTable
             Dim decKingaku As Decimal = 0
@@ -139,7 +140,6 @@ Partial Public Class MSE103
             ' existing file of that name is kept.
             If objDT.Rows.Count = 0 Then Return False
 
-            Dim SW As StreamWriter
             Dim path_name As String
             ' The file is written in Shift_JIS rather than the StreamWriter default of UTF-8.
             Dim sjis As Encoding = Encoding.GetEncoding("Shift_JIS")
@@ -430,6 +430,7 @@ Partial Public Class MSE103
             ' After the message the function returns its default value, False.
             Call MyMessage.MessageManager.ErrorMsg(ex.Message)
         Finally
+            If SW IsNot Nothing Then SW.Close()
         End Try
     End Function
 
