@@ -37,10 +37,10 @@ Partial Public Class MSE103
     ''' </summary>
     Private Function Me_MakeCSVAsotoSize12(ByVal plngHacchuKanriNo As Long, _
                                ByVal csvfileName As String) As Boolean
+        Dim ReVdr As System.IO.StreamWriter = Nothing
         Try
             Dim dtCsv As DataTable
             Dim sb As System.Text.StringBuilder
-            Dim ReVdr As System.IO.StreamWriter
             Dim fildCont As Integer
             Dim encSjis As System.Text.Encoding
             Dim reccount As Integer
@@ -504,7 +504,9 @@ Partial Public Class MSE103
         Catch ex As Exception
             MessageManager.ErrorMsg(ex.Message)
         Finally
-
+            If ReVdr IsNot Nothing Then
+                ReVdr.Close()
+            End If
         End Try
     End Function
 
