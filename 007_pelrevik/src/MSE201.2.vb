@@ -195,7 +195,7 @@ Partial Public Class MSE201
             Dim iRes As DialogResult
             iRes = MessageManager.ComfirmeMsg(MessageManager.MsgType.SAVE)
             If iRes = DialogResult.Yes Then
-                Call ProcessSave()
+                If Not ProcessSave() Then Return False
                 Call ProcessCancel()
                 SetFocus(dte_SyoriYmdStart)
 
@@ -318,6 +318,7 @@ Partial Public Class MSE201
     End Function
 
     Protected Overrides Function IsSavable() As Boolean
+        If Not IsDisplay() Then Return False
         Dim intChkCnt As Integer = 0
         For intRow As Integer = 0 To spdSheet.RowCount - 1
             ' The tick box in column 0 is read as text. A cell that was never touched is Nothing,
@@ -395,8 +396,8 @@ Partial Public Class MSE201
                 strSQL.Append("    ,更新端末 = '" + Replace(Me.UserInfo.SvMyName, "'", "''") + "'")
                 ' Time of change is stored as 14-digit text in yyyyMMddHHmmss order.
                 strSQL.Append("    ,更新日時 = '" + Now.ToString("yyyyMMddHHmmss") + "'")
-                ' The sales date is written as a yyyyMMdd integer. A blank date gives 0, but
-                ' IsSavable does not check the date.
+                ' The sales date is written as a yyyyMMdd integer. IsSavable rejects a blank
+                ' date.
                 strSQL.Append("    ,本社用売上日 = " + CInt(nz(dte_SyoriYmdStart.YMDValue, 0)).ToString)
                 strSQL.Append(" WHERE 1 = 1 ")
                 strSQL.Append(" AND   発注管理番号 = " + int発注管理番号.ToString)
@@ -405,7 +406,7 @@ Partial Public Class MSE201
             End If
         Next
         ' All queued updates run in one Execute call. On LOCK this returns False before the
-        ' preview, but SaveClick calls ProcessCancel either way, so the screen is cleared.
+        ' preview, and SaveClick then leaves the screen as it is.
         If sp.Execute = SqlStatus.SqlLock Then
             MessageManager.LockMsg()
             Return False

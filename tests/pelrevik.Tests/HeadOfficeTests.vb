@@ -174,13 +174,16 @@ Public Class HeadOfficeTests
 
     ' Ticking all by the menu and unticking all again leaves nothing to save.
     <Fact>
-    Public Sub NothingTickedIsRefused()
+    Public Sub NothingTickedOrAnEmptiedDateIsRefused()
         SetDate("20990403")
         Press("FuncView")
         Menu.Items("MenuAction3").PerformClick()
         Assert.All(Enumerable.Range(0, Sheet.RowCount), Sub(r) Assert.Equal("True", Sheet.Cells(r, 0).Text))
         Menu.Items("MenuAction4").PerformClick()
         Assert.Equal({"１件も選択されていません。"}, Press("FuncSave", DialogResult.Yes))
+        Menu.Items("MenuAction3").PerformClick()
+        SetDate("")
+        Assert.Equal({"本社売上日が未入力です。"}, Press("FuncSave", DialogResult.No))
         Assert.Equal(0, Stamp(8880001, 1))
         Assert.NotEqual(0, Sheet.RowCount)
     End Sub
