@@ -141,7 +141,7 @@ Public Class MSE900
             If Not IsSavable() Then Return False
 
             If MyMessage.MessageManager.ComfirmeMsg(MyMessage.MessageManager.MsgType.Save) = DialogResult.Yes Then
-                Call ProcessSave()
+                If Not ProcessSave() Then Return False
                 Me.Close()
             Else
                 Return False
