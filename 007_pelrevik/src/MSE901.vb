@@ -229,9 +229,8 @@ Public Class MSE901
             'はい：登録処理実行
             If result = DialogResult.Yes Then
                 '登録処理実施
-                Call Me.ProcessSave()
-                ' The grid is reloaded after ProcessSave whatever it returned, including when the
-                ' table was locked.
+                If Not Me.ProcessSave() Then Return False
+                ' The grid is reloaded once the save has gone through.
                 Call Me.ProcessCancel()
             Else
                 Return False
@@ -744,6 +743,8 @@ Public Class MSE901
         Me.spdSheet.Rows.Get(spdSheet.ActiveRowIndex).BackColor = ColorInfo.InputFocusColor
 
         Me.spdList.Focus()       'アクティブにする
+
+        Return True
     End Function
 
     ''' ***************************************************************************
