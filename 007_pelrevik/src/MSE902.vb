@@ -280,7 +280,10 @@ Public Class MSE902
                 Me.Cursor = Cursors.WaitCursor
 
                 '-- 保存処理
-                Me.ProcessSave()
+                If Not Me.ProcessSave() Then
+                    Me.Cursor = Cursors.Default
+                    Return False
+                End If
 
                 If Not String.IsNullOrEmpty(Me.CODE) Then
                     _bIsChanged = True
