@@ -297,7 +297,7 @@ Public Class MSE991
             If MyMessage.MessageManager.ComfirmeMsg(MyMessage.MessageManager.MsgType.Save) = MsgBoxResult.Yes Then
 
                 '保存処理
-                ProcessSave()
+                If Not ProcessSave() Then Return False
 
                 '画面クローズ
                 Me.Close()
@@ -489,12 +489,12 @@ Public Class MSE991
                 Return False
             End If
             '区分ID重複チェック
-            If arr.Contains(MCID) Then
+            If arr.Contains(Val(MCID).ToString) Then
                 MyMessage.MessageManager.ErrorMsg("区分IDが重複しています。")
                 spdSheet.SetActiveCell(i, SpdCol.MCID)
                 Return False
             Else
-                arr.Add(MCID)
+                arr.Add(Val(MCID).ToString)
             End If
         Next
 
@@ -691,6 +691,7 @@ Public Class MSE991
         spdSheet.Rows(spdSheet.ActiveRowIndex).BackColor = ColorInfo.InputFocusColor
         'フォーカス設定
         spdList.Focus()
+        Return True
 
     End Function
 
