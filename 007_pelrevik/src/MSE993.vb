@@ -382,6 +382,9 @@ Public Class MSE993
             ' Line breaks are stored as the inf_vbCrL marker. This undoes ReplaceLF, which runs on
             ' save.
             sheet.Cells(cnt, SpdCol.COLUMN_INFO_VALUE).Value = Me.ReplaceCHR13(dt.Rows(cnt).Item("内容").ToString())
+            If CInt(clsUtil.nz(dt.Rows(cnt).Item("自動区分").ToString(), 0)) <> 0 Then
+                sheet.Cells(cnt, SpdCol.COLUMN_AUTO_KBN).Value = "1"
+            End If
         Next cnt
         ' Pads the grid with blank rows up to DEFAULT_ROWS. Save skips those rows.
         If Me.spdSheet.RowCount < DEFAULT_ROWS Then
@@ -444,7 +447,7 @@ Public Class MSE993
             ' numbering.
             sb.Append(" , " & (row + 1))
             sb.Append(" ,'" & Str.IwantDbString(txtVlu) & "' ")
-            ' ProcessDisplay never writes this hidden column, so a reloaded row is saved as 0
+            ' ProcessDisplay fills this hidden column from the stored flag; a row is saved as 0
             ' unless its cell holds text.
             If spdSheet.Cells(row, 3).Text.Length = 0 Then
                 sb.Append(" ,0 ")
@@ -477,6 +480,7 @@ Public Class MSE993
         ' Empties the grid before the reload, so no edited rows stay behind.
         spdList.ActiveSheet.RowCount = 0
         Call CallDisplay()
+        Return True
     End Function
 
     Protected Overrides Function ProcessClose() As Boolean

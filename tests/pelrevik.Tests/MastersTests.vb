@@ -277,6 +277,17 @@ Public Class MastersTests
         Assert.DoesNotContain("まだ先", info)
     End Sub
 
+    <Fact>
+    Public Sub ANoticeSavedAgainKeepsItsAutoFlag()
+        Db.Exec("DELETE FROM M_INFO")
+        Db.Exec("INSERT INTO M_INFO (削除区分, 適用開始日付, 適用終了日付, 行番号, 内容, 自動区分) VALUES (0, 20250101, 20250102, 1, '自動', 1), (0, 20250101, 20250102, 2, '手入力', 0)")
+        Dim f As MSE993 = Open(New MSE993)
+        Assert.Equal({"登録します。よろしいですか？", "登録しました。"}, Click(f, "FuncSave", DialogResult.Yes))
+        Close(f)
+        Assert.Equal({"1|自動", "0|手入力"}, Rows("SELECT 自動区分, 内容 FROM M_INFO ORDER BY 行番号"))
+        Db.Exec("DELETE FROM M_INFO")
+    End Sub
+
     ' Opens MSE994 with menu types 8 and 9 added to category 404 as schema.sql ships it, and employee 9601; returns its row.
     Private Shared Function Employees(ByRef f As MSE994, Optional login As String = "tester96", Optional menu As Integer = 40400008) As Integer
         Meisyo(404, 8, "試験メニュー")
