@@ -116,7 +116,7 @@ Partial Class MSE994
         Me.btn_InsRow.ForeColor = System.Drawing.SystemColors.ControlText
         Me.btn_InsRow.ImageAlign = System.Drawing.ContentAlignment.TopLeft
         Me.btn_InsRow.ImageKey = "行挿入.png"
-        Me.btn_InsRow.ImageList = Me.ImageList48
+        Me.btn_InsRow.ImageList = Me.btnImgList
         Me.btn_InsRow.ImageOffKey = "行挿入.png"
         Me.btn_InsRow.ImageOnKey = "行挿入ON.png"
         Me.btn_InsRow.IsKey = False
@@ -162,7 +162,7 @@ Partial Class MSE994
         Me.btn_DeleteRow.ForeColor = System.Drawing.SystemColors.ControlText
         Me.btn_DeleteRow.ImageAlign = System.Drawing.ContentAlignment.TopLeft
         Me.btn_DeleteRow.ImageKey = "行削除.png"
-        Me.btn_DeleteRow.ImageList = Me.ImageList48
+        Me.btn_DeleteRow.ImageList = Me.btnImgList
         Me.btn_DeleteRow.ImageOffKey = "行削除.png"
         Me.btn_DeleteRow.ImageOnKey = "行削除ON.png"
         Me.btn_DeleteRow.IsKey = False
@@ -545,7 +545,7 @@ Partial Class MSE994
         Me.btn_AddRow.ForeColor = System.Drawing.SystemColors.ControlText
         Me.btn_AddRow.ImageAlign = System.Drawing.ContentAlignment.TopLeft
         Me.btn_AddRow.ImageKey = "行挿入.png"
-        Me.btn_AddRow.ImageList = Me.ImageList48
+        Me.btn_AddRow.ImageList = Me.btnImgList
         Me.btn_AddRow.ImageOffKey = "行挿入.png"
         Me.btn_AddRow.ImageOnKey = "行挿入ON.png"
         Me.btn_AddRow.IsKey = False
