@@ -822,7 +822,7 @@ Public Class MSE994
                 ElseIf CType(MyUtility.clsUtil.nz(dt.Rows(rowPosition)("削除区分"), 0), Integer) = 9 Then
                     .Cells(rowPosition, SpdCol.DEL_NAME).Value = "削除"
                 End If
-                .Cells(rowPosition, SpdCol.MENU_CODE).Value = CType(MyUtility.clsUtil.nz(dt.Rows(rowPosition)("メニュー種類"), 0), Integer) - 40400000
+                .Cells(rowPosition, SpdCol.MENU_CODE).Value = If(CType(MyUtility.clsUtil.nz(dt.Rows(rowPosition)("メニュー種類"), 0), Integer) = 0, 0, CType(MyUtility.clsUtil.nz(dt.Rows(rowPosition)("メニュー種類"), 0), Integer) - 40400000)
                 .Cells(rowPosition, SpdCol.MENU_NAME).Value = dt.Rows(rowPosition)("メニュー種類名")
                 .Cells(rowPosition, SpdCol.KOSHIN_PCNAME).Value = dt.Rows(rowPosition)("更新端末")
                 .Cells(rowPosition, SpdCol.KOSHIN_DATETIME).Value = dt.Rows(rowPosition)("更新日時")
@@ -932,7 +932,7 @@ Public Class MSE994
         spdList.ActiveSheet.SetActiveCell(0, 0)
         spdSheet.Rows(spdSheet.ActiveRowIndex).BackColor = Me.ColorInfo.InputFocusColor
         spdList.Focus()
-
+        Return True
     End Function
 
     ''' <summary>
