@@ -102,6 +102,9 @@ Public Class frmCopyTokui
     ''' </summary>
     Private Sub btnCopy_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnCopy.Click
 
+        ' Look the current code up again so the name matches what is in the code box now.
+        Call txt_CODE_EnterKeyDown(Nothing)
+
         'チェック
         If Me.lbl_NAME.OutValue.Length = 0 Then
             'コード未入力
