@@ -9,8 +9,8 @@ Imports MyMessage
 Public Class frmLogin
     'システム管理者ID
     Const ADMIN_USERID As String = "admin"
-    'システム管理者パスワード
-    Const ADMIN_PASSWD As String = "admin++"
+    'システム管理者パスワード（iniファイルから取得、未設定時は管理者ログイン不可）
+    Private ADMIN_PASSWD As String = ""
     'カラー情報
     Private _colorInfo As ColorInfo
 
@@ -76,6 +76,9 @@ Public Class frmLogin
         'ファイル名付加
         strFilePath = strFilePath & "pelrevik.ini"
 
+        'システム管理者パスワード取得
+        ADMIN_PASSWD = Ini.GetIniString(strFilePath, "ADMIN", "PassWord")
+
         'カラー情報取得
         _colorInfo = New ColorInfo
 
@@ -116,7 +119,7 @@ Public Class frmLogin
         End If
 
         '管理者ユーザー
-        If txtLoginCode.Text.Equals(ADMIN_USERID) And txtPassWord.Text.Equals(ADMIN_PASSWD) Then
+        If txtLoginCode.Text.Equals(ADMIN_USERID) AndAlso ADMIN_PASSWD <> "" AndAlso txtPassWord.Text.Equals(ADMIN_PASSWD) Then
 
             'ユーザー情報に管理者用情報を設定する
             Launcher.UserInfo.LoginCode = "9999"
