@@ -99,6 +99,7 @@ Public Class frmMainMenu
                                     MessageBoxButtons.OK,
                                     MessageBoxIcon.Error,
                                     MessageBoxDefaultButton.Button1)
+            Me.ResumeLayout()
             Exit Sub
         End If
 
@@ -265,6 +266,7 @@ Public Class frmMainMenu
                         btn.Top -= pnl.Height
                     Next
                     pnlMenu.Controls.Remove(pnl)
+                    DisposeSubPanel(pnl)
                     Exit For
                 End If
             Next
@@ -292,6 +294,7 @@ Public Class frmMainMenu
                                 btn.Top -= pnl.Height
                             Next
                             pnlMenu.Controls.Remove(pnl)
+                            DisposeSubPanel(pnl)
                             Exit For
                         End If
                     Next
@@ -377,6 +380,19 @@ Public Class frmMainMenu
         End If
     End Sub
 
+    Private Sub DisposeSubPanel(pnl As Panel)
+        Dim res As New List(Of IDisposable)
+        For Each c As Control In pnl.Controls
+            Dim b As Button = TryCast(c, Button)
+            If b IsNot Nothing AndAlso b.ImageList IsNot Nothing Then res.Add(b.ImageList)
+            If c.Font IsNot pnl.Font Then res.Add(c.Font)
+        Next
+        pnl.Dispose()
+        For Each r As IDisposable In res
+            r.Dispose()
+        Next
+    End Sub
+
     'サイドメニューイベント(サブメニュー押下)
     Private Sub btnSub_Click(sender As Object, e As EventArgs)
         Try
@@ -417,6 +433,7 @@ Public Class frmMainMenu
             strMsg += "アプリケーション名：" & CType(sender, Button).Tag(0)
             strMsg += vbCrLf
             strMsg += "プログラムが登録されていません"
+            Me.Cursor = Cursors.Default
             MessageBox.Show(strMsg, "エラー", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
         End Try
     End Sub
@@ -440,10 +457,10 @@ Public Class frmMainMenu
             For I As Integer = xNode.ChildNodes.Count - 1 To 0 Step -1
                 del = True
 
-                ' Matches SHOW or LINK anywhere in the upper-cased text, not only in the second
-                ' field that btnMain_Click checks.
-                If xNode.ChildNodes.Item(I).Name.Equals("ITEM") AndAlso xNode.ChildNodes.Item(I).InnerText.ToUpper.Contains("SHOW") Then del = False
-                If xNode.ChildNodes.Item(I).Name.Equals("ITEM") AndAlso xNode.ChildNodes.Item(I).InnerText.ToUpper.Contains("LINK") Then del = False
+                ' Matches SHOW or LINK in the second field, as btnMain_Click checks.
+                Dim fields As String() = xNode.ChildNodes.Item(I).InnerText.Split(","c)
+                If xNode.ChildNodes.Item(I).Name.Equals("ITEM") AndAlso fields.Length > 1 AndAlso fields(1).ToUpper = "SHOW" Then del = False
+                If xNode.ChildNodes.Item(I).Name.Equals("ITEM") AndAlso fields.Length > 1 AndAlso fields(1).ToUpper = "LINK" Then del = False
 
                 If del Then
                     re.RemoveChild(xNode.ChildNodes.Item(I))
