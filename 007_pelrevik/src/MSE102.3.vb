@@ -515,7 +515,7 @@ Partial Public Class MSE102
 
             If ComfirmeMsg(MsgType.Save) = DialogResult.Yes Then
 
-                ProcessSave()
+                If Not ProcessSave() Then Return False
                 ' After saving, the screen is cleared and focus returns to whichever
                 ' transaction-kind button is checked.
                 ProcessCancel()
