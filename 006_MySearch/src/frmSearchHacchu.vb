@@ -478,9 +478,9 @@ Partial Public Class frmSearchHacchu
 
         End Try
 
-        ' True is returned even after an exception. The exception message has already been shown,
+        ' True is returned after an exception. The exception message has already been shown,
         ' so FindClick adds no second message.
-        Return True
+        Return my_dt_Find Is Nothing OrElse my_dt_Find.Rows.Count > 0
     End Function
 #End Region
 

@@ -311,8 +311,10 @@ Partial Public Class frmSearchTokui
                     Return False
                 Else
                     For index As Integer = 0 To ranges.Count - 1
-                        SearchValues.Add(.Cells(ranges(index).Row, SpdCol.CODE).Tag)
-                        SearchNames.Add(.Cells(ranges(index).Row, SpdCol.NAME).Text)
+                        For r As Integer = ranges(index).Row To ranges(index).Row + ranges(index).RowCount - 1
+                            SearchValues.Add(.Cells(r, SpdCol.CODE).Tag)
+                            SearchNames.Add(.Cells(r, SpdCol.NAME).Text)
+                        Next
                     Next
                 End If
             End If
@@ -391,6 +393,7 @@ Partial Public Class frmSearchTokui
                 .SetActiveCell(0, 0)
                 ' The sheet is sized to the result count first, and zero rows leaves it empty.
                 .RowCount = dsList.Rows.Count
+                If dsList.Rows.Count = 0 Then Return False
                 If dsList.Rows.Count > 0 Then
                     Call Show_ProgressBar(dsList.Rows.Count, True)
                     btnDisplay.Visible = False
