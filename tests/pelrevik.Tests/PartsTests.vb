@@ -15,6 +15,7 @@ Public Class PartsTests
 
         Db.Exec("DELETE FROM M_TAX")
         Db.Exec("INSERT INTO M_TAX (番号, 消費税率, 適用開始日, 適用終了日) VALUES (1, 0.08, 20140401, 20190930), (2, 0.1, 20191001, 0)")
+        MySqlDB.SqlDB.Sql_Disconnect()   ' whatever a test before left open, as at start-up
         Try
             MySqlDB.SqlDB.Sql_Connect(True)
             Assert.Equal({124D, 125D, 124D, 100D, 0D}, {clsUtil.ComputeTax(1244, 0, 20240101), clsUtil.ComputeTax(1244, 1, 20240101), clsUtil.ComputeTax(1244, 2, 20240101),
@@ -32,6 +33,7 @@ Public Class PartsTests
         Db.Exec("DELETE FROM M_TAX")
         Dim window As New Form
         Dim count As Object = Nothing
+        MySqlDB.SqlDB.Sql_Disconnect()   ' whatever a test before left open, as at start-up
         Try
             MySqlDB.SqlDB.Sql_Connect(True)
             window.Show()
