@@ -757,9 +757,9 @@ Partial Class MSE102_EDIT
         Me.spdSheet.Cells.Get(15, 0).CellType = TextCellType7
         Me.spdSheet.Cells.Get(15, 0).HorizontalAlignment = FarPoint.Win.Spread.CellHorizontalAlignment.Center
         Me.spdSheet.Cells.Get(15, 0).Locked = True
-        InitializeComponentPart2()
-        InitializeComponentPart3()
-        InitializeComponentPart4()
+        InitializeSheet()
+        InitializeHeaderAndSizes()
+        InitializeSizesAndForm()
     End Sub
 
 End Class

@@ -5,7 +5,7 @@ Partial Class MSE102_EDIT
     'フォームデザイナで使用
     '--------------------------------------------------------------------------------
     <System.Diagnostics.DebuggerStepThrough()>
-    Private Sub InitializeComponentPart4()
+    Private Sub InitializeSizesAndForm()
         '
         'btn_SearchSize3
         '

@@ -6,7 +6,7 @@ Partial Class MSE102_EDIT
     '''このメソッドの内容をコード エディターで変更しないでください。
     '''</summary>
     <System.Diagnostics.DebuggerStepThrough()> _
-    Private Sub InitializeComponentPart3()
+    Private Sub InitializeHeaderAndSizes()
 
         Me.spdSheet.RowHeader.Cells.Get(34, 0).BackColor = System.Drawing.Color.LightSteelBlue
         Me.spdSheet.RowHeader.Cells.Get(34, 0).Font = New System.Drawing.Font("ＭＳ ゴシック", 11.25!, System.Drawing.FontStyle.Bold)
