@@ -81,8 +81,8 @@ Partial Public Class MSE102
 
                         ' Management number and branch number in columns 1 and 2 identify the row;
                         ' a blank cell becomes 0.
-                        kanri_no = CLng(nz(spdSheet.Cells(row, 1).Value, 0)).ToString
-                        eda_no = CInt(nz(spdSheet.Cells(row, 2).Value, 0)).ToString
+                        kanri_no = CLng(nz(spdSheet.Cells(row, SpdCol.KanriNo).Value, 0)).ToString
+                        eda_no = CInt(nz(spdSheet.Cells(row, SpdCol.EdaNo).Value, 0)).ToString
 
                         bExe = True
 
@@ -225,8 +225,8 @@ Partial Public Class MSE102
 
                 intCount = intCount + 1
 
-                kanriNo = CLng(nz(spdSheet.Cells(row, 1).Value, 0)).ToString
-                Edano = CInt(nz(spdSheet.Cells(row, 2).Value, 0)).ToString
+                kanriNo = CLng(nz(spdSheet.Cells(row, SpdCol.KanriNo).Value, 0)).ToString
+                Edano = CInt(nz(spdSheet.Cells(row, SpdCol.EdaNo).Value, 0)).ToString
 
                 CutqtyDec = CDec(nz(spdSheet.Cells(row, 57).Value, 0))
                 Cutqty1Dec = CDec(nz(spdSheet.Cells(row, 60).Value, 0))
@@ -296,12 +296,12 @@ Partial Public Class MSE102
         Dim zRow As Integer = e.Row
         Dim zCol As Integer = e.Column
 
-        ' Column 3 opens the edit dialog for the row's management and branch numbers.
-        If zCol = 3 Then
+        ' The edit button column opens the edit dialog for the row's management and branch numbers.
+        If zCol = SpdCol.EditBtn Then
 
             Using frm As New MSE102_EDIT
-                frm.KanriNo = nz(spdSheet.Cells(e.Row, 1).Value, 0)
-                frm.EdaNo = nz(spdSheet.Cells(e.Row, 2).Value, 0)
+                frm.KanriNo = nz(spdSheet.Cells(e.Row, SpdCol.KanriNo).Value, 0)
+                frm.EdaNo = nz(spdSheet.Cells(e.Row, SpdCol.EdaNo).Value, 0)
 
                 If rdb0.Checked Then
                     frm.TorihikiKbn = 0

@@ -42,8 +42,8 @@ Partial Public Class MSE102
                 .Cells(intNRec, 0).Value = ""
                 ' A null 管理番号 or 枝番 defaults to 0 and shows as "0", unlike the other text columns,
                 ' which default to an empty string.
-                .Cells(intNRec, 1).Value = MyUtility.clsUtil.nz(row("管理番号"), 0).ToString  '管理番号
-                .Cells(intNRec, 2).Value = MyUtility.clsUtil.nz(row("枝番"), 0).ToString  '枝番
+                .Cells(intNRec, SpdCol.KanriNo).Value = MyUtility.clsUtil.nz(row("管理番号"), 0).ToString  '管理番号
+                .Cells(intNRec, SpdCol.EdaNo).Value = MyUtility.clsUtil.nz(row("枝番"), 0).ToString  '枝番
                 .Cells(intNRec, 4).Value = MyUtility.clsUtil.nz(row("ＩｔｅｍＣ"), "").ToString  'ＩｔｅｍＣ
                 .Cells(intNRec, 5).Value = MyUtility.clsUtil.nz(row("ＩｔｅｍＮａｍｅ"), "").ToString  'ＩｔｅｍＮａｍｅ
                 .Cells(intNRec, 6).Value = MyUtility.clsUtil.nz(row("Ｐｒｉｃｅ"), "").ToString  'Ｐｒｉｃｅ

@@ -113,7 +113,7 @@ Partial Public Class MSE102
 
         ' Index-based, so the sheet must have at least 115 columns; inserting a column shifts
         ' every hidden index after it.
-        spdSheet.Columns(2).Visible = False
+        spdSheet.Columns(SpdCol.EdaNo).Visible = False
         spdSheet.Columns(93).Visible = False
         spdSheet.Columns(95).Visible = False
         spdSheet.Columns(94).Visible = False

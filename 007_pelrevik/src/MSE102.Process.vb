@@ -179,8 +179,8 @@ Partial Public Class MSE102
                 forCustCD = CInt(MyUtility.clsUtil.nz(Me.spdSheet.Cells(w_i, 107).Value, 0))
                 forDatakbn = CInt(MyUtility.clsUtil.nz(Me.spdSheet.Cells(w_i, 110).Value, 0))
                 forData = CDec(MyUtility.clsUtil.nz(Me.spdSheet.Cells(w_i, 115).Value, 0))
-                forKanri = CLng(MyUtility.clsUtil.nz(Me.spdSheet.Cells(w_i, 1).Value, 0))
-                forEda = CInt(MyUtility.clsUtil.nz(Me.spdSheet.Cells(w_i, 2).Value, 0))
+                forKanri = CLng(MyUtility.clsUtil.nz(Me.spdSheet.Cells(w_i, SpdCol.KanriNo).Value, 0))
+                forEda = CInt(MyUtility.clsUtil.nz(Me.spdSheet.Cells(w_i, SpdCol.EdaNo).Value, 0))
                 forNou = MyUtility.clsUtil.nz(Me.spdSheet.Cells(w_i, 113).Value, "").ToString
                 ' Text that is not a valid date is saved as an empty delivery date instead.
                 If IsDate(forNou) Then

@@ -566,16 +566,16 @@ Partial Public Class MSE102
                 bl_Display = False
 
                 Select Case i
-                    '取引区分
-                    Case 0
+                    '選択
+                    Case SpdCol.InputCol
                         bl_Display = True
 
                         '管理番号
-                    Case 1
+                    Case SpdCol.KanriNo
                         bl_Display = True
 
-                        '枝番
-                    Case 3
+                        '編集
+                    Case SpdCol.EditBtn
                         bl_Display = True
 
                     Case SpdCol.AS_ItemC To SpdCol.AS_Irisu
@@ -606,16 +606,16 @@ Partial Public Class MSE102
                 bl_Display = False
 
                 Select Case i
-                    '取引区分
-                    Case 0
+                    '選択
+                    Case SpdCol.InputCol
                         bl_Display = True
 
                         '管理番号
-                    Case 1
+                    Case SpdCol.KanriNo
                         bl_Display = True
 
-                        '枝番
-                    Case 3
+                        '編集
+                    Case SpdCol.EditBtn
                         bl_Display = True
 
                     Case SpdCol.AS_ItemC To SpdCol.AS_Irisu
