@@ -17,8 +17,7 @@ Public Class MSE993
     Inherits CommonForm.MasterForm
 
     ''' <summary>
-    ''' Values must match the designer's column order. ProcessSave uses the literal indexes 0 to 3
-    ''' for the same columns.
+    ''' Values must match the designer's column order.
     ''' </summary>
     Enum SpdCol As Integer
         COLUMN_START_DATE = 0    '適用開始日
@@ -418,12 +417,12 @@ Public Class MSE993
             Dim intEndDt As Integer = 0
             Dim txtVlu As String = String.Empty
 
-            intStartDt = CInt(clsUtil.nz(CStr(spdSheet.Cells(row, 0).Text).Replace("/", "").Replace("_", ""), 0))
+            intStartDt = CInt(clsUtil.nz(spdSheet.Cells(row, SpdCol.COLUMN_START_DATE).Text.Replace("/", "").Replace("_", ""), 0))
             ' 適用開始日・終了日、明細行がない場合は抜ける
             If intStartDt = 0 Then Continue For
 
-            intEndDt = CInt(clsUtil.nz(CStr(spdSheet.Cells(row, 1).Text).Replace("/", "").Replace("_", ""), 0))
-            txtVlu = (clsUtil.nz(Me.spdSheet.Cells(row, 2).Value.ToString, "")).ToString
+            intEndDt = CInt(clsUtil.nz(spdSheet.Cells(row, SpdCol.COLUMN_END_DATE).Text.Replace("/", "").Replace("_", ""), 0))
+            txtVlu = clsUtil.nz(Me.spdSheet.Cells(row, SpdCol.COLUMN_INFO_VALUE).Value.ToString, "").ToString
             txtVlu = Me.ReplaceLF(txtVlu)
 
             Dim sb As New Text.StringBuilder
@@ -449,7 +448,7 @@ Public Class MSE993
             sb.Append(" ,'" & Str.IwantDbString(txtVlu) & "' ")
             ' ProcessDisplay fills this hidden column from the stored flag; a row is saved as 0
             ' unless its cell holds text.
-            If spdSheet.Cells(row, 3).Text.Length = 0 Then
+            If spdSheet.Cells(row, SpdCol.COLUMN_AUTO_KBN).Text.Length = 0 Then
                 sb.Append(" ,0 ")
             Else
                 sb.Append(" ,1 ")
