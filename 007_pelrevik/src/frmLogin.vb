@@ -10,7 +10,7 @@ Public Class frmLogin
     'システム管理者ID
     Const ADMIN_USERID As String = "admin"
     'システム管理者パスワード（iniファイルから取得、未設定時は管理者ログイン不可）
-    Private ADMIN_PASSWD As String = ""
+    Private _adminPasswd As String = ""
     'カラー情報
     Private _colorInfo As ColorInfo
 
@@ -77,7 +77,7 @@ Public Class frmLogin
         strFilePath = strFilePath & "pelrevik.ini"
 
         'システム管理者パスワード取得
-        ADMIN_PASSWD = Ini.GetIniString(strFilePath, "ADMIN", "PassWord")
+        _adminPasswd = Ini.GetIniString(strFilePath, "ADMIN", "PassWord")
 
         'カラー情報取得
         _colorInfo = New ColorInfo
@@ -119,7 +119,7 @@ Public Class frmLogin
         End If
 
         '管理者ユーザー
-        If txtLoginCode.Text.Equals(ADMIN_USERID) AndAlso ADMIN_PASSWD <> "" AndAlso txtPassWord.Text.Equals(ADMIN_PASSWD) Then
+        If txtLoginCode.Text.Equals(ADMIN_USERID) AndAlso _adminPasswd <> "" AndAlso txtPassWord.Text.Equals(_adminPasswd) Then
 
             'ユーザー情報に管理者用情報を設定する
             Launcher.UserInfo.LoginCode = "9999"
