@@ -14,7 +14,7 @@ Imports Microsoft.Office.Interop.Excel.XlSheetVisibility
 Partial Public Class MSE101
     Inherits CommonForm.MasterForm
 
-    Private Sub SNK102_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
+    Private Sub MSE101_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
         Select Case e.KeyCode
             Case Keys.F6
             Case Keys.F7
@@ -122,7 +122,7 @@ Partial Public Class MSE101
         End If
     End Sub
 
-    Private Sub MSE102_Shown(sender As Object, e As EventArgs) Handles Me.Shown
+    Private Sub MSE101_Shown(sender As Object, e As EventArgs) Handles Me.Shown
         '「ファイルから読込」にフォーカスを合わせる
         rdb0.Focus()
     End Sub

@@ -8,7 +8,7 @@ Imports MyMessage
 Partial Public Class MSE102
     Inherits CommonForm.MasterForm
 
-    Private Sub ZENNEMEX102_KeyDown(ByVal sender As Object,
+    Private Sub MSE102_KeyDown(ByVal sender As Object,
                                ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
 
         Select Case e.KeyCode

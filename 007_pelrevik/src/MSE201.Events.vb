@@ -16,7 +16,7 @@ Partial Public Class MSE201
 #Region "イベント群"
 
 
-    Private Sub SNK102_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
+    Private Sub MSE201_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
         Select Case e.KeyCode
             Case Keys.F6
             Case Keys.F7

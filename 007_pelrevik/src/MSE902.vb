@@ -75,7 +75,7 @@ Public Class MSE902
         End Try
     End Sub
 
-    Private Sub MTHB903_Shown(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Shown
+    Private Sub MSE902_Shown(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Shown
         '自コントロールにフォーカスを移す
         txt_CODE.Focus()
     End Sub
