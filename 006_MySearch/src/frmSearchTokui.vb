@@ -393,7 +393,6 @@ Partial Public Class frmSearchTokui
                 .SetActiveCell(0, 0)
                 ' The sheet is sized to the result count first, and zero rows leaves it empty.
                 .RowCount = dsList.Rows.Count
-                If dsList.Rows.Count = 0 Then Return False
                 If dsList.Rows.Count > 0 Then
                     Call Show_ProgressBar(dsList.Rows.Count, True)
                     btnDisplay.Visible = False
@@ -417,6 +416,8 @@ Partial Public Class frmSearchTokui
                         .Cells(i, SpdCol.HIDE_HONSYACODE).Text = dsList(i)("本社用得意先コード").ToString
                         Call Update_ProgressBar(1)
                     Next
+                Else
+                    Return False
                 End If
             End With
 
