@@ -209,16 +209,6 @@ Public Class SqlserCommand
         End Try
         Return rtnValue
     End Function
-    Private Function CommitTrans() As SqlDB.SqlStatus
-        Dim rtnValue As SqlDB.SqlStatus
-        Try
-            _sqlTransaction.Commit()                                ' コミット      
-            rtnValue = SqlDB.SqlStatus.SqlNomal
-        Catch ex As Exception
-            rtnValue = SqlDB.SqlStatus.SqlERROR
-        End Try
-        Return rtnValue
-    End Function
 End Class
 #End Region
 
