@@ -676,6 +676,7 @@ Partial Public Class MSE992
 
         If sqcomSave.Execute = MySqlDB.SqlDB.SqlStatus.SqlLock Then
             MessageManager.LockMsg()
+            Return False
         End If
 
         MessageManager.CustomMsg("登録しました。", Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1)
