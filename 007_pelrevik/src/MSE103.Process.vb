@@ -200,6 +200,7 @@ Partial Public Class MSE103
 
         Catch ex As Exception
             Call MessageManager.ExceptionMsg(ex)
+            Return False
         End Try
 
         Return True
