@@ -235,6 +235,31 @@ Public Class CustomerTests
         Close(f)
     End Sub
 
+    ' Multiple mode: a block of selected rows comes back whole, each row's own name in turn.
+    <Fact>
+    Public Sub MultipleSearchHandsBackEverySelectedRow()
+        Customer(97764, "複数選択一")
+        Customer(97765, "複数選択二")
+        Customer(97766, "複数選択三")
+        If SqlDB.Connection.State <> ConnectionState.Open Then SqlDB.Sql_Connect(True)
+        Dim manager As New MySearch.SearchManager(MySearch.SearchManager.eSearchType.SearchTokui)
+        manager.ParamCategory = ""
+        manager.ParamIsMultiple = True
+        manager.ParamCondition = ""
+        Using answers As New Dialogs()
+            answers.OnForm(Of MySearch.frmSearchTokui)(Sub(s)
+                                                          Assert.Equal({"97764", "97765", "97766"}, Search(s, "2", "複数選択"))
+                                                          Dim grid As DataGridView = Find(Of FpSpread)(s, "spdList").Controls.OfType(Of DataGridView)().Single()
+                                                          grid.ClearSelection()
+                                                          grid.Rows(1).Cells(0).Selected = True
+                                                          grid.Rows(2).Cells(0).Selected = True
+                                                          Click(s, "FuncSelect")
+                                                      End Sub)
+            manager.ShowForm(Nothing)
+        End Using
+        Assert.Equal({"複数選択二", "複数選択三"}, manager.ReturnName.Cast(Of String)())
+    End Sub
+
     <Fact>
     Public Sub CopyButtonCopiesTheSearchedCustomersValuesButNotItsCode()
         Customer(97751, "複写元商店")
